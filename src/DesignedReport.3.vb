@@ -1,0 +1,101 @@
+Partial Public NotInheritable Class DesignedReport
+    Inherits DataDynamics.ActiveReports.ActiveReport
+
+    Private Sub ApplyPageSettings(sender As Object, e As EventArgs)
+        Dim pageSetup As DataDynamics.ActiveReports.PageSettings = Me.PageSettings
+        ' Portrait is set first so that only receipt type 1 switches to landscape; any other type
+        ' keeps portrait with the default paper and margins.
+        pageSetup.Orientation = DataDynamics.ActiveReports.Document.PageOrientation.Portrait
+        Select Case CInt(ReportContext.PageInfo.MainForm.InvoiceType)
+            Case 0
+                pageSetup.Margins.Left = 0.6
+                pageSetup.Margins.Right = 0.8
+                pageSetup.Margins.Top = 0.2
+                pageSetup.Margins.Bottom = 0.6
+                pageSetup.PaperKind = System.Drawing.Printing.PaperKind.Custom
+                pageSetup.PaperWidth = 7.48
+                pageSetup.PaperHeight = 11.0
+            Case 1
+                pageSetup.Margins.Left = 0.0
+                pageSetup.Margins.Right = 0.0
+                pageSetup.Margins.Top = 0.0
+                pageSetup.Margins.Bottom = 0.0
+                pageSetup.Orientation = DataDynamics.ActiveReports.Document.PageOrientation.Landscape
+                Me.PageSettings.PaperKind = System.Drawing.Printing.PaperKind.A5
+                pageSetup.PaperWidth = 5.9
+                pageSetup.PaperHeight = 8.2
+        End Select
+        ' Clears the design-time placeholder text so an unfilled field prints blank.
+        txtRowNumber.Text = ""
+        txtDescription.Text = ""
+        txtUnitPrice.Text = ""
+        txtQuantity.Text = ""
+        txtAmount.Text = ""
+        txtExtra1.Text = ""
+        lblExtra1.Text = ""
+        txtExtra2.Text = ""
+        txtExtra3.Text = ""
+        lblExtra2.Text = ""
+        lblExtra3.Text = ""
+        ' _loadCount is Shared, so the middle branch adds to the value left by an earlier report,
+        ' and when no branch matches the previous value stays.
+        If ReportState.PrintBook AndAlso ReportState.BookAtEnd AndAlso Not ReportState.BookAtOffset Then
+            _loadCount = Len(ReportContext.PageInfo.MainForm.BillRecord) + StringResources.GetInt32(16216)
+        ElseIf ReportState.PrintBook AndAlso Not ReportState.BookAtEnd AndAlso Not ReportState.BookAtOffset Then
+            _loadCount = _loadCount + StringResources.GetInt32(16228)
+        ElseIf ReportState.PrintBook AndAlso Not ReportState.BookAtEnd AndAlso ReportState.BookAtOffset Then
+            _loadCount = ReportState.BookOffset + StringResources.GetInt32(16240)
+        End If
+        Dim form As MainForm = ReportContext.PageInfo.MainForm
+        ' The book fields are read only while _loadCount falls inside BillRecord; otherwise both
+        ' print blank.
+        If _loadCount > StringResources.GetInt32(16244) AndAlso _loadCount <= Len(form.BillRecord) Then
+            If Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - StringResources.GetInt32(16256), Math.Min(Len(form.BillRecord), StringResources.GetInt32(16260))))) <> "" Then
+                txtBook.Text = Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - StringResources.GetInt32(16276), Math.Min(Len(form.BillRecord), StringResources.GetInt32(16280))))) & ResourceStrings.GetString(31130) & Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - StringResources.GetInt32(16284), Math.Min(Len(form.BillRecord), StringResources.GetInt32(16288))))) & ResourceStrings.GetString(31137)
+            Else
+                txtBook.Text = Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - StringResources.GetInt32(16292), Math.Min(Len(form.BillRecord), StringResources.GetInt32(16296)))))
+            End If
+            txtBookCode.Text = Trim(Mid(form.BillRecord, _loadCount - StringResources.GetInt32(16300), Math.Min(Len(form.BillRecord), StringResources.GetInt32(16304))))
+        Else
+            txtBook.Text = ""
+            txtBookCode.Text = ""
+        End If
+        ' Starting at -1 lets the first FetchRecord move to row 0.
+        _pageIndex = -1
+        _lastRowIndex = 0
+    End Sub
+
+    Private Sub FetchRecord(sender As Object, e As DataDynamics.ActiveReports.ActiveReport.FetchEventArgs)
+        _pageIndex += 1
+        ' Rows run from 0 to RowCount - 1, so a RowCount of 3 gives rows 0, 1 and 2, and a
+        ' RowCount of 0 prints no detail.
+        e.EOF = If(_pageIndex < ReportState.RowCount, False, True)
+    End Sub
+
+    Private Sub FormatDetail(sender As Object, e As EventArgs)
+        txtRowNumber.Text = CStr(_pageIndex) & ResourceStrings.GetString(23865)
+        Dim quantity, oldReading, newReading As Integer
+        Dim unitPrice, amount As Double
+        Dim form As MainForm = ReportContext.PageInfo.MainForm
+        ' Every field is read at an offset from the same _loadCount, so changing it moves all of
+        ' them together.
+        oldReading = CInt(SharedHolder051.ReadField(form.BillRecord, _loadCount - StringResources.GetInt32(16332), ResourceStrings.GetString(2958)))
+        newReading = CInt(SharedHolder051.ReadField(form.BillRecord, _loadCount - StringResources.GetInt32(16336), ResourceStrings.GetString(2977)))
+        quantity = CInt(SharedHolder051.ReadField(form.BillRecord, _loadCount - StringResources.GetInt32(16340), ResourceStrings.GetString(10698)))
+        unitPrice = CDbl(SharedHolder051.ReadField(form.BillRecord, _loadCount - StringResources.GetInt32(16344), ResourceStrings.GetString(2994)))
+        amount = CDbl(SharedHolder051.ReadField(form.BillRecord, _loadCount - StringResources.GetInt32(16348), ResourceStrings.GetString(3057)))
+        If CBool(form.ShowMeterReadings) Then
+            txtDescription.Text = SettingsModule.Current.ItemName & ResourceStrings.GetString(31180) & Format(oldReading, ResourceStrings.GetString(11139)) & ResourceStrings.GetString(31185) & Format(newReading, ResourceStrings.GetString(11139)) & ResourceStrings.GetString(31192)
+        Else
+            txtDescription.Text = SettingsModule.Current.ItemName
+        End If
+        txtQuantity.Text = Format(quantity, ResourceStrings.GetString(11139))
+        txtUnitPrice.Text = Format(unitPrice, ResourceStrings.GetString(11139))
+        txtAmount.Text = Format(amount, ResourceStrings.GetString(11139))
+        ' The printed amount is the unit price times the quantity, both parsed back from their
+        ' formatted text, not the amount read above.
+        txtAmount.Text = Format(CDbl(txtUnitPrice.Text) * CDbl(txtQuantity.Text), ResourceStrings.GetString(11139))
+        ' The total adds the amount as printed.
+        _runningTotal += CDbl(txtAmount.Text)
+    End Sub
+End Class

@@ -1,0 +1,84 @@
+Partial Public NotInheritable Class DesignedReport
+    Inherits DataDynamics.ActiveReports.ActiveReport
+
+    Private Sub PageHeaderFormat(ByVal sender As Object, ByVal e As EventArgs)
+        ' With no Else branch, a print mode outside these three leaves the title from the
+        ' previous page in place.
+        If ReportState.PrintMode = StringResources.GetInteger(16380) Then
+            ExportHelper81.Execute(txtReportTitle, "")
+        ElseIf ReportState.PrintMode = StringResources.GetInteger(16384) Then
+            ExportHelper81.Execute(txtReportTitle, ResourceStrings.GetString(31140))
+        ElseIf ReportState.PrintMode = StringResources.GetInteger(16388) Then
+            ExportHelper81.Execute(txtReportTitle, ResourceStrings.GetString(31159))
+        End If
+        ' Both branches write the header line, so a blank tax code or phone clears whatever an
+        ' earlier page showed.
+        If LikeMatcher.Evaluate(SettingsModule.Current.CompanyTaxCode, "", StringResources.GetInteger(16392) <> 0) = StringResources.GetInteger(16396) Then
+            ExportHelper81.Execute(txtHeaderLine1, "")
+        Else
+            ExportHelper81.Execute(txtHeaderLine1, StringConcat.Evaluate(ResourceStrings.GetString(31060), SettingsModule.Current.CompanyTaxCode))
+        End If
+        If LikeMatcher.Evaluate(SettingsModule.Current.CompanyPhone, "", StringResources.GetInteger(16400) <> 0) = StringResources.GetInteger(16404) Then
+            ExportHelper81.Execute(txtHeaderLine2, "")
+        Else
+            ExportHelper81.Execute(txtHeaderLine2, StringConcat.Evaluate(ResourceStrings.GetString(31109), SettingsModule.Current.CompanyPhone))
+        End If
+        ExportHelper81.Execute(txtCycle, Directory.Execute(ReportContext.PageInfo.Data.CycleName))
+        ' The test reads Remark but the text shown comes from RemarkText, so a change to
+        ' either field affects this branch.
+        If If(LikeMatcher.Evaluate(ExportHelper07.Execute(ReportContext.PageInfo.Data.Remark), "", StringResources.GetInteger(16408) <> 0) = StringResources.GetInteger(16412), 1, 0) = StringResources.GetInteger(16416) Then
+            ExportHelper81.Execute(txtRemark, TextSanitizer.Execute(ReportContext.PageInfo.Data.RemarkText))
+        Else
+            ExportHelper81.Execute(txtRemark, "")
+        End If
+    End Sub
+
+    Private Sub DetailFormat(ByVal sender As Object, ByVal e As EventArgs)
+        ' The figures and the words are built from _runningTotal as it stands when this line
+        ' is formatted.
+        ExportHelper81.Execute(txtRunningTotal, FormatHelper.Evaluate(_runningTotal, ResourceStrings.GetString(11139)))
+        ExportHelper16.Execute(txtTotalInWords, MessageFormatter.Evaluate(ResourceStrings.GetString(31174), IniUtilities.ParseDelimitedText(SentinelHolder080.Evaluate(_runningTotal)), ResourceStrings.GetString(31177)))
+        ExportHelper81.Execute(txtCompanyName, SettingsModule.Current.CompanyName)
+        ExportHelper81.Execute(txtCompanyAddress, SettingsModule.Current.CompanyAddress)
+        ExportHelper81.Execute(txtCompanyBranch, SettingsModule.Current.CompanyBranch)
+        ExportHelper16.Execute(txtCompanyLine1, SettingsModule.Current.HeaderText1)
+        ExportHelper16.Execute(txtCompanyLine2, SettingsModule.Current.HeaderText2)
+        ExportHelper16.Execute(txtCompanyLine3, SettingsModule.Current.HeaderText3)
+        ' Every path below sets the logo's visibility and all three company lines, so no
+        ' detail line inherits the layout of the one before.
+        If If(LikeMatcher.Evaluate(SettingsModule.Current.LogoFileName, "", StringResources.GetInteger(16420) <> 0) = StringResources.GetInteger(16424), 1, 0) = StringResources.GetInteger(16428) Then
+            If SharedHolder131.Evaluate(StringConcat.Evaluate(SqliteDatabase.ConnectionTag, SettingsModule.Current.LogoFileName)) Then
+                ' The image is loaded only after the existence check, so a missing file falls
+                ' to the Else branch instead.
+                PropertyWriter.Execute(picLogo, PrintHelper31.Evaluate(StringConcat.Evaluate(SqliteDatabase.ConnectionTag, SettingsModule.Current.LogoFileName)))
+                DefaultValueSetter.Execute(picLogo, StringResources.GetInteger(16432) <> 0)
+                SentinelHolder071.Execute(txtCompanyLine1, NumberFormatter.Evaluate(StringResources.GetNumber(16436)))
+                SentinelHolder071.Execute(txtCompanyLine2, NumberFormatter.Evaluate(StringResources.GetNumber(16440)))
+                SentinelHolder071.Execute(txtCompanyLine3, NumberFormatter.Evaluate(StringResources.GetNumber(16444)))
+            Else
+                DefaultValueSetter.Execute(picLogo, StringResources.GetInteger(16448) <> 0)
+                SentinelHolder071.Execute(txtCompanyLine1, NumberFormatter.Evaluate(StringResources.GetNumber(16452)))
+                SentinelHolder071.Execute(txtCompanyLine2, NumberFormatter.Evaluate(StringResources.GetNumber(16456)))
+                SentinelHolder071.Execute(txtCompanyLine3, NumberFormatter.Evaluate(StringResources.GetNumber(16460)))
+            End If
+        Else
+            DefaultValueSetter.Execute(picLogo, StringResources.GetInteger(16464) <> 0)
+            SentinelHolder071.Execute(txtCompanyLine1, NumberFormatter.Evaluate(StringResources.GetNumber(16468)))
+            SentinelHolder071.Execute(txtCompanyLine2, NumberFormatter.Evaluate(StringResources.GetNumber(16472)))
+            SentinelHolder071.Execute(txtCompanyLine3, NumberFormatter.Evaluate(StringResources.GetNumber(16476)))
+        End If
+        DefaultValueSetter.Execute(lblFooter, StringResources.GetInteger(16480) <> 0)
+        DefaultValueSetter.Execute(txtRunningTotal, StringResources.GetInteger(16484) <> 0)
+        DefaultValueSetter.Execute(txtTotalInWords, StringResources.GetInteger(16488) <> 0)
+        ' Both branches set both labels, so one record's choice never carries over to the
+        ' next.
+        If BoolConverter.Execute(ReportContext.PageInfo.Data.ShowExtras) Then
+            DefaultValueSetter.Execute(lblOptional1, StringResources.GetInteger(16492) <> 0)
+            DefaultValueSetter.Execute(lblOptional2, StringResources.GetInteger(16496) <> 0)
+        Else
+            DefaultValueSetter.Execute(lblOptional1, StringResources.GetInteger(16500) <> 0)
+            DefaultValueSetter.Execute(lblOptional2, StringResources.GetInteger(16504) <> 0)
+        End If
+    End Sub
+
+End Class

@@ -1,0 +1,29 @@
+Partial Public NotInheritable Class InventoryReport
+    Inherits DataDynamics.ActiveReports.ActiveReport
+
+    Private Sub FormatDetailRow(sender As Object, eArgs As EventArgs)
+        txtLetterHead.Value = CStr(_currentRecordId) & ResourceStrings.GetString(23865)
+        With My.Forms.MainForm
+            ' Throws once _columnCount passes the last row, or if a field is DBNull.
+            Dim customerTypeId As Integer = CInt(.BillTable.Rows.Item(_columnCount).Item(ResourceStrings.GetString(2958)))
+            Dim bookNo As Integer = CInt(.BillTable.Rows.Item(_columnCount).Item(ResourceStrings.GetString(2977)))
+            Dim customerNo As Integer = CInt(.BillTable.Rows.Item(_columnCount).Item(ResourceStrings.GetString(10698)))
+            Dim padj As Double = CDbl(.BillTable.Rows.Item(_columnCount).Item(ResourceStrings.GetString(2994)))
+            Dim cadj As Double = CDbl(.BillTable.Rows.Item(_columnCount).Item(ResourceStrings.GetString(3057)))
+            If CBool(.ShowBookInfo) Then
+                txtTitle.Value = SettingsModule.Current.BillTitle & ResourceStrings.GetString(31180) & CStr(customerTypeId) & ResourceStrings.GetString(31185) & CStr(bookNo) & ResourceStrings.GetString(31192)
+            Else
+                txtTitle.Value = SettingsModule.Current.BillTitle
+            End If
+            txtCustomerNo.Value = Format(customerNo, ResourceStrings.GetString(31474))
+            txtPreAdj.Value = Format(padj, ResourceStrings.GetString(2792))
+            txtCurAdj.Value = Format(cadj, ResourceStrings.GetString(11139))
+            ' Adds the formatted text read back as a number, so the total matches the printed,
+            ' rounded figures rather than the raw cadj.
+            _runningTotal += CDbl(txtCurAdj.Value)
+        End With
+        ' Moves to the next BillTable row, since each detail format call consumes exactly one row
+        ' by position, in table order.
+        _columnCount += 1
+    End Sub
+End Class

@@ -1,0 +1,172 @@
+Imports System.Data.SQLite
+
+Partial Public NotInheritable Class MainForm
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Private Sub InitializeComponent()
+        ExportHelper56.Invoke(Me.ReportPanel, StateHolder.Payload)
+        Call Me.InitializeColumns()
+        Call Me.ConfigureGroupSummaries()
+        Exporter.Invoke(Me.TitleLabel, MessageFormatter.Execute(ResourceStrings.GetString(11101), SharedHolder106.Execute(SharedHolder065.Invoke(Me.PeriodControl)), ResourceStrings.GetString(11120)))
+        Call Me.SetupComboBoxes()
+        Call Me.ConfigureControls()
+        DateValueSetter.Invoke(Me.ReportDateEdit, SentinelHolder018.Execute())
+        SharedHolder044.Invoke(Me.StartComboBox, IntConstantProvider.GetValue(6460))
+        SharedHolder044.Invoke(Me.EndComboBox, IntConstantProvider.GetValue(6464))
+        ViewNavigator.Invoke(Me.NavigationControl, Me.NavigationTarget)
+
+    End Sub
+    ''' <summary>
+    ''' Fills the year list and sets the starting selection from the date helper.
+    ''' </summary>
+    Private Sub SetupComboBoxes()
+
+
+        Call Index.Invoke(ExportHelper87.Invoke(Me.YearComboBox))
+
+        ' Year items are added one at a time in this fixed order, and selection values refer to
+        ' positions in it. Reordering these calls changes which year a saved value selects.
+        Dim x As ComboBox = Me.YearComboBox
+        Dim dcmbCurYear As Integer = ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(x), ResourceStrings.GetString(13188))
+        Call ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(x), ResourceStrings.GetString(13201))
+        Dim dcmbCurYear6 As Integer = ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(x), ResourceStrings.GetString(13222))
+        Dim dcmbCurYear7 As Integer = ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(x), ResourceStrings.GetString(13235))
+        Call ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(x), ResourceStrings.GetString(13248))
+        Call ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(x), ResourceStrings.GetString(13263))
+        Dim dcmbCurYear8 As Integer = ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(x), ResourceStrings.GetString(13280))
+        Call ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(x), ResourceStrings.GetString(13295))
+        Dim dcmbCurYear9 As Integer = ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(x), ResourceStrings.GetString(13310))
+        Dim dcmbCurYear10 As Integer = ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(x), ResourceStrings.GetString(13325))
+        Call ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(x), ResourceStrings.GetString(13338))
+        Dim dcmbCurYear11 As Integer = ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(x), ResourceStrings.GetString(13357))
+
+        x = SelectorHolder129.Selector
+        ' The selection is set only after all year items are added, so it points into a filled
+        ' list. Its value is the integer from the date helper minus a configured offset.
+        Call SharedHolder044.Invoke(Me.YearComboBox, DateToInt.Execute(SentinelHolder018.Execute()) - IntConstantProvider.GetValue(6468))
+    End Sub
+    ''' <summary>
+    ''' Restores saved report options from the settings database into the form controls.
+    ''' </summary>
+    Public Sub LoadReportData()
+
+        Try
+            ' The Using blocks dispose the reader, command and connection even when an exception
+            ' is caught below.
+            Using connection As SQLiteConnection = ConnectionFactory.Execute(SqliteDatabase.OpenConnection(SqliteDatabase.DatabasePath))
+                If ProtectedInstanceHolder017.Invoke(connection) = IntConstantProvider.GetValue(6472) Then
+                    SharedHolder100.Invoke(connection)
+                End If
+
+                Dim query As String = ResourceStrings.GetString(13372)
+                Using command As SQLiteCommand = Wrapper.Execute(query, connection)
+                    Using reader As SQLiteDataReader = ProtectedInstanceHolder042.Invoke(command)
+                        ' Only this one check guards the assignments; when it fails, every control
+                        ' keeps the value it already had.
+                        If SentinelHolder102.Invoke(reader) Then
+                            SharedHolder044.Invoke(Me.StartComboBox, SentinelHolder041.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13429)))))
+                            SharedHolder044.Invoke(Me.EndComboBox, SentinelHolder041.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13448)))))
+                            Decoder.Invoke(Me.FirstOptionCheckBox, SharedHolder095.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13471)))))
+                            Decoder.Invoke(Me.SecondOptionCheckBox, SharedHolder095.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13490)))))
+                            Decoder.Invoke(Me.ThirdOptionCheckBox, SharedHolder095.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13509)))))
+                            SharedHolder044.Invoke(Me.YearComboBox, SentinelHolder041.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13534)))))
+                            ProtectedInstanceHolder079.Invoke(Me.ValueEdit, SentinelHolder059.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13549))))
+                        End If
+                    End Using
+                End Using
+            End Using
+        Catch ex As Exception
+            ' Load errors are shown to the user and not rethrown, so a failed load leaves the form
+            ' on its startup defaults.
+            MessageBoxes.Execute(StringConcat.Execute(ResourceStrings.GetString(3197), ExceptionMessageReader.Invoke(ex)), ResourceStrings.GetString(13562), IntConstantProvider.GetValue(6488), IntConstantProvider.GetValue(6492))
+        End Try
+
+
+    End Sub
+
+    ''' <summary>
+    ''' This has no Try/Catch, unlike LoadReportData, so any database error reaches the caller.
+    ''' </summary>
+    Private Sub SaveSettings()
+
+        Dim cQuery As String = String.Empty
+        cQuery = ResourceStrings.GetString(13573)
+        Using connection As SQLiteConnection = ConnectionFactory.Execute(SqliteDatabase.OpenConnection(SqliteDatabase.DatabasePath))
+            Using cmd As SQLiteCommand = Wrapper.Execute(cQuery, connection)
+                Dim cParam As SQLiteParameterCollection = ProtectedInstanceHolder099.Invoke(cmd)
+
+                ' This first parameter is bound to a constant, not to a control, so it is the same
+                ' on every save.
+                Dim param As SQLiteParameter = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(13995), IntConstantProvider.GetValue(6496))
+
+                Call ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14012), SharedHolder008.Invoke(Me.StartComboBox))
+                Call ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14033), SharedHolder008.Invoke(Me.EndComboBox))
+                ' Each checkbox is stored as one of two integer constants. LoadReportData turns
+                ' the stored value back into a checkbox state.
+                param = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14058), If(BoolConverter.Invoke(Me.FirstOptionCheckBox), IntConstantProvider.GetValue(6504), IntConstantProvider.GetValue(6500)))
+                param = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14079), If(BoolConverter.Invoke(Me.SecondOptionCheckBox), IntConstantProvider.GetValue(6512), IntConstantProvider.GetValue(6508)))
+                param = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14100), If(BoolConverter.Invoke(Me.ThirdOptionCheckBox), IntConstantProvider.GetValue(6520), IntConstantProvider.GetValue(6516)))
+                param = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14127), SharedHolder008.Invoke(Me.YearComboBox))
+                Call ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14144), Parser.Invoke(ExportHelper07.Invoke(Me.ValueEdit)))
+
+
+                cParam = SharedHolder003.Parameters
+                ' The command runs only after every parameter is added. Each parameter name must
+                ' match a placeholder in the query text.
+                ExportHelper31.Invoke(cmd)
+            End Using
+        End Using
+
+    End Sub
+
+
+
+    ''' <summary>
+    ''' Adds PDF, Excel and image export buttons to the report viewer toolbar.
+    ''' </summary>
+    Private Sub SetupToolbar()
+
+        ' One default tool is removed before the three custom buttons are inserted.
+        ToolItemRemover.Invoke(ToolsAccessor.Invoke(ExportHelper68.Invoke(SharedHolder012.Invoke(Me.ReportViewerControl))), IntConstantProvider.GetValue(6532))
+
+        Dim cPrint As Windows.Forms.ToolStripButton
+        Dim cPdf As Windows.Forms.ToolStripButton = InstanceHolder130.Execute(ResourceStrings.GetString(14159))
+        Dim toolIndex As Integer = Slicer.Invoke(ToolsAccessor.Invoke(ExportHelper68.Invoke(SharedHolder012.Invoke(Me.ReportViewerControl))), cPdf)
+        Dim eXport As Windows.Forms.ToolStripButton
+        Dim viwer As DataDynamics.ActiveReports.Viewer.Viewer
+
+
+        If SharedHolder131.Execute(StringConcat.Execute(SqliteDatabase.ConnectionTag, ResourceStrings.GetString(14188))) = True Then
+            ' The image is applied only when the check on the ConnectionTag-based name passes. The
+            ' button is added and wired either way.
+            Call SentinelHolder058.Invoke(cPdf, PrintHelper31.Execute(StringConcat.Execute(SqliteDatabase.ConnectionTag, ResourceStrings.GetString(14188))))
+        End If
+        ' The click handler is attached outside the If, so the button works whether or not its
+        ' image was set.
+        SharedHolder086.Invoke(cPdf, New EventHandler(AddressOf Me.ExportToPdf))
+
+        eXport = InstanceHolder130.Execute(ResourceStrings.GetString(14211))
+        Call Slicer.Invoke(ToolsAccessor.Invoke(ExportHelper68.Invoke(SharedHolder012.Invoke(Me.ReportViewerControl))), eXport)
+        If SharedHolder131.Execute(StringConcat.Execute(SqliteDatabase.ConnectionTag, ResourceStrings.GetString(14240))) = True Then
+            Call SentinelHolder058.Invoke(eXport, PrintHelper31.Execute(StringConcat.Execute(SqliteDatabase.ConnectionTag, ResourceStrings.GetString(14240))))
+        End If
+        SharedHolder086.Invoke(eXport, New EventHandler(AddressOf Me.ExportToExcel))
+
+        ' The enabled state comes from a constant compared with zero, not from the data.
+        ButtonStateSetter.Invoke(eXport, IntConstantProvider.GetValue(6536) <> 0)
+        cPrint = InstanceHolder130.Execute(ResourceStrings.GetString(14263))
+        toolIndex = Slicer.Invoke(ToolsAccessor.Invoke(ExportHelper68.Invoke(SharedHolder012.Invoke(Me.ReportViewerControl))), cPrint)
+        If SharedHolder131.Execute(StringConcat.Execute(SqliteDatabase.ConnectionTag, ResourceStrings.GetString(14292))) = True Then
+            Call SentinelHolder058.Invoke(cPrint, PrintHelper31.Execute(StringConcat.Execute(SqliteDatabase.ConnectionTag, ResourceStrings.GetString(14292))))
+        End If
+        SharedHolder086.Invoke(cPrint, New EventHandler(AddressOf Me.ExportPagesToImages))
+        viwer = Me.ReportViewerControl
+        ViewerFlagSetter.Invoke(SharedHolder056.Invoke(viwer), IntConstantProvider.GetValue(6540) <> 0)
+
+        viwer = SharedHolder081.ReportViewer
+    End Sub
+
+    Private Sub HandleKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+
+    End Sub
+End Class
