@@ -64,19 +64,19 @@ Partial Public NotInheritable Class DesignedReport
         ' A reprinted copy reads one setting and every other print reads another. Only the low 8
         ' bits are tested, so a setting whose low byte is zero leaves the count from the previous
         ' page unchanged.
-        If (If(ReportState.IsReprint AndAlso ReportState.IsCopy, StringResources.GetInt(16124), StringResources.GetInt(16120)) And 255) <> 0 Then
-            _loadCount = StringResources.GetInt(16128)
+        If (If(ReportState.IsReprint AndAlso ReportState.IsCopy, IntConstantProvider.GetInt(16124), IntConstantProvider.GetInt(16120)) And 255) <> 0 Then
+            _loadCount = IntConstantProvider.GetInt(16128)
         End If
         ' Strict greater-than: a count exactly equal to the current page's item count minus the
         ' resource offset is kept. Only a larger one is replaced. This check runs after the
         ' print-mode step, so it also limits a value set there.
-        If _loadCount > NumericConverter.ToInteger(ReportContext.PageInfo.Current.ItemCount) - StringResources.GetInt(16132) Then
-            _loadCount = StringResources.GetInt(16136)
+        If _loadCount > NumericConverter.ToInteger(ReportContext.PageInfo.Current.ItemCount) - IntConstantProvider.GetInt(16132) Then
+            _loadCount = IntConstantProvider.GetInt(16136)
         End If
         ' This runs last, so when the reset setting is on, its value replaces whatever the two
         ' checks above chose for this page.
         If ReportState.IsReset Then
-            _loadCount = StringResources.GetInt(16140)
+            _loadCount = IntConstantProvider.GetInt(16140)
         End If
     End Sub
 End Class

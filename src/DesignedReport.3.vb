@@ -40,22 +40,22 @@ Partial Public NotInheritable Class DesignedReport
         ' _loadCount is Shared, so the middle branch adds to the value left by an earlier report,
         ' and when no branch matches the previous value stays.
         If ReportState.PrintBook AndAlso ReportState.BookAtEnd AndAlso Not ReportState.BookAtOffset Then
-            _loadCount = Len(ReportContext.PageInfo.MainForm.BillRecord) + StringResources.GetInt32(16216)
+            _loadCount = Len(ReportContext.PageInfo.MainForm.BillRecord) + IntConstantProvider.GetInt32(16216)
         ElseIf ReportState.PrintBook AndAlso Not ReportState.BookAtEnd AndAlso Not ReportState.BookAtOffset Then
-            _loadCount = _loadCount + StringResources.GetInt32(16228)
+            _loadCount = _loadCount + IntConstantProvider.GetInt32(16228)
         ElseIf ReportState.PrintBook AndAlso Not ReportState.BookAtEnd AndAlso ReportState.BookAtOffset Then
-            _loadCount = ReportState.BookOffset + StringResources.GetInt32(16240)
+            _loadCount = ReportState.BookOffset + IntConstantProvider.GetInt32(16240)
         End If
         Dim form As MainForm = ReportContext.PageInfo.MainForm
         ' The book fields are read only while _loadCount falls inside BillRecord; otherwise both
         ' print blank.
-        If _loadCount > StringResources.GetInt32(16244) AndAlso _loadCount <= Len(form.BillRecord) Then
-            If Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - StringResources.GetInt32(16256), Math.Min(Len(form.BillRecord), StringResources.GetInt32(16260))))) <> "" Then
-                txtBook.Text = Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - StringResources.GetInt32(16276), Math.Min(Len(form.BillRecord), StringResources.GetInt32(16280))))) & ResourceStrings.GetString(31130) & Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - StringResources.GetInt32(16284), Math.Min(Len(form.BillRecord), StringResources.GetInt32(16288))))) & ResourceStrings.GetString(31137)
+        If _loadCount > IntConstantProvider.GetInt32(16244) AndAlso _loadCount <= Len(form.BillRecord) Then
+            If Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16256), Math.Min(Len(form.BillRecord), IntConstantProvider.GetInt32(16260))))) <> "" Then
+                txtBook.Text = Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16276), Math.Min(Len(form.BillRecord), IntConstantProvider.GetInt32(16280))))) & ResourceStrings.GetString(31130) & Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16284), Math.Min(Len(form.BillRecord), IntConstantProvider.GetInt32(16288))))) & ResourceStrings.GetString(31137)
             Else
-                txtBook.Text = Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - StringResources.GetInt32(16292), Math.Min(Len(form.BillRecord), StringResources.GetInt32(16296)))))
+                txtBook.Text = Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16292), Math.Min(Len(form.BillRecord), IntConstantProvider.GetInt32(16296)))))
             End If
-            txtBookCode.Text = Trim(Mid(form.BillRecord, _loadCount - StringResources.GetInt32(16300), Math.Min(Len(form.BillRecord), StringResources.GetInt32(16304))))
+            txtBookCode.Text = Trim(Mid(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16300), Math.Min(Len(form.BillRecord), IntConstantProvider.GetInt32(16304))))
         Else
             txtBook.Text = ""
             txtBookCode.Text = ""
@@ -79,11 +79,11 @@ Partial Public NotInheritable Class DesignedReport
         Dim form As MainForm = ReportContext.PageInfo.MainForm
         ' Every field is read at an offset from the same _loadCount, so changing it moves all of
         ' them together.
-        oldReading = CInt(SharedHolder051.ReadField(form.BillRecord, _loadCount - StringResources.GetInt32(16332), ResourceStrings.GetString(2958)))
-        newReading = CInt(SharedHolder051.ReadField(form.BillRecord, _loadCount - StringResources.GetInt32(16336), ResourceStrings.GetString(2977)))
-        quantity = CInt(SharedHolder051.ReadField(form.BillRecord, _loadCount - StringResources.GetInt32(16340), ResourceStrings.GetString(10698)))
-        unitPrice = CDbl(SharedHolder051.ReadField(form.BillRecord, _loadCount - StringResources.GetInt32(16344), ResourceStrings.GetString(2994)))
-        amount = CDbl(SharedHolder051.ReadField(form.BillRecord, _loadCount - StringResources.GetInt32(16348), ResourceStrings.GetString(3057)))
+        oldReading = CInt(SharedHolder051.ReadField(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16332), ResourceStrings.GetString(2958)))
+        newReading = CInt(SharedHolder051.ReadField(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16336), ResourceStrings.GetString(2977)))
+        quantity = CInt(SharedHolder051.ReadField(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16340), ResourceStrings.GetString(10698)))
+        unitPrice = CDbl(SharedHolder051.ReadField(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16344), ResourceStrings.GetString(2994)))
+        amount = CDbl(SharedHolder051.ReadField(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16348), ResourceStrings.GetString(3057)))
         If CBool(form.ShowMeterReadings) Then
             txtDescription.Text = SettingsModule.Current.ItemName & ResourceStrings.GetString(31180) & Format(oldReading, ResourceStrings.GetString(11139)) & ResourceStrings.GetString(31185) & Format(newReading, ResourceStrings.GetString(11139)) & ResourceStrings.GetString(31192)
         Else

@@ -4,21 +4,21 @@ Partial Public NotInheritable Class DesignedReport
     Private Sub PageHeaderFormat(ByVal sender As Object, ByVal e As EventArgs)
         ' With no Else branch, a print mode outside these three leaves the title from the
         ' previous page in place.
-        If ReportState.PrintMode = StringResources.GetInteger(16380) Then
+        If ReportState.PrintMode = IntConstantProvider.GetInt32(16380) Then
             ExportHelper81.Execute(txtReportTitle, "")
-        ElseIf ReportState.PrintMode = StringResources.GetInteger(16384) Then
+        ElseIf ReportState.PrintMode = IntConstantProvider.GetInt32(16384) Then
             ExportHelper81.Execute(txtReportTitle, ResourceStrings.GetString(31140))
-        ElseIf ReportState.PrintMode = StringResources.GetInteger(16388) Then
+        ElseIf ReportState.PrintMode = IntConstantProvider.GetInt32(16388) Then
             ExportHelper81.Execute(txtReportTitle, ResourceStrings.GetString(31159))
         End If
         ' Both branches write the header line, so a blank tax code or phone clears whatever an
         ' earlier page showed.
-        If LikeMatcher.Evaluate(SettingsModule.Current.CompanyTaxCode, "", StringResources.GetInteger(16392) <> 0) = StringResources.GetInteger(16396) Then
+        If LikeMatcher.Evaluate(SettingsModule.Current.CompanyTaxCode, "", IntConstantProvider.GetInt32(16392) <> 0) = IntConstantProvider.GetInt32(16396) Then
             ExportHelper81.Execute(txtHeaderLine1, "")
         Else
             ExportHelper81.Execute(txtHeaderLine1, StringConcat.Evaluate(ResourceStrings.GetString(31060), SettingsModule.Current.CompanyTaxCode))
         End If
-        If LikeMatcher.Evaluate(SettingsModule.Current.CompanyPhone, "", StringResources.GetInteger(16400) <> 0) = StringResources.GetInteger(16404) Then
+        If LikeMatcher.Evaluate(SettingsModule.Current.CompanyPhone, "", IntConstantProvider.GetInt32(16400) <> 0) = IntConstantProvider.GetInt32(16404) Then
             ExportHelper81.Execute(txtHeaderLine2, "")
         Else
             ExportHelper81.Execute(txtHeaderLine2, StringConcat.Evaluate(ResourceStrings.GetString(31109), SettingsModule.Current.CompanyPhone))
@@ -26,7 +26,7 @@ Partial Public NotInheritable Class DesignedReport
         ExportHelper81.Execute(txtCycle, Directory.Execute(ReportContext.PageInfo.Data.CycleName))
         ' The test reads Remark but the text shown comes from RemarkText, so a change to
         ' either field affects this branch.
-        If If(LikeMatcher.Evaluate(ExportHelper07.Execute(ReportContext.PageInfo.Data.Remark), "", StringResources.GetInteger(16408) <> 0) = StringResources.GetInteger(16412), 1, 0) = StringResources.GetInteger(16416) Then
+        If If(LikeMatcher.Evaluate(ExportHelper07.Execute(ReportContext.PageInfo.Data.Remark), "", IntConstantProvider.GetInt32(16408) <> 0) = IntConstantProvider.GetInt32(16412), 1, 0) = IntConstantProvider.GetInt32(16416) Then
             ExportHelper81.Execute(txtRemark, TextSanitizer.Execute(ReportContext.PageInfo.Data.RemarkText))
         Else
             ExportHelper81.Execute(txtRemark, "")
@@ -46,38 +46,38 @@ Partial Public NotInheritable Class DesignedReport
         ExportHelper16.Execute(txtCompanyLine3, SettingsModule.Current.HeaderText3)
         ' Every path below sets the logo's visibility and all three company lines, so no
         ' detail line inherits the layout of the one before.
-        If If(LikeMatcher.Evaluate(SettingsModule.Current.LogoFileName, "", StringResources.GetInteger(16420) <> 0) = StringResources.GetInteger(16424), 1, 0) = StringResources.GetInteger(16428) Then
+        If If(LikeMatcher.Evaluate(SettingsModule.Current.LogoFileName, "", IntConstantProvider.GetInt32(16420) <> 0) = IntConstantProvider.GetInt32(16424), 1, 0) = IntConstantProvider.GetInt32(16428) Then
             If SharedHolder131.Evaluate(StringConcat.Evaluate(SqliteDatabase.ConnectionTag, SettingsModule.Current.LogoFileName)) Then
                 ' The image is loaded only after the existence check, so a missing file falls
                 ' to the Else branch instead.
                 PropertyWriter.Execute(picLogo, PrintHelper31.Evaluate(StringConcat.Evaluate(SqliteDatabase.ConnectionTag, SettingsModule.Current.LogoFileName)))
-                DefaultValueSetter.Execute(picLogo, StringResources.GetInteger(16432) <> 0)
-                SentinelHolder071.Execute(txtCompanyLine1, NumberFormatter.Evaluate(StringResources.GetNumber(16436)))
-                SentinelHolder071.Execute(txtCompanyLine2, NumberFormatter.Evaluate(StringResources.GetNumber(16440)))
-                SentinelHolder071.Execute(txtCompanyLine3, NumberFormatter.Evaluate(StringResources.GetNumber(16444)))
+                DefaultValueSetter.Execute(picLogo, IntConstantProvider.GetInt32(16432) <> 0)
+                SentinelHolder071.Execute(txtCompanyLine1, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16436)))
+                SentinelHolder071.Execute(txtCompanyLine2, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16440)))
+                SentinelHolder071.Execute(txtCompanyLine3, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16444)))
             Else
-                DefaultValueSetter.Execute(picLogo, StringResources.GetInteger(16448) <> 0)
-                SentinelHolder071.Execute(txtCompanyLine1, NumberFormatter.Evaluate(StringResources.GetNumber(16452)))
-                SentinelHolder071.Execute(txtCompanyLine2, NumberFormatter.Evaluate(StringResources.GetNumber(16456)))
-                SentinelHolder071.Execute(txtCompanyLine3, NumberFormatter.Evaluate(StringResources.GetNumber(16460)))
+                DefaultValueSetter.Execute(picLogo, IntConstantProvider.GetInt32(16448) <> 0)
+                SentinelHolder071.Execute(txtCompanyLine1, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16452)))
+                SentinelHolder071.Execute(txtCompanyLine2, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16456)))
+                SentinelHolder071.Execute(txtCompanyLine3, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16460)))
             End If
         Else
-            DefaultValueSetter.Execute(picLogo, StringResources.GetInteger(16464) <> 0)
-            SentinelHolder071.Execute(txtCompanyLine1, NumberFormatter.Evaluate(StringResources.GetNumber(16468)))
-            SentinelHolder071.Execute(txtCompanyLine2, NumberFormatter.Evaluate(StringResources.GetNumber(16472)))
-            SentinelHolder071.Execute(txtCompanyLine3, NumberFormatter.Evaluate(StringResources.GetNumber(16476)))
+            DefaultValueSetter.Execute(picLogo, IntConstantProvider.GetInt32(16464) <> 0)
+            SentinelHolder071.Execute(txtCompanyLine1, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16468)))
+            SentinelHolder071.Execute(txtCompanyLine2, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16472)))
+            SentinelHolder071.Execute(txtCompanyLine3, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16476)))
         End If
-        DefaultValueSetter.Execute(lblFooter, StringResources.GetInteger(16480) <> 0)
-        DefaultValueSetter.Execute(txtRunningTotal, StringResources.GetInteger(16484) <> 0)
-        DefaultValueSetter.Execute(txtTotalInWords, StringResources.GetInteger(16488) <> 0)
+        DefaultValueSetter.Execute(lblFooter, IntConstantProvider.GetInt32(16480) <> 0)
+        DefaultValueSetter.Execute(txtRunningTotal, IntConstantProvider.GetInt32(16484) <> 0)
+        DefaultValueSetter.Execute(txtTotalInWords, IntConstantProvider.GetInt32(16488) <> 0)
         ' Both branches set both labels, so one record's choice never carries over to the
         ' next.
         If BoolConverter.Execute(ReportContext.PageInfo.Data.ShowExtras) Then
-            DefaultValueSetter.Execute(lblOptional1, StringResources.GetInteger(16492) <> 0)
-            DefaultValueSetter.Execute(lblOptional2, StringResources.GetInteger(16496) <> 0)
+            DefaultValueSetter.Execute(lblOptional1, IntConstantProvider.GetInt32(16492) <> 0)
+            DefaultValueSetter.Execute(lblOptional2, IntConstantProvider.GetInt32(16496) <> 0)
         Else
-            DefaultValueSetter.Execute(lblOptional1, StringResources.GetInteger(16500) <> 0)
-            DefaultValueSetter.Execute(lblOptional2, StringResources.GetInteger(16504) <> 0)
+            DefaultValueSetter.Execute(lblOptional1, IntConstantProvider.GetInt32(16500) <> 0)
+            DefaultValueSetter.Execute(lblOptional2, IntConstantProvider.GetInt32(16504) <> 0)
         End If
     End Sub
 
