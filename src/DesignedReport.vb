@@ -14,9 +14,7 @@ Partial Public NotInheritable Class DesignedReport
     Friend WithEvents _ownerTextBox As DataDynamics.ActiveReports.TextBox
     Friend WithEvents _ownerAddressTextBox As DataDynamics.ActiveReports.TextBox
     Friend WithEvents _unitPriceTextBox As DataDynamics.ActiveReports.TextBox
-    Friend WithEvents _line4 As DataDynamics.ActiveReports.Line
     Friend WithEvents _descriptionTextBox As DataDynamics.ActiveReports.TextBox
-    Friend WithEvents _line5 As DataDynamics.ActiveReports.Line
     Friend WithEvents _quantityTextBox As DataDynamics.ActiveReports.TextBox
     Friend WithEvents _itemTextBox As DataDynamics.ActiveReports.TextBox
     Friend WithEvents _netTotalTextBox As DataDynamics.ActiveReports.TextBox
@@ -24,11 +22,7 @@ Partial Public NotInheritable Class DesignedReport
     Friend WithEvents _telephoneTextBox As DataDynamics.ActiveReports.TextBox
     Friend WithEvents _taxIdTextBox As DataDynamics.ActiveReports.TextBox
     Friend WithEvents _label16 As DataDynamics.ActiveReports.Label
-    Friend WithEvents _label12 As DataDynamics.ActiveReports.Label
-    Friend WithEvents _label10 As DataDynamics.ActiveReports.Label
     Friend WithEvents _label8 As DataDynamics.ActiveReports.Label
-    Friend WithEvents _label6 As DataDynamics.ActiveReports.Label
-    Friend WithEvents _shape2 As DataDynamics.ActiveReports.Shape
     Friend WithEvents _shape3 As DataDynamics.ActiveReports.Shape
     Friend WithEvents _companyNameTextBox As DataDynamics.ActiveReports.TextBox
     Friend WithEvents _label26 As DataDynamics.ActiveReports.Label
@@ -38,8 +32,6 @@ Partial Public NotInheritable Class DesignedReport
     Friend WithEvents _dateTextBox As DataDynamics.ActiveReports.TextBox
     Friend WithEvents _receiptDateTextBox As DataDynamics.ActiveReports.TextBox
     Friend WithEvents _label1 As DataDynamics.ActiveReports.Label
-    Friend WithEvents _label7 As DataDynamics.ActiveReports.Label
-    Friend WithEvents _label11 As DataDynamics.ActiveReports.Label
     Friend WithEvents _label9 As DataDynamics.ActiveReports.Label
     Friend WithEvents _label17 As DataDynamics.ActiveReports.Label
     Friend WithEvents _label44 As DataDynamics.ActiveReports.Label
@@ -50,14 +42,11 @@ Partial Public NotInheritable Class DesignedReport
     ''' Cross-section controls span the page header, detail and page footer sections, so they frame
     ''' the item rows on every page.
     ''' </summary>
-    Friend WithEvents _crossSectionBox1 As DataDynamics.ActiveReports.CrossSectionBox
     Friend WithEvents _label13 As DataDynamics.ActiveReports.Label
     Friend WithEvents _crossSectionLine1 As DataDynamics.ActiveReports.CrossSectionLine
     Friend WithEvents _crossSectionLine2 As DataDynamics.ActiveReports.CrossSectionLine
     Friend WithEvents _crossSectionLine3 As DataDynamics.ActiveReports.CrossSectionLine
     Friend WithEvents _crossSectionLine4 As DataDynamics.ActiveReports.CrossSectionLine
-    Friend WithEvents _line1 As DataDynamics.ActiveReports.Line
-    Friend WithEvents _line2 As DataDynamics.ActiveReports.Line
     Friend WithEvents _thaiBahtLabel As DataDynamics.ActiveReports.Label
     Friend WithEvents _remarkLabel3 As DataDynamics.ActiveReports.Label
     Friend WithEvents _receiptLabel As DataDynamics.ActiveReports.Label

@@ -37,12 +37,10 @@ Partial Public NotInheritable Class MainForm
     Friend WithEvents _reportTabPanel As DevComponents.DotNetBar.SuperTabControlPanel
     Friend WithEvents _printTab As DevComponents.DotNetBar.SuperTabItem
     Friend WithEvents _viewerTabPanel As DevComponents.DotNetBar.SuperTabControlPanel
-    Friend WithEvents _reportViewer As DataDynamics.ActiveReports.Viewer.Viewer
     Friend WithEvents _viewerTab As DevComponents.DotNetBar.SuperTabItem
     Friend WithEvents _statusItemFour As DevComponents.DotNetBar.LabelItem
     Friend WithEvents _statusItemFive As DevComponents.DotNetBar.LabelItem
     Friend WithEvents _sectionLabel As System.Windows.Forms.Label
-    Friend WithEvents _mainToolbar As DevComponents.DotNetBar.Metro.MetroToolbar
     Friend WithEvents _titleLabel As DevComponents.DotNetBar.LabelX
     Friend WithEvents _mainAddItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents _mainEditItem As DevComponents.DotNetBar.ButtonItem
@@ -70,26 +68,9 @@ Partial Public NotInheritable Class MainForm
     Friend WithEvents _toolsMenuItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents _abortItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents _addItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents _editItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents _deleteItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents _deleteSelectedItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents _copyItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents _printAllItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents _exportExcelItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents _displayItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents _showAllItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents _groupByInvoiceDateItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents _saleTaxReportItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents _saleReportItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents _employeeReportItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents _exportItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents _exportXlsItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents _exportHtmlItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents _printBillItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents _fileCloseItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents _refreshButton As System.Windows.Forms.Button
-    Friend WithEvents _recordCountLabel As System.Windows.Forms.Label
-    Friend WithEvents _headerLabel As System.Windows.Forms.Label
     Friend WithEvents _searchBox As System.Windows.Forms.TextBox
     Friend WithEvents _printReceiptCheck As System.Windows.Forms.CheckBox
 

@@ -19,43 +19,21 @@ Partial Public NotInheritable Class SalesReport
     Private WithEvents FooterBand As DataDynamics.ActiveReports.PageFooter
     Friend WithEvents _ownerText As DataDynamics.ActiveReports.TextBox
     Friend WithEvents _ownerAddressText As DataDynamics.ActiveReports.TextBox
-    Friend WithEvents _line4 As DataDynamics.ActiveReports.Line
-    Friend WithEvents _line5 As DataDynamics.ActiveReports.Line
     Friend WithEvents _itemText As DataDynamics.ActiveReports.TextBox
     Friend WithEvents _headerBillText As DataDynamics.ActiveReports.TextBox
     Friend WithEvents _telephoneText As DataDynamics.ActiveReports.TextBox
     Friend WithEvents _taxIdText As DataDynamics.ActiveReports.TextBox
-    Friend WithEvents _label16 As DataDynamics.ActiveReports.Label
-    Friend WithEvents _label12 As DataDynamics.ActiveReports.Label
-    Friend WithEvents _label10 As DataDynamics.ActiveReports.Label
-    Friend WithEvents _label8 As DataDynamics.ActiveReports.Label
-    Friend WithEvents _label6 As DataDynamics.ActiveReports.Label
-    Friend WithEvents _shape2 As DataDynamics.ActiveReports.Shape
     Friend WithEvents _shape3 As DataDynamics.ActiveReports.Shape
     Friend WithEvents _companyNameText As DataDynamics.ActiveReports.TextBox
     Friend WithEvents _label26 As DataDynamics.ActiveReports.Label
-    Friend WithEvents _label18 As DataDynamics.ActiveReports.Label
     Friend WithEvents _addressText As DataDynamics.ActiveReports.TextBox
     Friend WithEvents _label22 As DataDynamics.ActiveReports.Label
     Friend WithEvents _dateText As DataDynamics.ActiveReports.TextBox
     Friend WithEvents _receiptDateText As DataDynamics.ActiveReports.TextBox
-    Friend WithEvents _label1 As DataDynamics.ActiveReports.Label
-    Friend WithEvents _label7 As DataDynamics.ActiveReports.Label
-    Friend WithEvents _label11 As DataDynamics.ActiveReports.Label
-    Friend WithEvents _label9 As DataDynamics.ActiveReports.Label
-    Friend WithEvents _label17 As DataDynamics.ActiveReports.Label
     Friend WithEvents _label44 As DataDynamics.ActiveReports.Label
     Friend WithEvents _remark2Label As DataDynamics.ActiveReports.Label
     Friend WithEvents _grandTotalText As DataDynamics.ActiveReports.TextBox
     Friend WithEvents _remark1Label As DataDynamics.ActiveReports.Label
-    Friend WithEvents _crossSectionBox1 As DataDynamics.ActiveReports.CrossSectionBox
-    Friend WithEvents _label13 As DataDynamics.ActiveReports.Label
-    Friend WithEvents _crossSectionLine1 As DataDynamics.ActiveReports.CrossSectionLine
-    Friend WithEvents _crossSectionLine2 As DataDynamics.ActiveReports.CrossSectionLine
-    Friend WithEvents _crossSectionLine3 As DataDynamics.ActiveReports.CrossSectionLine
-    Friend WithEvents _crossSectionLine4 As DataDynamics.ActiveReports.CrossSectionLine
-    Friend WithEvents _line1 As DataDynamics.ActiveReports.Line
-    Friend WithEvents _line2 As DataDynamics.ActiveReports.Line
     Friend WithEvents _thaiBahtLabel As DataDynamics.ActiveReports.Label
     Friend WithEvents _remark3Label As DataDynamics.ActiveReports.Label
     Friend WithEvents _receiptLabel As DataDynamics.ActiveReports.Label
