@@ -13,15 +13,15 @@ Partial Public NotInheritable Class DesignedReport
         End If
         ' Both branches write the header line, so a blank tax code or phone clears whatever an
         ' earlier page showed.
-        If LikeMatcher.Evaluate(SettingsModule.Current.CompanyTaxCode, "", IntConstantProvider.GetInt32(16392) <> 0) = IntConstantProvider.GetInt32(16396) Then
+        If LikeMatcher.Evaluate(SettingsModule.Current.PhoneNumber, "", IntConstantProvider.GetInt32(16392) <> 0) = IntConstantProvider.GetInt32(16396) Then
             ExportHelper81.Execute(txtHeaderLine1, "")
         Else
-            ExportHelper81.Execute(txtHeaderLine1, StringConcat.Evaluate(ResourceStrings.GetString(31060), SettingsModule.Current.CompanyTaxCode))
+            ExportHelper81.Execute(txtHeaderLine1, StringConcat.Evaluate(ResourceStrings.GetString(31060), SettingsModule.Current.PhoneNumber))
         End If
-        If LikeMatcher.Evaluate(SettingsModule.Current.CompanyPhone, "", IntConstantProvider.GetInt32(16400) <> 0) = IntConstantProvider.GetInt32(16404) Then
+        If LikeMatcher.Evaluate(SettingsModule.Current.TaxCode, "", IntConstantProvider.GetInt32(16400) <> 0) = IntConstantProvider.GetInt32(16404) Then
             ExportHelper81.Execute(txtHeaderLine2, "")
         Else
-            ExportHelper81.Execute(txtHeaderLine2, StringConcat.Evaluate(ResourceStrings.GetString(31109), SettingsModule.Current.CompanyPhone))
+            ExportHelper81.Execute(txtHeaderLine2, StringConcat.Evaluate(ResourceStrings.GetString(31109), SettingsModule.Current.TaxCode))
         End If
         ExportHelper81.Execute(txtCycle, Directory.Execute(ReportContext.PageInfo.Data.CycleName))
         ' The test reads Remark but the text shown comes from RemarkText, so a change to

@@ -48,11 +48,11 @@ Partial Public NotInheritable Class InventoryReport
     End Sub
 
     Private Sub FillHeaderFields(sender As Object, e As EventArgs)
-        ExportHelper81.Invoke(lbHeaderTenChiNhanh, SettingsModule.Current.BranchName)
-        ExportHelper81.Invoke(lbHeaderTenDonVi, SettingsModule.Current.UnitName)
-        ExportHelper81.Invoke(lbHeaderDiaChi, SettingsModule.Current.Address)
-        ExportHelper81.Invoke(lbHeaderDienThoai, StringConcat.Evaluate(ResourceStrings.GetString(31060), SettingsModule.Current.Phone))
-        ExportHelper81.Invoke(lbHeaderFax, StringConcat.Evaluate(ResourceStrings.GetString(31429), SettingsModule.Current.Fax))
+        ExportHelper81.Invoke(lbHeaderTenChiNhanh, SettingsModule.Current.CompanyBranch)
+        ExportHelper81.Invoke(lbHeaderTenDonVi, SettingsModule.Current.CompanyName)
+        ExportHelper81.Invoke(lbHeaderDiaChi, SettingsModule.Current.CompanyAddress)
+        ExportHelper81.Invoke(lbHeaderDienThoai, StringConcat.Evaluate(ResourceStrings.GetString(31060), SettingsModule.Current.PhoneNumber))
+        ExportHelper81.Invoke(lbHeaderFax, StringConcat.Evaluate(ResourceStrings.GetString(31429), SettingsModule.Current.TaxCode))
         ' The company name and address, tax code and e-mail come from the main window, not from
         ' SettingsModule.
         Dim c As MainForm
@@ -87,16 +87,16 @@ Partial Public NotInheritable Class InventoryReport
         ' Writes the total in words between two fixed resource strings, using the same
         ' _runningTotal as lbTongTien so figures and words always agree.
         ExportHelper16.Invoke(lbTongSo, MessageFormatter.Evaluate(ResourceStrings.GetString(31174), IniUtilities.ParseDelimitedText(SentinelHolder080.Evaluate(_runningTotal)), ResourceStrings.GetString(31177)))
-        ExportHelper16.Invoke(lbKyHieu3, SettingsModule.Current.FooterSymbol)
-        ExportHelper16.Invoke(lbChucVu3, SettingsModule.Current.FooterTitle)
-        ExportHelper16.Invoke(lbTenHienThi3, SettingsModule.Current.FooterDisplayName)
+        ExportHelper16.Invoke(lbKyHieu3, SettingsModule.Current.HeaderText1)
+        ExportHelper16.Invoke(lbChucVu3, SettingsModule.Current.HeaderText2)
+        ExportHelper16.Invoke(lbTenHienThi3, SettingsModule.Current.HeaderText3)
         ' Every branch below writes lbFooterName3 and all three signer labels. This means the
         ' signer layout never carries over from an earlier run.
-        If If(LikeMatcher.Evaluate(SettingsModule.Current.SignatureFile, "", IntConstantProvider.GetInt32(14680) <> 0) = IntConstantProvider.GetInt32(14684), 1, 0) = IntConstantProvider.GetInt32(14688) Then
+        If If(LikeMatcher.Evaluate(SettingsModule.Current.LogoFileName, "", IntConstantProvider.GetInt32(14680) <> 0) = IntConstantProvider.GetInt32(14684), 1, 0) = IntConstantProvider.GetInt32(14688) Then
             ' The path is SqliteDatabase.ConnectionTag joined with SignatureFile. The check and
             ' the image load must build the same string.
-            If SharedHolder131.Evaluate(StringConcat.Evaluate(SqliteDatabase.ConnectionTag, SettingsModule.Current.SignatureFile)) Then
-                PropertyWriter.Invoke(lbFooterName3, PrintHelper31.Evaluate(StringConcat.Evaluate(SqliteDatabase.ConnectionTag, SettingsModule.Current.SignatureFile)))
+            If SharedHolder131.Evaluate(StringConcat.Evaluate(SqliteDatabase.ConnectionTag, SettingsModule.Current.LogoFileName)) Then
+                PropertyWriter.Invoke(lbFooterName3, PrintHelper31.Evaluate(StringConcat.Evaluate(SqliteDatabase.ConnectionTag, SettingsModule.Current.LogoFileName)))
                 DefaultValueSetter.Invoke(lbFooterName3, (IntConstantProvider.GetInt32(14692) <> 0))
                 SentinelHolder071.Invoke(lbKyHieu3, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(14696)))
                 SentinelHolder071.Invoke(lbChucVu3, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(14700)))

@@ -11,9 +11,9 @@ Partial Public NotInheritable Class InventoryReport
             Dim padj As Double = CDbl(.BillTable.Rows.Item(_columnCount).Item(ResourceStrings.GetString(2994)))
             Dim cadj As Double = CDbl(.BillTable.Rows.Item(_columnCount).Item(ResourceStrings.GetString(3057)))
             If CBool(.ShowBookInfo) Then
-                txtTitle.Value = SettingsModule.Current.BillTitle & ResourceStrings.GetString(31180) & CStr(customerTypeId) & ResourceStrings.GetString(31185) & CStr(bookNo) & ResourceStrings.GetString(31192)
+                txtTitle.Value = SettingsModule.Current.ItemName & ResourceStrings.GetString(31180) & CStr(customerTypeId) & ResourceStrings.GetString(31185) & CStr(bookNo) & ResourceStrings.GetString(31192)
             Else
-                txtTitle.Value = SettingsModule.Current.BillTitle
+                txtTitle.Value = SettingsModule.Current.ItemName
             End If
             txtCustomerNo.Value = Format(customerNo, ResourceStrings.GetString(31474))
             txtPreAdj.Value = Format(padj, ResourceStrings.GetString(2792))

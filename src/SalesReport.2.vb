@@ -61,9 +61,9 @@ Partial Public NotInheritable Class SalesReport
     End Sub
     
     Private Sub PopulateFields(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        lbUnitName.Text = SettingsModule.Current.UnitName
-        lbUnitAddress.Text = SettingsModule.Current.UnitAddress
-        lbParentUnit.Text = SettingsModule.Current.ParentUnitName
+        lbUnitName.Text = SettingsModule.Current.CompanyName
+        lbUnitAddress.Text = SettingsModule.Current.CompanyAddress
+        lbParentUnit.Text = SettingsModule.Current.CompanyBranch
         Dim frm As MainForm
         Dim hasValue As Boolean = SettingsModule.Current.PhoneNumber <> ""
         If hasValue Then

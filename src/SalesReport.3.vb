@@ -23,7 +23,7 @@ Partial Public NotInheritable Class SalesReport
         ExportHelper16.Apply(lblTitle, MessageFormatter.Invoke(ResourceStrings.GetString(31174), IniUtilities.ParseDelimitedText(SentinelHolder080.Invoke(_pageScale)), ResourceStrings.GetString(31177)))
         ExportHelper16.Apply(lblCompanyName, SettingsModule.Current.CompanyName)
         ExportHelper16.Apply(lblCompanyAddress, SettingsModule.Current.CompanyAddress)
-        ExportHelper16.Apply(lblCompanyPhone, SettingsModule.Current.CompanyPhone)
+        ExportHelper16.Apply(lblCompanyPhone, SettingsModule.Current.TaxCode)
         Dim flag As Boolean
         ' Each of the three branches sets picLogo and all three company labels. Nothing later
         ' touches them, so a new branch must set all four.
@@ -83,7 +83,7 @@ Partial Public NotInheritable Class SalesReport
             ' The array size and the slot indexes all come from constants. They must agree,
             ' because a write outside the bounds throws.
             Dim parts As String() = StringArrayFactory.Create(IntConstantProvider.GetInt(13220))
-            parts(IntConstantProvider.GetInt(13224)) = SettingsModule.Current.ItemLabel
+            parts(IntConstantProvider.GetInt(13224)) = SettingsModule.Current.ItemName
             parts(IntConstantProvider.GetInt(13228)) = ResourceStrings.GetString(31180)
             ' Both detail values use the same format string as quantity, price and amount.
             parts(IntConstantProvider.GetInt(13232)) = FormatHelper.Invoke(detailValue1, ResourceStrings.GetString(11139))
@@ -92,7 +92,7 @@ Partial Public NotInheritable Class SalesReport
             parts(IntConstantProvider.GetInt(13244)) = ResourceStrings.GetString(31192)
             ExportHelper81.Apply(descriptionBox, Toolbar.Invoke(parts))
         Else
-            ExportHelper81.Apply(txtDescription, SettingsModule.Current.ItemLabel)
+            ExportHelper81.Apply(txtDescription, SettingsModule.Current.ItemName)
         End If
         ExportHelper81.Apply(txtQuantity, FormatHelper.Invoke(quantity, ResourceStrings.GetString(11139)))
         ExportHelper81.Apply(txtPrice, FormatHelper.Invoke(price, ResourceStrings.GetString(11139)))

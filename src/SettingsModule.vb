@@ -2,30 +2,30 @@ Imports System.Data.SQLite
 
 Friend Module SettingsModule
     Structure SettingsData
-        Dim Name As String
-        Dim Path As String
-        Dim Host As String
-        Dim UserName As String
-        Dim Password As String
-        Dim DatabaseName As String
-        Dim TableName As String
-        Dim Key As String
-        Dim Label As String
+        Dim CompanyName As String
+        Dim CompanyAddress As String
+        Dim CompanyBranch As String
+        Dim PhoneNumber As String
+        Dim TaxCode As String
+        Dim HeaderText1 As String
+        Dim HeaderText2 As String
+        Dim HeaderText3 As String
+        Dim LogoFileName As String
         Dim Tag As String
-        Dim Note As String
-        Dim Ratio As Double
-        Dim IsEnabled As Boolean
-        Dim IsVisible As Boolean
-        Dim IsLocked As Boolean
+        Dim ItemName As String
+        Dim DefaultRate As Double
+        Dim Flag1 As Boolean
+        Dim Flag2 As Boolean
+        Dim Flag3 As Boolean
         Dim IsDefault As Boolean
         ''' <summary>
         ''' Byte takes 0 to 255; larger values throw OverflowException.
         ''' </summary>
-        Dim Level As Byte
+        Dim DayIndex As Byte
         Dim Code As String
         Dim IsActive As Boolean
         Dim Priority As Byte
-        Dim Count As Integer
+        Dim DateNumber As Integer
     End Structure
     ''' <summary>
     ''' A value type: copying Current to a local makes a separate copy, so change fields through

@@ -98,44 +98,44 @@ Module SqliteDatabase
                         adapter.Fill(myDataSet)
                         If myDataSet.Tables(0).Rows.Count > 0 Then
                             Dim myDataRow As DataRow = myDataSet.Tables(0).Rows(0)
-                            SettingsModule.Current.Text1 = myDataRow(ResourceStrings.GetString(21264)).ToString()
-                            SettingsModule.Current.Text2 = myDataRow(ResourceStrings.GetString(2943)).ToString()
-                            SettingsModule.Current.Text3 = myDataRow(ResourceStrings.GetString(21275)).ToString()
-                            SettingsModule.Current.Text4 = myDataRow(ResourceStrings.GetString(21294)).ToString()
-                            SettingsModule.Current.Text5 = myDataRow(ResourceStrings.GetString(21305)).ToString()
-                            SettingsModule.Current.Text6 = myDataRow(ResourceStrings.GetString(21326)).ToString()
-                            SettingsModule.Current.Text7 = myDataRow(ResourceStrings.GetString(21343)).ToString()
-                            SettingsModule.Current.Text8 = myDataRow(ResourceStrings.GetString(21358)).ToString()
-                            SettingsModule.Current.Text9 = myDataRow(ResourceStrings.GetString(21373)).ToString()
-                            ' The date is parsed, formatted with a format string, then parsed
+                            SettingsModule.Current.CompanyName = myDataRow(ResourceStrings.GetString(21264)).ToString()
+                            SettingsModule.Current.CompanyAddress = myDataRow(ResourceStrings.GetString(2943)).ToString()
+                            SettingsModule.Current.CompanyBranch = myDataRow(ResourceStrings.GetString(21275)).ToString()
+                            SettingsModule.Current.PhoneNumber = myDataRow(ResourceStrings.GetString(21294)).ToString()
+                            SettingsModule.Current.TaxCode = myDataRow(ResourceStrings.GetString(21305)).ToString()
+                            SettingsModule.Current.HeaderText1 = myDataRow(ResourceStrings.GetString(21326)).ToString()
+                            SettingsModule.Current.HeaderText2 = myDataRow(ResourceStrings.GetString(21343)).ToString()
+                            SettingsModule.Current.HeaderText3 = myDataRow(ResourceStrings.GetString(21358)).ToString()
+                            SettingsModule.Current.LogoFileName = myDataRow(ResourceStrings.GetString(21373)).ToString()
+                            ' The rate is parsed, formatted with a format string, then parsed
                             ' again. Only the parts that format keeps survive. Both parses use the
                             ' current culture.
-                            SettingsModule.Current.SettingDate = CDate(Format(CDate(myDataRow(ResourceStrings.GetString(2994)).ToString()), ResourceStrings.GetString(2792)))
+                            SettingsModule.Current.DefaultRate = CDbl(Format(CDbl(myDataRow(ResourceStrings.GetString(2994)).ToString()), ResourceStrings.GetString(2792)))
                             ' CBool and CInt throw on a NULL column. The Catch then runs after the
                             ' earlier fields are already assigned, leaving settings partly loaded.
                             SettingsModule.Current.Flag1 = ((CBool(myDataRow(ResourceStrings.GetString(13471))) = True))
                             SettingsModule.Current.Flag2 = ((CBool(myDataRow(ResourceStrings.GetString(13490))) = True))
                             SettingsModule.Current.Flag3 = ((CBool(myDataRow(ResourceStrings.GetString(13509))) = True))
-                            SettingsModule.Current.Note = CStr(myDataRow(ResourceStrings.GetString(23685)))
+                            SettingsModule.Current.ItemName = CStr(myDataRow(ResourceStrings.GetString(23685)))
                             SettingsModule.Current.DayIndex = CInt(myDataRow(ResourceStrings.GetString(13534)))
                             SettingsModule.Current.DateNumber = CInt(myDataRow(ResourceStrings.GetString(13549)))
                             myDataRow = Nothing
                         Else
-                            SettingsModule.Current.Text1 = ResourceStrings.GetString(23698)
-                            SettingsModule.Current.Text2 = ResourceStrings.GetString(17346)
-                            SettingsModule.Current.Text4 = ResourceStrings.GetString(17514)
-                            SettingsModule.Current.Text3 = ResourceStrings.GetString(17478)
-                            SettingsModule.Current.Text5 = ResourceStrings.GetString(17564)
-                            SettingsModule.Current.SettingDate = CDate(ResourceStrings.GetString(17949))
-                            SettingsModule.Current.Text6 = ResourceStrings.GetString(17624)
-                            SettingsModule.Current.Text7 = ResourceStrings.GetString(17702)
-                            SettingsModule.Current.Text8 = ResourceStrings.GetString(17804)
-                            SettingsModule.Current.Text9 = ResourceStrings.GetString(17878)
-                            SettingsModule.Current.SettingDate = CDate(ResourceStrings.GetString(2792))
+                            SettingsModule.Current.CompanyName = ResourceStrings.GetString(23698)
+                            SettingsModule.Current.CompanyAddress = ResourceStrings.GetString(17346)
+                            SettingsModule.Current.PhoneNumber = ResourceStrings.GetString(17514)
+                            SettingsModule.Current.CompanyBranch = ResourceStrings.GetString(17478)
+                            SettingsModule.Current.TaxCode = ResourceStrings.GetString(17564)
+                            SettingsModule.Current.DefaultRate = CDbl(ResourceStrings.GetString(17949))
+                            SettingsModule.Current.HeaderText1 = ResourceStrings.GetString(17624)
+                            SettingsModule.Current.HeaderText2 = ResourceStrings.GetString(17702)
+                            SettingsModule.Current.HeaderText3 = ResourceStrings.GetString(17804)
+                            SettingsModule.Current.LogoFileName = ResourceStrings.GetString(17878)
+                            SettingsModule.Current.DefaultRate = CDbl(ResourceStrings.GetString(2792))
                             SettingsModule.Current.Flag1 = True
                             SettingsModule.Current.Flag2 = True
                             SettingsModule.Current.Flag3 = True
-                            SettingsModule.Current.Note = ""
+                            SettingsModule.Current.ItemName = ""
                             SettingsModule.Current.DayIndex = IniUtilities.GetDayOfWeekIndex()
                             ' CInt throws if the date text is not numeric, which reaches the same
                             ' Catch.
