@@ -4,7 +4,7 @@ Partial Public NotInheritable Class BillingSettingsForm
     Inherits DevExpress.XtraEditors.XtraForm
 
     ''' <summary>
-    ''' Validates txtValue1, then writes the rates and both options in one command. If validation
+    ''' Validates txtField1, then writes the rates and both options in one command. If validation
     ''' fails, nothing is written and the form stays open.
     ''' </summary>
     Private Sub SaveRecord(ByVal a As Object,
@@ -12,11 +12,11 @@ Partial Public NotInheritable Class BillingSettingsForm
 
         ' Or does not short-circuit, so all three checks always run on the text, even when an
         ' earlier one is already true.
-        If LikeMatcher.Compare(Me.txtValue1.Text, "", IntConstantProvider.GetValue(10032) <> 0) = IntConstantProvider.GetValue(10036) Or InstanceHolder131.Check(Me.txtValue1.Text) Or Channel.Measure(Me.txtValue1.Text) = IntConstantProvider.GetValue(10040) Then
+        If LikeMatcher.Compare(Me.txtField1.Text, "", IntConstantProvider.GetValue(10032) <> 0) = IntConstantProvider.GetValue(10036) Or InstanceHolder131.Check(Me.txtField1.Text) Or Channel.Measure(Me.txtField1.Text) = IntConstantProvider.GetValue(10040) Then
             MessageBox.Show(ResourceStrings.GetString(21424), ResourceStrings.GetString(3322), CType(IntConstantProvider.GetValue(10044), System.Windows.Forms.MessageBoxButtons), CType(IntConstantProvider.GetValue(10048), System.Windows.Forms.MessageBoxIcon))
             ' Focus goes back to the rejected field so the user can correct it without closing the
             ' form.
-            Me.txtValue1.Focus()
+            Me.txtField1.Focus()
         Else
             Dim sqlQuery As String = ResourceStrings.GetString(21505)
             ' Using disposes the connection and command even if ExecuteNonQuery throws. In that
@@ -26,17 +26,17 @@ Partial Public NotInheritable Class BillingSettingsForm
                     With cmd.Parameters
                         ' This parameter takes a fixed value, not one from the form.
                         .AddWithValue(ResourceStrings.GetString(13995), IntConstantProvider.GetValue(10052))
-                        .AddWithValue(ResourceStrings.GetString(17284), Parser.Parse(Me.txtValue1.Text))
-                        .AddWithValue(ResourceStrings.GetString(5320), Parser.Parse(Me.txtValue2.Text))
-                        .AddWithValue(ResourceStrings.GetString(17541), Parser.Parse(Me.txtValue3.Text))
-                        .AddWithValue(ResourceStrings.GetString(17501), Parser.Parse(Me.txtValue4.Text))
-                        .AddWithValue(ResourceStrings.GetString(17605), Parser.Parse(Me.txtValue5.Text))
-                        .AddWithValue(ResourceStrings.GetString(17685), Parser.Parse(Me.txtValue6.Text))
-                        .AddWithValue(ResourceStrings.GetString(17787), Parser.Parse(Me.txtValue7.Text))
-                        .AddWithValue(ResourceStrings.GetString(17861), Parser.Parse(Me.txtValue8.Text))
+                        .AddWithValue(ResourceStrings.GetString(17284), Parser.Parse(Me.txtField1.Text))
+                        .AddWithValue(ResourceStrings.GetString(5320), Parser.Parse(Me.txtField2.Text))
+                        .AddWithValue(ResourceStrings.GetString(17541), Parser.Parse(Me.txtField5.Text))
+                        .AddWithValue(ResourceStrings.GetString(17501), Parser.Parse(Me.txtField4.Text))
+                        .AddWithValue(ResourceStrings.GetString(17605), Parser.Parse(Me.txtField6.Text))
+                        .AddWithValue(ResourceStrings.GetString(17685), Parser.Parse(Me.txtField7.Text))
+                        .AddWithValue(ResourceStrings.GetString(17787), Parser.Parse(Me.txtField8.Text))
+                        .AddWithValue(ResourceStrings.GetString(17861), Parser.Parse(Me.txtField9.Text))
                         ' The numeric field goes through DbNullConverter instead of Parser, unlike
                         ' the rate fields above.
-                        .AddWithValue(ResourceStrings.GetString(5398), DbNullConverter.Convert(Me.txtNumericValue.Text))
+                        .AddWithValue(ResourceStrings.GetString(5398), DbNullConverter.Convert(Me.txtField10.Text))
                         ' The checkbox state is stored as one of two provider values, not as a
                         ' Boolean.
                         .AddWithValue(ResourceStrings.GetString(14058), If(Me.chkOption1.Checked, IntConstantProvider.GetValue(10060), IntConstantProvider.GetValue(10056)))
@@ -46,7 +46,7 @@ Partial Public NotInheritable Class BillingSettingsForm
                     cmd.ExecuteNonQuery()
                     ' The main form is refreshed only after the write succeeds, while the
                     ' connection is still open.
-                    SharedHolder125.Run(ApplicationContextHolder.Instance.MainForm)
+                    SharedHolder125.Run(My.Forms.MainForm)
                 End Using
             End Using
             ' Settings are reloaded after the connection is disposed, so they come from the saved
@@ -134,7 +134,7 @@ Partial Public NotInheritable Class BillingSettingsForm
         Else
             ' For any other key, a True result from IsCharInSet rejects the keystroke. Because it
             ' gets the current text, the outcome can depend on what is already typed.
-            b.Handled = IniUtilities.IsCharInSet(Asc(b.KeyChar), Me.txtNumericValue.Text)
+            b.Handled = IniUtilities.IsCharInSet(Asc(b.KeyChar), Me.txtField10.Text)
         End If
     End Sub
 

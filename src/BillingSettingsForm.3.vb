@@ -46,7 +46,7 @@ Partial Public NotInheritable Class BillingSettingsForm
             End If
             ' The path is kept only after all checks pass.
             _cachedTextThree = _cachedTextTwo
-            picUpload.Image = Image.FromFile(_cachedTextTwo)
+            pctSide.Image = Image.FromFile(_cachedTextTwo)
         End If
     End Sub
 
@@ -56,7 +56,7 @@ Partial Public NotInheritable Class BillingSettingsForm
             If File.Exists(SqliteDatabase.ConnectionTag & Trim(vImagePath)) Then
                 _imageStream = File.OpenRead(SqliteDatabase.ConnectionTag & Trim(vImagePath))
                 myImage = Image.FromStream(_imageStream)
-                picUpload.Image = myImage
+                pctSide.Image = myImage
                 _cachedTextThree = SqliteDatabase.ConnectionTag & Trim(vImagePath)
                 _cachedTextTwo = _cachedTextThree
             Else
@@ -64,14 +64,14 @@ Partial Public NotInheritable Class BillingSettingsForm
                 ' as a blank path.
                 _imageStream = File.OpenRead(SqliteDatabase.ConnectionTag & "\Images\NoImage.png")
                 myImage = Image.FromStream(_imageStream)
-                picUpload.Image = myImage
+                pctSide.Image = myImage
                 _cachedTextThree = ""
                 _cachedTextTwo = ""
             End If
         Else
             _imageStream = File.OpenRead(SqliteDatabase.ConnectionTag & "\Images\NoImage.png")
             myImage = Image.FromStream(_imageStream)
-            picUpload.Image = myImage
+            pctSide.Image = myImage
             _cachedTextThree = ""
             _cachedTextTwo = ""
         End If
@@ -83,7 +83,7 @@ Partial Public NotInheritable Class BillingSettingsForm
         ' Clearing only acts once a picture has been accepted or loaded from a stored path.
         If _cachedTextThree = "" Or Len(_cachedTextThree) = 0 Then
         Else
-            picUpload.Image = Image.FromFile(SqliteDatabase.ConnectionTag & "\Images\Default.png")
+            pctSide.Image = Image.FromFile(SqliteDatabase.ConnectionTag & "\Images\Default.png")
             ' With the path emptied, a later ExtractFileName copies nothing and returns "".
             _cachedTextTwo = ""
         End If
@@ -122,15 +122,15 @@ Partial Public NotInheritable Class BillingSettingsForm
     End Sub
 
     Private Sub UpdateButtonState(ByVal sender As Object, ByVal e As EventArgs)
-        If txtSize.Text = "" Or Len(txtSize.Text) = 0 Then
-            txtSize.Text = "0.00"
+        If txtField10.Text = "" Or Len(txtField10.Text) = 0 Then
+            txtField10.Text = "0.00"
         End If
     End Sub
 
     Private Sub FormatSizeOnLeave(ByVal sender As Object, ByVal e As EventArgs)
         ' CDbl throws on non-numeric text. 3.456 becomes "3.46", and 1234.5 becomes "1234.50" with
         ' no thousands separator.
-        Dim sizeValue As Double = CDbl(txtSize.Text)
-        txtSize.Text = Format(sizeValue, "0.00")
+        Dim sizeValue As Double = CDbl(txtField10.Text)
+        txtField10.Text = Format(sizeValue, "0.00")
     End Sub
 End Class

@@ -1,6 +1,10 @@
 Partial Public NotInheritable Class BillingSettingsForm
     Inherits DevExpress.XtraEditors.XtraForm
 
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
@@ -444,6 +448,27 @@ Partial Public NotInheritable Class BillingSettingsForm
         Me.grbSide.PerformLayout()
         CType(Me.pctSide, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(IntConstantProvider.GetInt32(9808) <> 0)
+        AddHandler Me.Load, AddressOf HandleFormLoad
+        AddHandler Me.KeyDown, AddressOf HandleKeyDown
+        AddHandler Me.FormClosed, AddressOf OnFormClosed
+        AddHandler Me.btnTop1.Click, AddressOf SaveRecord
+        AddHandler Me.btnTop2.Click, AddressOf OnCancelClick
+        AddHandler Me.btnSide1.Click, AddressOf OnBrowseClick
+        AddHandler Me.btnSide2.Click, AddressOf OnClearClick
+        AddHandler Me.txtField1.KeyPress, AddressOf ToggleFlagOnKeyPress1
+        AddHandler Me.txtField2.KeyPress, AddressOf ToggleFlagOnKeyPress2
+        AddHandler Me.txtField3.KeyPress, AddressOf ToggleFlagOnKeyPress3
+        AddHandler Me.txtField4.KeyPress, AddressOf ToggleFlagOnKeyPress4
+        AddHandler Me.txtField5.KeyPress, AddressOf ToggleFlagOnKeyPress5
+        AddHandler Me.txtField6.KeyPress, AddressOf ToggleFlagOnKeyPress6
+        AddHandler Me.txtField7.KeyPress, AddressOf ToggleFlagOnKeyPress7
+        AddHandler Me.txtField10.KeyPress, AddressOf ToggleFlagOnKeyPress8
+        AddHandler Me.txtField8.KeyPress, AddressOf ToggleFlagOnKeyPress9
+        AddHandler Me.txtField9.KeyPress, AddressOf OnKeyPressFilter
+        AddHandler Me.chkOption1.KeyDown, AddressOf ToggleFlagOnKeyDown1
+        AddHandler Me.chkOption2.KeyDown, AddressOf ToggleFlagOnKeyDown2
+        AddHandler Me.txtField10.Leave, AddressOf UpdateButtonState
+        AddHandler Me.txtField10.Leave, AddressOf FormatSizeOnLeave
 
     End Sub
     Friend WithEvents grbMain As System.Windows.Forms.GroupBox

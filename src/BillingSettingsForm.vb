@@ -38,29 +38,29 @@ Partial Public NotInheritable Class BillingSettingsForm
                             With DT.Tables(0).Rows(0)
                                 ' A DBNull column throws here and skips every later field, so the
                                 ' form is only partly filled.
-                                Field1TextBox.Text = .Item(ResourceStrings.GetString(21264))
-                                Field2TextBox.Text = .Item(ResourceStrings.GetString(2943))
-                                Field3TextBox.Text = .Item(ResourceStrings.GetString(21275))
-                                Field4TextBox.Text = .Item(ResourceStrings.GetString(21294))
-                                Field5TextBox.Text = .Item(ResourceStrings.GetString(21305))
+                                txtField1.Text = .Item(ResourceStrings.GetString(21264))
+                                txtField2.Text = .Item(ResourceStrings.GetString(2943))
+                                txtField3.Text = .Item(ResourceStrings.GetString(21275))
+                                txtField4.Text = .Item(ResourceStrings.GetString(21294))
+                                txtField5.Text = .Item(ResourceStrings.GetString(21305))
                                 ' Inside the With block, the bang form reads the column named
                                 ' YearForExpenseI from this row.
-                                ExpenseTextBox.Text = !YearForExpenseI
-                                Field7TextBox.Text = .Item(ResourceStrings.GetString(21343))
-                                Field8TextBox.Text = .Item(ResourceStrings.GetString(21358))
-                                Field9TextBox.Text = .Item(ResourceStrings.GetString(21373))
+                                txtField6.Text = !YearForExpenseI
+                                txtField7.Text = .Item(ResourceStrings.GetString(21343))
+                                txtField8.Text = .Item(ResourceStrings.GetString(21358))
+                                txtField9.Text = .Item(ResourceStrings.GetString(21373))
                                 ' Val turns text it cannot parse into 0, so bad stored text shows
                                 ' as a formatted zero instead of raising.
-                                AmountTextBox.Text = Format(Val(CStr(.Item(ResourceStrings.GetString(2994)))), ResourceStrings.GetString(2792))
-                                Option1CheckBox.Checked = CBool(.Item(ResourceStrings.GetString(13471)))
-                                Option2CheckBox.Checked = CBool(.Item(ResourceStrings.GetString(13509)))
+                                txtField10.Text = Format(Val(CStr(.Item(ResourceStrings.GetString(2994)))), ResourceStrings.GetString(2792))
+                                chkOption1.Checked = CBool(.Item(ResourceStrings.GetString(13471)))
+                                chkOption2.Checked = CBool(.Item(ResourceStrings.GetString(13509)))
                                 ' DBNull is tested first because CStr on DBNull throws; a blank or
                                 ' whitespace-only path falls back to the default picture.
                                 Dim QRPath As String = If(Not IsDBNull(.Item(ResourceStrings.GetString(21388))) AndAlso .Item(ResourceStrings.GetString(21388)) IsNot Nothing, Trim(CStr(.Item(ResourceStrings.GetString(21388)))), "")
                                 If QRPath <> "" Then
                                     SetImageFromPath(QRPath)
                                 Else
-                                    QrCodePicture.Image = Image.FromFile(Path.Combine(SqliteDatabase.ConnectionTag, ResourceStrings.GetString(21401)))
+                                    pctSide.Image = Image.FromFile(Path.Combine(SqliteDatabase.ConnectionTag, ResourceStrings.GetString(21401)))
                                 End If
                             End With
                         Else

@@ -36,7 +36,7 @@ Partial Public Class EntryForm
         If _isConfigured Then
             Call ResetFields()
         Else
-            Dim cHead As MainForm = ApplicationContextHolder.Forms.MainForm
+            Dim cHead As MainForm = My.Forms.MainForm
             ' The meter number must be set before LoadRecords runs, because it is the only query
             ' parameter.
             _meterNumber = PrintHelper06.Run(TextConverter.Invoke(ExportHelper22.Invoke(cHead.MeterCodeText, PositionReader.Invoke(cHead.MeterCodeText), LengthAdjuster.Invoke(ProtectedInstanceHolder105.Invoke(cHead.MeterCodeText), IntConstantProvider.GetInt(2288)))))
@@ -57,10 +57,10 @@ Partial Public Class EntryForm
         ProtectedInstanceHolder079.Invoke(txtMeterCode, "")
         ProtectedInstanceHolder079.Invoke(txtConsumerName, "")
         ProtectedInstanceHolder079.Invoke(txtAddress, "")
-        ProtectedInstanceHolder079.Invoke(txtPreviousReading, ResourceStrings.GetString(2792))
-        ProtectedInstanceHolder079.Invoke(txtCurrentReading, ResourceStrings.GetString(2792))
-        ProtectedInstanceHolder079.Invoke(txtUnits, ResourceStrings.GetString(2792))
-        ProtectedInstanceHolder079.Invoke(txtRate, FormatHelper.Run(SettingsModule.Current.DefaultRate, ResourceStrings.GetString(2792)))
+        ProtectedInstanceHolder079.Invoke(txtOldReading, ResourceStrings.GetString(2792))
+        ProtectedInstanceHolder079.Invoke(txtNewReading, ResourceStrings.GetString(2792))
+        ProtectedInstanceHolder079.Invoke(txtUsage, ResourceStrings.GetString(2792))
+        ProtectedInstanceHolder079.Invoke(txtUnitPrice, FormatHelper.Run(SettingsModule.Current.DefaultRate, ResourceStrings.GetString(2792)))
         ProtectedInstanceHolder079.Invoke(txtAmount, ResourceStrings.GetString(2792))
         ValueAssigner.Invoke(dtpBillDate, SentinelHolder018.Run())
         ' The editability and colours of the amount box depend on the fixed-charge box. Keep these
@@ -96,15 +96,15 @@ Partial Public Class EntryForm
                             ProtectedInstanceHolder079.Invoke(txtConsumerName, TextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(2924))))
                             SharedHolder084.Invoke(txtConsumerName, Parser.Invoke(ExportHelper07.Invoke(txtConsumerName)))
                             ProtectedInstanceHolder079.Invoke(txtAddress, TextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(2943))))
-                            ProtectedInstanceHolder079.Invoke(txtPreviousReading, FormatHelper.Run(DbNullConverter.Run(TextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(2958)))), ResourceStrings.GetString(2792)))
-                            ProtectedInstanceHolder079.Invoke(txtCurrentReading, FormatHelper.Run(DbNullConverter.Run(TextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(2977)))), ResourceStrings.GetString(2792)))
+                            ProtectedInstanceHolder079.Invoke(txtOldReading, FormatHelper.Run(DbNullConverter.Run(TextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(2958)))), ResourceStrings.GetString(2792)))
+                            ProtectedInstanceHolder079.Invoke(txtNewReading, FormatHelper.Run(DbNullConverter.Run(TextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(2977)))), ResourceStrings.GetString(2792)))
 
                             ' Units are worked out from the text already placed in the two reading
                             ' boxes, so this line must come after both are filled. For example,
                             ' current 1250 minus previous 1180 gives 70.
-                            ProtectedInstanceHolder079.Invoke(txtUnits, FormatHelper.Run(DbNullConverter.Run(ExportHelper07.Invoke(txtCurrentReading)) - DbNullConverter.Run(ExportHelper07.Invoke(txtPreviousReading)), ResourceStrings.GetString(2792)))
+                            ProtectedInstanceHolder079.Invoke(txtUsage, FormatHelper.Run(DbNullConverter.Run(ExportHelper07.Invoke(txtNewReading)) - DbNullConverter.Run(ExportHelper07.Invoke(txtOldReading)), ResourceStrings.GetString(2792)))
 
-                            ProtectedInstanceHolder079.Invoke(txtRate, FormatHelper.Run(DbNullConverter.Run(TextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(2994)))), ResourceStrings.GetString(2792)))
+                            ProtectedInstanceHolder079.Invoke(txtUnitPrice, FormatHelper.Run(DbNullConverter.Run(TextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(2994)))), ResourceStrings.GetString(2792)))
                             Decoder.Invoke(chkFixedCharge, IniUtilities.IsEmptyText(TextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(3013)))))
                             Decoder.Invoke(chkArrears, IniUtilities.IsEmptyText(TextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(3036)))))
                             ProtectedInstanceHolder079.Invoke(txtAmount, FormatHelper.Run(DbNullConverter.Run(TextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(3057)))), ResourceStrings.GetString(2792)))

@@ -33,19 +33,19 @@ Partial Public NotInheritable Class EntryForm
     End Sub
 
     Private Sub UpdateControlStates(sender As Object, e As EventArgs)
-        If BoolConverter.Invoke(ChargeOptionCheck) Then
-            SharedHolder083.Invoke(ChargeEdit, IntConstantProvider.GetValue(2396) <> 0)
-            ReadOnlySetter.Invoke(ChargeEdit, IntConstantProvider.GetValue(2400) <> 0)
-            ProtectedInstanceHolder109.Invoke(ChargeEdit, DarkTextColorProvider.Run())
-            ProtectedInstanceHolder066.Invoke(ChargeEdit, SentinelHolder069.Run())
-            Tuner.Invoke(ChargeEdit, IntConstantProvider.GetValue(2404) <> 0)
-            ExportHelper18.Invoke(ChargeEdit)
+        If BoolConverter.Invoke(chkFixedCharge) Then
+            SharedHolder083.Invoke(txtAmount, IntConstantProvider.GetValue(2396) <> 0)
+            ReadOnlySetter.Invoke(txtAmount, IntConstantProvider.GetValue(2400) <> 0)
+            ProtectedInstanceHolder109.Invoke(txtAmount, DarkTextColorProvider.Run())
+            ProtectedInstanceHolder066.Invoke(txtAmount, SentinelHolder069.Run())
+            Tuner.Invoke(txtAmount, IntConstantProvider.GetValue(2404) <> 0)
+            ExportHelper18.Invoke(txtAmount)
         Else
-            SharedHolder083.Invoke(ChargeEdit, IntConstantProvider.GetValue(2408) <> 0)
-            ReadOnlySetter.Invoke(ChargeEdit, IntConstantProvider.GetValue(2412) <> 0)
-            Tuner.Invoke(ChargeEdit, IntConstantProvider.GetValue(2416) <> 0)
-            ProtectedInstanceHolder109.Invoke(ChargeEdit, PrintHelper03.Run())
-            ProtectedInstanceHolder066.Invoke(ChargeEdit, ReadOnlyForeColorProvider.Run())
+            SharedHolder083.Invoke(txtAmount, IntConstantProvider.GetValue(2408) <> 0)
+            ReadOnlySetter.Invoke(txtAmount, IntConstantProvider.GetValue(2412) <> 0)
+            Tuner.Invoke(txtAmount, IntConstantProvider.GetValue(2416) <> 0)
+            ProtectedInstanceHolder109.Invoke(txtAmount, PrintHelper03.Run())
+            ProtectedInstanceHolder066.Invoke(txtAmount, ReadOnlyForeColorProvider.Run())
             CalculateCharge()
         End If
     End Sub
@@ -62,12 +62,12 @@ Partial Public NotInheritable Class EntryForm
         If isMatch Then
             SentinelHolder062.Invoke(e, IntConstantProvider.GetValue(2432) <> 0)
             SharedHolder085.Run(ResourceStrings.GetString(3230))
-            isMatch = If(BoolConverter.Invoke(ChargeOptionCheck), 1, 0) = IntConstantProvider.GetValue(2436)
+            isMatch = If(BoolConverter.Invoke(chkFixedCharge), 1, 0) = IntConstantProvider.GetValue(2436)
             If isMatch Then
                 CalculateCharge()
             End If
         Else
-            SentinelHolder062.Invoke(e, IniUtilities.IsCharInSet(CharCodeConverter.Run(KeyCharReader.Invoke(e)), ExportHelper07.Invoke(ChargeEdit)))
+            SentinelHolder062.Invoke(e, IniUtilities.IsCharInSet(CharCodeConverter.Run(KeyCharReader.Invoke(e)), ExportHelper07.Invoke(txtAmount)))
         End If
     End Sub
 
@@ -75,17 +75,17 @@ Partial Public NotInheritable Class EntryForm
         Dim nameBox As TextBox
         Dim args As Object()
         Dim copyBack As Boolean()
-        Dim condition As Boolean = LikeMatcher.Run(ExportHelper07.Invoke(CodeTextBox), "", IntConstantProvider.GetValue(2440) <> 0) = IntConstantProvider.GetValue(2444) Or InstanceHolder131.Run(ExportHelper07.Invoke(CodeTextBox)) Or Channel.Invoke(ExportHelper07.Invoke(CodeTextBox)) = IntConstantProvider.GetValue(2448)
+        Dim condition As Boolean = LikeMatcher.Run(ExportHelper07.Invoke(txtMeterCode), "", IntConstantProvider.GetValue(2440) <> 0) = IntConstantProvider.GetValue(2444) Or InstanceHolder131.Run(ExportHelper07.Invoke(txtMeterCode)) Or Channel.Invoke(ExportHelper07.Invoke(txtMeterCode)) = IntConstantProvider.GetValue(2448)
         If condition Then
             MessageBoxes.Run(ResourceStrings.GetString(3241), ResourceStrings.GetString(3322), CType(IntConstantProvider.GetValue(2452), MessageBoxButtons), CType(IntConstantProvider.GetValue(2456), MessageBoxIcon))
-            ExportHelper18.Invoke(CodeTextBox)
+            ExportHelper18.Invoke(txtMeterCode)
         Else
-            Dim normalizedName As String = NormalizedTextReader.Invoke(ExportHelper07.Invoke(NameTextBox))
+            Dim normalizedName As String = NormalizedTextReader.Invoke(ExportHelper07.Invoke(txtConsumerName))
             Dim stringsType As Type = InstanceHolder030.Run(VisualBasicStringsTypeAccess.GetHandle())
             Dim memberName As String = ResourceStrings.GetString(3345)
             args = ObjectArrayFactory.Create(IntConstantProvider.GetValue(2460))
             Dim argIndex As Integer = IntConstantProvider.GetValue(2464)
-            nameBox = NameTextBox
+            nameBox = txtConsumerName
             args(argIndex) = HandlerOwnerResolver.Run(ExportHelper80.Invoke(nameBox))
             copyBack = BoolArrayFactory.Create(IntConstantProvider.GetValue(2468))
             copyBack(IntConstantProvider.GetValue(2472)) = IntConstantProvider.GetValue(2476) <> 0
@@ -95,11 +95,11 @@ Partial Public NotInheritable Class EntryForm
             End If
             condition = PrintHelper04.Run(normalizedName, callResult, IntConstantProvider.GetValue(2488) <> 0)
             If condition Then
-                SqliteDatabase.PendingText = MessageFormatter.Run(ResourceStrings.GetString(3356), Queue.Run(ExportHelper07.Invoke(NameTextBox)), ResourceStrings.GetString(3516))
+                SqliteDatabase.PendingText = MessageFormatter.Run(ResourceStrings.GetString(3356), Queue.Run(ExportHelper07.Invoke(txtConsumerName)), ResourceStrings.GetString(3516))
                 condition = SqliteDatabase.ScalarBool(SqliteDatabase.PendingText)
                 If condition Then
                     MessageBoxes.Run(ResourceStrings.GetString(3519), ResourceStrings.GetString(3322), CType(IntConstantProvider.GetValue(2492), MessageBoxButtons), CType(IntConstantProvider.GetValue(2496), MessageBoxIcon))
-                    ExportHelper18.Invoke(NameTextBox)
+                    ExportHelper18.Invoke(txtConsumerName)
                     Return
                 End If
             End If
@@ -125,19 +125,19 @@ Partial Public NotInheritable Class EntryForm
             Try
                 parameters = ProtectedInstanceHolder099.Invoke(command)
                 ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5249), _meterNumber)
-                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5272), Parser.Invoke(ExportHelper07.Invoke(CodeTextBox)))
-                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5299), Parser.Invoke(ExportHelper07.Invoke(NameTextBox)))
-                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5320), Parser.Invoke(ExportHelper07.Invoke(DescriptionTextBox)))
-                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5337), DbNullConverter.Run(ExportHelper07.Invoke(FirstAmountEdit)))
-                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5358), DbNullConverter.Run(ExportHelper07.Invoke(SecondAmountEdit)))
-                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5377), DbNullConverter.Run(ExportHelper07.Invoke(ThirdAmountEdit)))
-                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5398), DbNullConverter.Run(ExportHelper07.Invoke(FourthAmountEdit)))
-                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5419), If(BoolConverter.Invoke(ChargeOptionCheck), IntConstantProvider.GetValue(2504), IntConstantProvider.GetValue(2500)))
-                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5444), IniUtilities.BoolToByte(BoolConverter.Invoke(ActiveCheck)))
-                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5467), DbNullConverter.Run(ExportHelper07.Invoke(ChargeEdit)))
-                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5486), IniUtilities.FormatDateText(IdentifierReader.Invoke(EntryDatePicker)))
-                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5511), Parser.Invoke(ExportHelper07.Invoke(RemarksTextBox)))
-                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5530), IniUtilities.BoolToByte(BoolConverter.Invoke(ExtraCheck)))
+                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5272), Parser.Invoke(ExportHelper07.Invoke(txtMeterCode)))
+                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5299), Parser.Invoke(ExportHelper07.Invoke(txtConsumerName)))
+                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5320), Parser.Invoke(ExportHelper07.Invoke(txtAddress)))
+                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5337), DbNullConverter.Run(ExportHelper07.Invoke(txtOldReading)))
+                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5358), DbNullConverter.Run(ExportHelper07.Invoke(txtNewReading)))
+                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5377), DbNullConverter.Run(ExportHelper07.Invoke(txtUsage)))
+                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5398), DbNullConverter.Run(ExportHelper07.Invoke(txtUnitPrice)))
+                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5419), If(BoolConverter.Invoke(chkFixedCharge), IntConstantProvider.GetValue(2504), IntConstantProvider.GetValue(2500)))
+                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5444), IniUtilities.BoolToByte(BoolConverter.Invoke(chkArrears)))
+                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5467), DbNullConverter.Run(ExportHelper07.Invoke(txtAmount)))
+                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5486), IniUtilities.FormatDateText(IdentifierReader.Invoke(dtpBillDate)))
+                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5511), Parser.Invoke(ExportHelper07.Invoke(txtRemarks)))
+                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5530), IniUtilities.BoolToByte(BoolConverter.Invoke(chkPaid)))
                 parameters = SharedHolder003.Parameters
                 ExportHelper31.Invoke(command)
             Finally
@@ -148,7 +148,7 @@ Partial Public NotInheritable Class EntryForm
             flag = If(connection Is SQLiteConnectionHolder.SqlConnection, 1, 0) = IntConstantProvider.GetValue(2512)
             If flag Then ComponentDisposer.Invoke(connection)
         End Try
-        SharedHolder125.Invoke(ApplicationContextHolder.Current.NextForm)
+        SharedHolder125.Invoke(My.Forms.SplashForm2)
         SentinelHolder056.Invoke(Me)
     End Sub
 

@@ -26,7 +26,7 @@ Partial Public NotInheritable Class EntryForm
 
         ' With manual usage ticked, the typed usage is kept and only the amount is recomputed.
         ' Example: old 120, new 150, price 2.5 gives usage 30 and amount 75.
-        If chkManualUsage.Checked = False Then
+        If chkFixedCharge.Checked = False Then
             usage = newReading - oldReading
             txtUsage.Text = usage.ToString(ResourceStrings.GetString(5670))
             txtAmount.Text = Format(CDbl(txtUsage.Text) * CDbl(txtUnitPrice.Text), ResourceStrings.GetString(2792))

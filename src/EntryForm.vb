@@ -29,21 +29,21 @@ Partial Public NotInheritable Class EntryForm
     Friend WithEvents _btnExit As System.Windows.Forms.Button
     Friend WithEvents _btnSave As System.Windows.Forms.Button
     Friend WithEvents _lblMeterDiffCaption As System.Windows.Forms.Label
-    Friend WithEvents _chkMeterManual As System.Windows.Forms.CheckBox
-    Friend WithEvents _chkPaidStatus As System.Windows.Forms.CheckBox
-    Friend WithEvents _txtAddress As System.Windows.Forms.TextBox
-    Friend WithEvents _txtCustomerName As System.Windows.Forms.TextBox
-    Friend WithEvents _txtMeterLast As System.Windows.Forms.TextBox
-    Friend WithEvents _txtMeterNew As System.Windows.Forms.TextBox
-    Friend WithEvents _txtMeterRate As System.Windows.Forms.TextBox
-    Friend WithEvents _txtNetTotal As System.Windows.Forms.TextBox
-    Friend WithEvents _txtMeterDiff As System.Windows.Forms.TextBox
-    Friend WithEvents _dtpDateInvoice As System.Windows.Forms.DateTimePicker
+    Friend WithEvents chkFixedCharge As System.Windows.Forms.CheckBox
+    Friend WithEvents chkPaid As System.Windows.Forms.CheckBox
+    Friend WithEvents txtAddress As System.Windows.Forms.TextBox
+    Friend WithEvents txtConsumerName As System.Windows.Forms.TextBox
+    Friend WithEvents txtOldReading As System.Windows.Forms.TextBox
+    Friend WithEvents txtNewReading As System.Windows.Forms.TextBox
+    Friend WithEvents txtUnitPrice As System.Windows.Forms.TextBox
+    Friend WithEvents txtAmount As System.Windows.Forms.TextBox
+    Friend WithEvents txtUsage As System.Windows.Forms.TextBox
+    Friend WithEvents dtpBillDate As System.Windows.Forms.DateTimePicker
     Friend WithEvents _lblInvoiceDateCaption As System.Windows.Forms.Label
-    Friend WithEvents _chkPrintNotation As System.Windows.Forms.CheckBox
-    Friend WithEvents _txtNotation As System.Windows.Forms.TextBox
+    Friend WithEvents chkArrears As System.Windows.Forms.CheckBox
+    Friend WithEvents txtRemarks As System.Windows.Forms.TextBox
     Friend WithEvents _lblNotationCaption As System.Windows.Forms.Label
-    Friend WithEvents _txtMeterCode As System.Windows.Forms.TextBox
+    Friend WithEvents txtMeterCode As System.Windows.Forms.TextBox
     Friend WithEvents _lblMeterCodeCaption As System.Windows.Forms.Label
     Friend WithEvents _lblUnitsCaption As System.Windows.Forms.Label
 

@@ -12,7 +12,7 @@ Partial Public NotInheritable Class InventoryReport
         SharedHolder126.Invoke(c, IntConstantProvider.GetInt32(14604))
         ' Only selector values 0 and 1 have their own margin, paper and orientation settings. Any
         ' other value keeps just the setting made above.
-        Select Case SharedHolder008.Invoke(ApplicationContextHolder.Forms.MainWindow.PaperSelector)
+        Select Case SharedHolder008.Invoke(My.Forms.MainForm.PaperSelector)
             Case 0
                 SharedHolder077.Invoke(ProtectedInstanceHolder011.Invoke(c), NumberFormatter.Evaluate(IntConstantProvider.GetNumber(14608)))
                 PageSetter1.Invoke(ProtectedInstanceHolder011.Invoke(c), IntConstantProvider.GetNumber(14612))
@@ -56,7 +56,7 @@ Partial Public NotInheritable Class InventoryReport
         ' The company name and address, tax code and e-mail come from the main window, not from
         ' SettingsModule.
         Dim c As MainForm
-        c = ApplicationContextHolder.Forms.MainWindow
+        c = My.Forms.MainForm
         ExportHelper81.Invoke(lbCompanyNameTCT, StringHelper1.Invoke(ExportHelper22.Invoke(c.CompanyInfo, StringHelper2.Invoke(c.CompanyInfo), StringHelper3.Invoke(ProtectedInstanceHolder105.Invoke(c.CompanyInfo), ResourceStrings.GetString(2899)))))
         ExportHelper81.Invoke(lbCompanyAddressTCT, StringHelper1.Invoke(ExportHelper22.Invoke(c.CompanyInfo, StringHelper2.Invoke(c.CompanyInfo), StringHelper3.Invoke(ProtectedInstanceHolder105.Invoke(c.CompanyInfo), ResourceStrings.GetString(2943)))))
         ExportHelper81.Invoke(lbMaSoThue, Directory.Invoke(c.TaxCode))

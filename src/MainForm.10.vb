@@ -102,7 +102,7 @@ Partial Public NotInheritable Class MainForm
         If Channel.Invoke(ExportHelper07.Invoke(cboPeriod)) = IntConstantProvider.GetValue(6920) Or LikeMatcher.Run(Parser.Invoke(ExportHelper07.Invoke(cboPeriod)), "", IntConstantProvider.GetValue(6924) <> 0) = IntConstantProvider.GetValue(6928) Then Exit Sub
         ' The busy flag is set before the progress dialog is shown and the grid is rebound.
         SqliteDatabase.IsBusy = IntConstantProvider.GetValue(6932) <> 0
-        Dim result As DialogResult = SharedHolder125.Invoke(ApplicationContextHolder.Forms.ProgressDialog)
+        Dim result As DialogResult = SharedHolder125.Invoke(My.Forms.SplashForm2)
         ExportHelper56.Invoke(grdDataKH, BuildRecordTable(IntConstantProvider.GetValue(6936) <> 0, IntConstantProvider.GetValue(6940)))
         ' Columns and group summaries are set up after binding, so they apply to the newly bound
         ' table.
@@ -136,7 +136,7 @@ Partial Public NotInheritable Class MainForm
                     ' The command text is kept in PendingText before it runs.
                     SqliteDatabase.PendingText = StringConcat.Run(ResourceStrings.GetString(18244), NumberText.Run(p))
                     Dim ok As Boolean = SqliteDatabase.TryExecute(SqliteDatabase.PendingText)
-                    SharedHolder125.Invoke(ApplicationContextHolder.Forms.NoticeDialog)
+                    SharedHolder125.Invoke(My.Forms.SplashForm2)
                     Ticker.Invoke(grdView, FocusedRowReader.Invoke(grdView))
                     Exporter.Invoke(lblStatus, MessageFormatter.Run(ResourceStrings.GetString(11101), SharedHolder106.Run(SharedHolder065.Invoke(grdView)), ResourceStrings.GetString(11120)))
                 End If

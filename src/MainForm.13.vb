@@ -88,7 +88,7 @@ Partial Public NotInheritable Class MainForm
                         pageNumber += IntConstantProvider.GetInt(7564)
                     Next
                     ' Runs only after every page has been saved, then opens the folder.
-                    SharedHolder125.Invoke(ApplicationContextHolder.Instance.ExportMessage)
+                    SharedHolder125.Invoke(My.Forms.SplashForm2)
                     ExportCompletion.Run()
                     InstanceHolder001.Run(SentinelHolder011.Invoke(folderDialog))
                 End If

@@ -162,7 +162,7 @@ Partial Public NotInheritable Class MainForm
                     ' the committed transaction fails silently and the error message is shown
                     ' although the rows are saved.
                     tran.Commit()
-                    ApplicationContextHolder.Current.ConfirmForm.ShowDialog()
+                    My.Forms.SplashForm2.ShowDialog()
                     SqliteDatabase.DatabasePath = fileName
                     DatabasePathTextBox.Text = SqliteDatabase.DatabasePath
                     RecordGridControl.DataSource = BuildRecordTable(False, 0)

@@ -26,7 +26,7 @@ Partial Public NotInheritable Class MainForm
             If flag Then
                 Return
             End If
-            SharedHolder125.Invoke(ApplicationContextHolder.Instance.Current)
+            SharedHolder125.Invoke(My.Forms.SplashForm2)
             UpdateStarter.Invoke(gvData)
             ExportHelper56.Invoke(gcData, BuildRecordTable(IntConstantProvider.GetValue(5600) <> 0, IntConstantProvider.GetValue(5604)))
             InitializeColumns()

@@ -8,7 +8,7 @@ Partial Public NotInheritable Class SalesReport
         ps.Orientation = DataDynamics.ActiveReports.Document.PageOrientation.Landscape
         ' Only settings 0 and 1 change the margins and paper size; any other value keeps the
         ' defaults, still in landscape.
-        Select Case CInt(ApplicationContextHolder.SERVER.cZone.caotGiayInBCChuaTB)
+        Select Case CInt(My.Forms.MainForm.caotGiayInBCChuaTB)
             Case 0
                 ps.Margins.Top = CmToInch(IntConstantProvider.GetSingle(12996))
                 ps.Margins.Bottom = IntConstantProvider.GetSingle(13000)
@@ -78,7 +78,7 @@ Partial Public NotInheritable Class SalesReport
         Else
             lbTaxCode.Text = ResourceStrings.GetString(31109) & SettingsModule.Current.TaxCode
         End If
-        frm = ApplicationContextHolder.SERVER.cZone
+        frm = My.Forms.MainForm
         lbPeriod.Text = CStr(frm.gvPeriod.GetRowCellValue(frm.gvPeriod.FocusedRowHandle, frm.gvPeriod.Columns(ResourceStrings.GetString(2899)))) & ResourceStrings.GetString(31130) & CStr(frm.gvPeriod.GetRowCellValue(frm.gvPeriod.FocusedRowHandle, frm.gvPeriod.Columns(ResourceStrings.GetString(2924)))) & ResourceStrings.GetString(31137)
         lbPeriodYear.Text = CStr(frm.gvPeriod.GetRowCellValue(frm.gvPeriod.FocusedRowHandle, frm.gvPeriod.Columns(ResourceStrings.GetString(2943))))
         lblLBDetail8.Text = frm.cboArea.Text

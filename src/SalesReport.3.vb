@@ -53,7 +53,7 @@ Partial Public NotInheritable Class SalesReport
         DefaultValueSetter.Apply(txtGrandTotal, IntConstantProvider.GetInt(13196) <> 0)
         DefaultValueSetter.Apply(lblTitle, IntConstantProvider.GetInt(13200) <> 0)
         ' flag is reused here for the extra-columns option, after the logo branches are finished.
-        flag = BoolConverter.Apply(ApplicationContextHolder.Instance.MainForm.ShowExtraColumnsCheck)
+        flag = BoolConverter.Apply(My.Forms.MainForm.ShowExtraColumnsCheck)
         If flag Then
             ' The optional label and text box are always switched together, so the header and
             ' detail columns stay aligned.
@@ -69,15 +69,15 @@ Partial Public NotInheritable Class SalesReport
         ExportHelper81.Apply(txtRowNumber, StringConcat.Invoke(SharedHolder106.Invoke(_currentRow), ResourceStrings.GetString(23865)))
         ' All grid values are converted to Double before formatting.
         Dim quantity, detailValue1, detailValue2, price, amount As Double
-        Dim mainWindow As MainForm = ApplicationContextHolder.Instance.MainForm
+        Dim mainWindow As MainForm = My.Forms.MainForm
         ' Every value is read from the row the grid reports as current when this detail is
         ' formatted. Nothing in this handler moves the grid, so it must already be on the matching
         ' row.
-        detailValue1 = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.SalesGrid, GridRowHandleHelper.Apply(ApplicationContextHolder.Instance.MainForm.SalesGrid), ResourceStrings.GetString(2958)))
-        detailValue2 = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.SalesGrid, GridRowHandleHelper.Apply(ApplicationContextHolder.Instance.MainForm.SalesGrid), ResourceStrings.GetString(2977)))
-        quantity = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.SalesGrid, GridRowHandleHelper.Apply(ApplicationContextHolder.Instance.MainForm.SalesGrid), ResourceStrings.GetString(10698)))
-        price = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.SalesGrid, GridRowHandleHelper.Apply(ApplicationContextHolder.Instance.MainForm.SalesGrid), ResourceStrings.GetString(2994)))
-        amount = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.SalesGrid, GridRowHandleHelper.Apply(ApplicationContextHolder.Instance.MainForm.SalesGrid), ResourceStrings.GetString(3057)))
+        detailValue1 = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.SalesGrid, GridRowHandleHelper.Apply(My.Forms.MainForm.SalesGrid), ResourceStrings.GetString(2958)))
+        detailValue2 = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.SalesGrid, GridRowHandleHelper.Apply(My.Forms.MainForm.SalesGrid), ResourceStrings.GetString(2977)))
+        quantity = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.SalesGrid, GridRowHandleHelper.Apply(My.Forms.MainForm.SalesGrid), ResourceStrings.GetString(10698)))
+        price = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.SalesGrid, GridRowHandleHelper.Apply(My.Forms.MainForm.SalesGrid), ResourceStrings.GetString(2994)))
+        amount = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.SalesGrid, GridRowHandleHelper.Apply(My.Forms.MainForm.SalesGrid), ResourceStrings.GetString(3057)))
         If BoolConverter.Apply(mainWindow.ShowDetailsCheck) Then
             Dim descriptionBox As DataDynamics.ActiveReports.TextBox = txtDescription
             ' The array size and the slot indexes all come from constants. They must agree,
