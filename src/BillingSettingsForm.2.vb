@@ -12,7 +12,7 @@ Partial Public NotInheritable Class BillingSettingsForm
 
         ' Or does not short-circuit, so all three checks always run on the text, even when an
         ' earlier one is already true.
-        If LikeMatcher.Compare(Me.txtField1.Text, "", IntConstantProvider.GetValue(10032) <> 0) = IntConstantProvider.GetValue(10036) Or InstanceHolder131.Check(Me.txtField1.Text) Or Channel.Measure(Me.txtField1.Text) = IntConstantProvider.GetValue(10040) Then
+        If LikeMatcher.Run(Me.txtField1.Text, "", IntConstantProvider.GetValue(10032) <> 0) = IntConstantProvider.GetValue(10036) Or InstanceHolder131.Run(Me.txtField1.Text) Or Channel.Invoke(Me.txtField1.Text) = IntConstantProvider.GetValue(10040) Then
             MessageBox.Show(ResourceStrings.GetString(21424), ResourceStrings.GetString(3322), CType(IntConstantProvider.GetValue(10044), System.Windows.Forms.MessageBoxButtons), CType(IntConstantProvider.GetValue(10048), System.Windows.Forms.MessageBoxIcon))
             ' Focus goes back to the rejected field so the user can correct it without closing the
             ' form.
@@ -36,7 +36,7 @@ Partial Public NotInheritable Class BillingSettingsForm
                         .AddWithValue(ResourceStrings.GetString(17861), Parser.Parse(Me.txtField9.Text))
                         ' The numeric field goes through DbNullConverter instead of Parser, unlike
                         ' the rate fields above.
-                        .AddWithValue(ResourceStrings.GetString(5398), DbNullConverter.Convert(Me.txtField10.Text))
+                        .AddWithValue(ResourceStrings.GetString(5398), DbNullConverter.Invoke(Me.txtField10.Text))
                         ' The checkbox state is stored as one of two provider values, not as a
                         ' Boolean.
                         .AddWithValue(ResourceStrings.GetString(14058), If(Me.chkOption1.Checked, IntConstantProvider.GetValue(10060), IntConstantProvider.GetValue(10056)))
@@ -62,7 +62,7 @@ Partial Public NotInheritable Class BillingSettingsForm
 
     Private Sub OnFormClosed(ByVal a As Object,
                              ByVal b As System.Windows.Forms.FormClosedEventArgs)
-        ProtectedInstanceHolder094.Run(Me)
+        ProtectedInstanceHolder094.Invoke(Me)
         PrintHelper09.Run(Me)
     End Sub
 

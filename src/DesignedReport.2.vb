@@ -60,7 +60,7 @@ Partial Public NotInheritable Class DesignedReport
     ''' Sets the number of rows for each page as it starts. The three steps run in order and each
     ''' may overwrite the one before, so reordering them changes which rule wins.
     ''' </summary>
-    Private Sub HandlePageStart(sender As Object, eventArgs As System.EventArgs)
+    Private Sub HandlePageStart(sender As Object, eventArgs As System.EventArgs) Handles MyBase.PageStart
         ' A reprinted copy reads one setting and every other print reads another. Only the low 8
         ' bits are tested, so a setting whose low byte is zero leaves the count from the previous
         ' page unchanged.

@@ -1,7 +1,7 @@
 Partial Public NotInheritable Class DesignedReport
     Inherits DataDynamics.ActiveReports.ActiveReport
 
-    Private Sub ApplyPageSettings(sender As Object, e As EventArgs)
+    Private Sub ApplyPageSettings(sender As Object, e As EventArgs) Handles MyBase.ReportStart
         Dim pageSetup As DataDynamics.ActiveReports.PageSettings = Me.PageSettings
         ' Portrait is set first so that only receipt type 1 switches to landscape; any other type
         ' keeps portrait with the default paper and margins.
@@ -26,17 +26,17 @@ Partial Public NotInheritable Class DesignedReport
                 pageSetup.PaperHeight = 8.2
         End Select
         ' Clears the design-time placeholder text so an unfilled field prints blank.
-        txtRowNumber.Text = ""
-        txtDescription.Text = ""
-        txtUnitPrice.Text = ""
-        txtQuantity.Text = ""
-        txtAmount.Text = ""
-        txtExtra1.Text = ""
-        lblExtra1.Text = ""
-        txtExtra2.Text = ""
-        txtExtra3.Text = ""
-        lblExtra2.Text = ""
-        lblExtra3.Text = ""
+        TenKH.Text = ""
+        DiaChi.Text = ""
+        GiaBieu.Text = ""
+        TieuThu.Text = ""
+        DinhMuc.Text = ""
+        NgayGiaoBaoTruoc3.Text = ""
+        Label39.Text = ""
+        Ngay.Text = ""
+        Thang.Text = ""
+        Label40.Text = ""
+        Label41.Text = ""
         ' _loadCount is Shared, so the middle branch adds to the value left by an earlier report,
         ' and when no branch matches the previous value stays.
         If ReportState.PrintBook AndAlso ReportState.BookAtEnd AndAlso Not ReportState.BookAtOffset Then
@@ -51,29 +51,29 @@ Partial Public NotInheritable Class DesignedReport
         ' print blank.
         If _loadCount > IntConstantProvider.GetInt32(16244) AndAlso _loadCount <= Len(form.BillRecord) Then
             If Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16256), Math.Min(Len(form.BillRecord), IntConstantProvider.GetInt32(16260))))) <> "" Then
-                txtBook.Text = Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16276), Math.Min(Len(form.BillRecord), IntConstantProvider.GetInt32(16280))))) & ResourceStrings.GetString(31130) & Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16284), Math.Min(Len(form.BillRecord), IntConstantProvider.GetInt32(16288))))) & ResourceStrings.GetString(31137)
+                Nam.Text = Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16276), Math.Min(Len(form.BillRecord), IntConstantProvider.GetInt32(16280))))) & ResourceStrings.GetString(31130) & Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16284), Math.Min(Len(form.BillRecord), IntConstantProvider.GetInt32(16288))))) & ResourceStrings.GetString(31137)
             Else
-                txtBook.Text = Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16292), Math.Min(Len(form.BillRecord), IntConstantProvider.GetInt32(16296)))))
+                Nam.Text = Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16292), Math.Min(Len(form.BillRecord), IntConstantProvider.GetInt32(16296)))))
             End If
-            txtBookCode.Text = Trim(Mid(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16300), Math.Min(Len(form.BillRecord), IntConstantProvider.GetInt32(16304))))
+            TextBox10.Text = Trim(Mid(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16300), Math.Min(Len(form.BillRecord), IntConstantProvider.GetInt32(16304))))
         Else
-            txtBook.Text = ""
-            txtBookCode.Text = ""
+            Nam.Text = ""
+            TextBox10.Text = ""
         End If
         ' Starting at -1 lets the first FetchRecord move to row 0.
         _pageIndex = -1
         _lastRowIndex = 0
     End Sub
 
-    Private Sub FetchRecord(sender As Object, e As DataDynamics.ActiveReports.ActiveReport.FetchEventArgs)
+    Private Sub FetchRecord(sender As Object, e As DataDynamics.ActiveReports.ActiveReport.FetchEventArgs) Handles MyBase.FetchData
         _pageIndex += 1
         ' Rows run from 0 to RowCount - 1, so a RowCount of 3 gives rows 0, 1 and 2, and a
         ' RowCount of 0 prints no detail.
         e.EOF = If(_pageIndex < ReportState.RowCount, False, True)
     End Sub
 
-    Private Sub FormatDetail(sender As Object, e As EventArgs)
-        txtRowNumber.Text = CStr(_pageIndex) & ResourceStrings.GetString(23865)
+    Private Sub FormatDetail(sender As Object, e As EventArgs) Handles Detail.Format
+        TenKH.Text = CStr(_pageIndex) & ResourceStrings.GetString(23865)
         Dim quantity, oldReading, newReading As Integer
         Dim unitPrice, amount As Double
         Dim form As MainForm = ReportContext.PageInfo.MainForm
@@ -85,17 +85,17 @@ Partial Public NotInheritable Class DesignedReport
         unitPrice = CDbl(SharedHolder051.ReadField(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16344), ResourceStrings.GetString(2994)))
         amount = CDbl(SharedHolder051.ReadField(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16348), ResourceStrings.GetString(3057)))
         If CBool(form.ShowMeterReadings) Then
-            txtDescription.Text = SettingsModule.Current.ItemName & ResourceStrings.GetString(31180) & Format(oldReading, ResourceStrings.GetString(11139)) & ResourceStrings.GetString(31185) & Format(newReading, ResourceStrings.GetString(11139)) & ResourceStrings.GetString(31192)
+            DiaChi.Text = SettingsModule.Current.ItemName & ResourceStrings.GetString(31180) & Format(oldReading, ResourceStrings.GetString(11139)) & ResourceStrings.GetString(31185) & Format(newReading, ResourceStrings.GetString(11139)) & ResourceStrings.GetString(31192)
         Else
-            txtDescription.Text = SettingsModule.Current.ItemName
+            DiaChi.Text = SettingsModule.Current.ItemName
         End If
-        txtQuantity.Text = Format(quantity, ResourceStrings.GetString(11139))
-        txtUnitPrice.Text = Format(unitPrice, ResourceStrings.GetString(11139))
-        txtAmount.Text = Format(amount, ResourceStrings.GetString(11139))
+        TieuThu.Text = Format(quantity, ResourceStrings.GetString(11139))
+        GiaBieu.Text = Format(unitPrice, ResourceStrings.GetString(11139))
+        DinhMuc.Text = Format(amount, ResourceStrings.GetString(11139))
         ' The printed amount is the unit price times the quantity, both parsed back from their
         ' formatted text, not the amount read above.
-        txtAmount.Text = Format(CDbl(txtUnitPrice.Text) * CDbl(txtQuantity.Text), ResourceStrings.GetString(11139))
+        DinhMuc.Text = Format(CDbl(GiaBieu.Text) * CDbl(TieuThu.Text), ResourceStrings.GetString(11139))
         ' The total adds the amount as printed.
-        _runningTotal += CDbl(txtAmount.Text)
+        _runningTotal += CDbl(DinhMuc.Text)
     End Sub
 End Class

@@ -1,83 +1,83 @@
 Partial Public NotInheritable Class DesignedReport
     Inherits DataDynamics.ActiveReports.ActiveReport
 
-    Private Sub PageHeaderFormat(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub PageHeaderFormat(ByVal sender As Object, ByVal e As EventArgs) Handles PageHeader.Format
         ' With no Else branch, a print mode outside these three leaves the title from the
         ' previous page in place.
         If ReportState.PrintMode = IntConstantProvider.GetInt32(16380) Then
-            ExportHelper81.Execute(txtReportTitle, "")
+            ExportHelper81.Execute(TextBox11, "")
         ElseIf ReportState.PrintMode = IntConstantProvider.GetInt32(16384) Then
-            ExportHelper81.Execute(txtReportTitle, ResourceStrings.GetString(31140))
+            ExportHelper81.Execute(TextBox11, ResourceStrings.GetString(31140))
         ElseIf ReportState.PrintMode = IntConstantProvider.GetInt32(16388) Then
-            ExportHelper81.Execute(txtReportTitle, ResourceStrings.GetString(31159))
+            ExportHelper81.Execute(TextBox11, ResourceStrings.GetString(31159))
         End If
         ' Both branches write the header line, so a blank tax code or phone clears whatever an
         ' earlier page showed.
         If LikeMatcher.Evaluate(SettingsModule.Current.PhoneNumber, "", IntConstantProvider.GetInt32(16392) <> 0) = IntConstantProvider.GetInt32(16396) Then
-            ExportHelper81.Execute(txtHeaderLine1, "")
+            ExportHelper81.Execute(NgayGiaoBaoTruoc4, "")
         Else
-            ExportHelper81.Execute(txtHeaderLine1, StringConcat.Evaluate(ResourceStrings.GetString(31060), SettingsModule.Current.PhoneNumber))
+            ExportHelper81.Execute(NgayGiaoBaoTruoc4, StringConcat.Evaluate(ResourceStrings.GetString(31060), SettingsModule.Current.PhoneNumber))
         End If
         If LikeMatcher.Evaluate(SettingsModule.Current.TaxCode, "", IntConstantProvider.GetInt32(16400) <> 0) = IntConstantProvider.GetInt32(16404) Then
-            ExportHelper81.Execute(txtHeaderLine2, "")
+            ExportHelper81.Execute(TextBox6, "")
         Else
-            ExportHelper81.Execute(txtHeaderLine2, StringConcat.Evaluate(ResourceStrings.GetString(31109), SettingsModule.Current.TaxCode))
+            ExportHelper81.Execute(TextBox6, StringConcat.Evaluate(ResourceStrings.GetString(31109), SettingsModule.Current.TaxCode))
         End If
-        ExportHelper81.Execute(txtCycle, Directory.Execute(ReportContext.PageInfo.Data.CycleName))
+        ExportHelper81.Execute(Ngay, Directory.Invoke(ReportContext.PageInfo.Data.CycleName))
         ' The test reads Remark but the text shown comes from RemarkText, so a change to
         ' either field affects this branch.
-        If If(LikeMatcher.Evaluate(ExportHelper07.Execute(ReportContext.PageInfo.Data.Remark), "", IntConstantProvider.GetInt32(16408) <> 0) = IntConstantProvider.GetInt32(16412), 1, 0) = IntConstantProvider.GetInt32(16416) Then
-            ExportHelper81.Execute(txtRemark, TextSanitizer.Execute(ReportContext.PageInfo.Data.RemarkText))
+        If If(LikeMatcher.Evaluate(ExportHelper07.Invoke(ReportContext.PageInfo.Data.Remark), "", IntConstantProvider.GetInt32(16408) <> 0) = IntConstantProvider.GetInt32(16412), 1, 0) = IntConstantProvider.GetInt32(16416) Then
+            ExportHelper81.Execute(Thang, TextSanitizer.Invoke(ReportContext.PageInfo.Data.RemarkText))
         Else
-            ExportHelper81.Execute(txtRemark, "")
+            ExportHelper81.Execute(Thang, "")
         End If
     End Sub
 
-    Private Sub DetailFormat(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub DetailFormat(ByVal sender As Object, ByVal e As EventArgs) Handles PageFooter.Format
         ' The figures and the words are built from _runningTotal as it stands when this line
         ' is formatted.
-        ExportHelper81.Execute(txtRunningTotal, FormatHelper.Evaluate(_runningTotal, ResourceStrings.GetString(11139)))
-        ExportHelper16.Execute(txtTotalInWords, MessageFormatter.Evaluate(ResourceStrings.GetString(31174), IniUtilities.ParseDelimitedText(SentinelHolder080.Evaluate(_runningTotal)), ResourceStrings.GetString(31177)))
-        ExportHelper81.Execute(txtCompanyName, SettingsModule.Current.CompanyName)
-        ExportHelper81.Execute(txtCompanyAddress, SettingsModule.Current.CompanyAddress)
-        ExportHelper81.Execute(txtCompanyBranch, SettingsModule.Current.CompanyBranch)
-        ExportHelper16.Execute(txtCompanyLine1, SettingsModule.Current.HeaderText1)
-        ExportHelper16.Execute(txtCompanyLine2, SettingsModule.Current.HeaderText2)
-        ExportHelper16.Execute(txtCompanyLine3, SettingsModule.Current.HeaderText3)
+        ExportHelper81.Execute(NgayGiaoBaoTruoc3, FormatHelper.Invoke(_runningTotal, ResourceStrings.GetString(11139)))
+        ExportHelper16.Execute(Label39, MessageFormatter.Invoke(ResourceStrings.GetString(31174), IniUtilities.ParseDelimitedText(SentinelHolder080.Invoke(_runningTotal)), ResourceStrings.GetString(31177)))
+        ExportHelper81.Execute(TextBox7, SettingsModule.Current.CompanyName)
+        ExportHelper81.Execute(TextBox8, SettingsModule.Current.CompanyAddress)
+        ExportHelper81.Execute(NgayGiaoBaoThang, SettingsModule.Current.CompanyBranch)
+        ExportHelper16.Execute(Label40, SettingsModule.Current.HeaderText1)
+        ExportHelper16.Execute(Label41, SettingsModule.Current.HeaderText2)
+        ExportHelper16.Execute(Label38, SettingsModule.Current.HeaderText3)
         ' Every path below sets the logo's visibility and all three company lines, so no
         ' detail line inherits the layout of the one before.
         If If(LikeMatcher.Evaluate(SettingsModule.Current.LogoFileName, "", IntConstantProvider.GetInt32(16420) <> 0) = IntConstantProvider.GetInt32(16424), 1, 0) = IntConstantProvider.GetInt32(16428) Then
-            If SharedHolder131.Evaluate(StringConcat.Evaluate(SqliteDatabase.ConnectionTag, SettingsModule.Current.LogoFileName)) Then
+            If SharedHolder131.Execute(StringConcat.Evaluate(SqliteDatabase.ConnectionTag, SettingsModule.Current.LogoFileName)) Then
                 ' The image is loaded only after the existence check, so a missing file falls
                 ' to the Else branch instead.
-                PropertyWriter.Execute(picLogo, PrintHelper31.Evaluate(StringConcat.Evaluate(SqliteDatabase.ConnectionTag, SettingsModule.Current.LogoFileName)))
-                DefaultValueSetter.Execute(picLogo, IntConstantProvider.GetInt32(16432) <> 0)
-                SentinelHolder071.Execute(txtCompanyLine1, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16436)))
-                SentinelHolder071.Execute(txtCompanyLine2, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16440)))
-                SentinelHolder071.Execute(txtCompanyLine3, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16444)))
+                PropertyWriter.Invoke(Picture1, PrintHelper31.Execute(StringConcat.Evaluate(SqliteDatabase.ConnectionTag, SettingsModule.Current.LogoFileName)))
+                DefaultValueSetter.Execute(Picture1, IntConstantProvider.GetInt32(16432) <> 0)
+                SentinelHolder071.Execute(Label40, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16436)))
+                SentinelHolder071.Execute(Label41, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16440)))
+                SentinelHolder071.Execute(Label38, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16444)))
             Else
-                DefaultValueSetter.Execute(picLogo, IntConstantProvider.GetInt32(16448) <> 0)
-                SentinelHolder071.Execute(txtCompanyLine1, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16452)))
-                SentinelHolder071.Execute(txtCompanyLine2, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16456)))
-                SentinelHolder071.Execute(txtCompanyLine3, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16460)))
+                DefaultValueSetter.Execute(Picture1, IntConstantProvider.GetInt32(16448) <> 0)
+                SentinelHolder071.Execute(Label40, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16452)))
+                SentinelHolder071.Execute(Label41, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16456)))
+                SentinelHolder071.Execute(Label38, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16460)))
             End If
         Else
-            DefaultValueSetter.Execute(picLogo, IntConstantProvider.GetInt32(16464) <> 0)
-            SentinelHolder071.Execute(txtCompanyLine1, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16468)))
-            SentinelHolder071.Execute(txtCompanyLine2, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16472)))
-            SentinelHolder071.Execute(txtCompanyLine3, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16476)))
+            DefaultValueSetter.Execute(Picture1, IntConstantProvider.GetInt32(16464) <> 0)
+            SentinelHolder071.Execute(Label40, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16468)))
+            SentinelHolder071.Execute(Label41, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16472)))
+            SentinelHolder071.Execute(Label38, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(16476)))
         End If
-        DefaultValueSetter.Execute(lblFooter, IntConstantProvider.GetInt32(16480) <> 0)
-        DefaultValueSetter.Execute(txtRunningTotal, IntConstantProvider.GetInt32(16484) <> 0)
-        DefaultValueSetter.Execute(txtTotalInWords, IntConstantProvider.GetInt32(16488) <> 0)
+        DefaultValueSetter.Execute(Label32, IntConstantProvider.GetInt32(16480) <> 0)
+        DefaultValueSetter.Execute(NgayGiaoBaoTruoc3, IntConstantProvider.GetInt32(16484) <> 0)
+        DefaultValueSetter.Execute(Label39, IntConstantProvider.GetInt32(16488) <> 0)
         ' Both branches set both labels, so one record's choice never carries over to the
         ' next.
-        If BoolConverter.Execute(ReportContext.PageInfo.Data.ShowExtras) Then
-            DefaultValueSetter.Execute(lblOptional1, IntConstantProvider.GetInt32(16492) <> 0)
-            DefaultValueSetter.Execute(lblOptional2, IntConstantProvider.GetInt32(16496) <> 0)
+        If BoolConverter.Invoke(ReportContext.PageInfo.Data.ShowExtras) Then
+            DefaultValueSetter.Execute(Label42, IntConstantProvider.GetInt32(16492) <> 0)
+            DefaultValueSetter.Execute(Label37, IntConstantProvider.GetInt32(16496) <> 0)
         Else
-            DefaultValueSetter.Execute(lblOptional1, IntConstantProvider.GetInt32(16500) <> 0)
-            DefaultValueSetter.Execute(lblOptional2, IntConstantProvider.GetInt32(16504) <> 0)
+            DefaultValueSetter.Execute(Label42, IntConstantProvider.GetInt32(16500) <> 0)
+            DefaultValueSetter.Execute(Label37, IntConstantProvider.GetInt32(16504) <> 0)
         End If
     End Sub
 

@@ -39,7 +39,7 @@ Partial Public Class EntryForm
             Dim cHead As MainForm = My.Forms.MainForm
             ' The meter number must be set before LoadRecords runs, because it is the only query
             ' parameter.
-            _meterNumber = PrintHelper06.Run(TextConverter.Invoke(ExportHelper22.Invoke(cHead.MeterCodeText, PositionReader.Invoke(cHead.MeterCodeText), LengthAdjuster.Invoke(ProtectedInstanceHolder105.Invoke(cHead.MeterCodeText), IntConstantProvider.GetInt(2288)))))
+            _meterNumber = PrintHelper06.Run(ObjectTextConverter.Invoke(ExportHelper22.Invoke(cHead.MeterCodeText, RowHandleReader.Invoke(cHead.MeterCodeText), LengthAdjuster.Invoke(ProtectedInstanceHolder105.Invoke(cHead.MeterCodeText), IntConstantProvider.GetInt(2288)))))
             cHead = Nothing
             Call LoadRecords()
         End If
@@ -62,7 +62,7 @@ Partial Public Class EntryForm
         ProtectedInstanceHolder079.Invoke(txtUsage, ResourceStrings.GetString(2792))
         ProtectedInstanceHolder079.Invoke(txtUnitPrice, FormatHelper.Run(SettingsModule.Current.DefaultRate, ResourceStrings.GetString(2792)))
         ProtectedInstanceHolder079.Invoke(txtAmount, ResourceStrings.GetString(2792))
-        ValueAssigner.Invoke(dtpBillDate, SentinelHolder018.Run())
+        ValueAssigner.Invoke(dtpBillDate, SentinelHolder018.Execute())
         ' The editability and colours of the amount box depend on the fixed-charge box. Keep these
         ' two branches matching the ones in LoadRecords.
         If BoolConverter.Invoke(chkFixedCharge) Then
@@ -91,23 +91,23 @@ Partial Public Class EntryForm
                         If ExportHelper10.Invoke(ProtectedInstanceHolder080.Invoke(TableSelector.Invoke(TablesReader.Invoke(ds), IntConstantProvider.GetInt(2304)))) > IntConstantProvider.GetInt(2308) Then
 
                             Dim row As DataRow = ExportHelper48.Invoke(ProtectedInstanceHolder080.Invoke(TableSelector.Invoke(TablesReader.Invoke(ds), IntConstantProvider.GetInt(2312))), IntConstantProvider.GetInt(2316))
-                            ProtectedInstanceHolder079.Invoke(txtMeterCode, TextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(2899))))
+                            ProtectedInstanceHolder079.Invoke(txtMeterCode, ObjectTextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(2899))))
                             SharedHolder084.Invoke(txtMeterCode, ExportHelper07.Invoke(txtMeterCode))
-                            ProtectedInstanceHolder079.Invoke(txtConsumerName, TextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(2924))))
+                            ProtectedInstanceHolder079.Invoke(txtConsumerName, ObjectTextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(2924))))
                             SharedHolder084.Invoke(txtConsumerName, Parser.Invoke(ExportHelper07.Invoke(txtConsumerName)))
-                            ProtectedInstanceHolder079.Invoke(txtAddress, TextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(2943))))
-                            ProtectedInstanceHolder079.Invoke(txtOldReading, FormatHelper.Run(DbNullConverter.Run(TextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(2958)))), ResourceStrings.GetString(2792)))
-                            ProtectedInstanceHolder079.Invoke(txtNewReading, FormatHelper.Run(DbNullConverter.Run(TextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(2977)))), ResourceStrings.GetString(2792)))
+                            ProtectedInstanceHolder079.Invoke(txtAddress, ObjectTextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(2943))))
+                            ProtectedInstanceHolder079.Invoke(txtOldReading, FormatHelper.Run(DbNullConverter.Run(ObjectTextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(2958)))), ResourceStrings.GetString(2792)))
+                            ProtectedInstanceHolder079.Invoke(txtNewReading, FormatHelper.Run(DbNullConverter.Run(ObjectTextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(2977)))), ResourceStrings.GetString(2792)))
 
                             ' Units are worked out from the text already placed in the two reading
                             ' boxes, so this line must come after both are filled. For example,
                             ' current 1250 minus previous 1180 gives 70.
                             ProtectedInstanceHolder079.Invoke(txtUsage, FormatHelper.Run(DbNullConverter.Run(ExportHelper07.Invoke(txtNewReading)) - DbNullConverter.Run(ExportHelper07.Invoke(txtOldReading)), ResourceStrings.GetString(2792)))
 
-                            ProtectedInstanceHolder079.Invoke(txtUnitPrice, FormatHelper.Run(DbNullConverter.Run(TextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(2994)))), ResourceStrings.GetString(2792)))
-                            Decoder.Invoke(chkFixedCharge, IniUtilities.IsEmptyText(TextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(3013)))))
-                            Decoder.Invoke(chkArrears, IniUtilities.IsEmptyText(TextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(3036)))))
-                            ProtectedInstanceHolder079.Invoke(txtAmount, FormatHelper.Run(DbNullConverter.Run(TextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(3057)))), ResourceStrings.GetString(2792)))
+                            ProtectedInstanceHolder079.Invoke(txtUnitPrice, FormatHelper.Run(DbNullConverter.Run(ObjectTextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(2994)))), ResourceStrings.GetString(2792)))
+                            Decoder.Invoke(chkFixedCharge, IniUtilities.IsEmptyText(ObjectTextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(3013)))))
+                            Decoder.Invoke(chkArrears, IniUtilities.IsEmptyText(ObjectTextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(3036)))))
+                            ProtectedInstanceHolder079.Invoke(txtAmount, FormatHelper.Run(DbNullConverter.Run(ObjectTextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(3057)))), ResourceStrings.GetString(2792)))
 
                             ' This must run after the fixed-charge box is set from the row,
                             ' because the amount box styling is chosen from that box.
@@ -122,9 +122,9 @@ Partial Public Class EntryForm
                                 ProtectedInstanceHolder109.Invoke(txtAmount, PrintHelper03.Run())
                                 ProtectedInstanceHolder066.Invoke(txtAmount, ReadOnlyForeColorProvider.Run())
                             End If
-                            DateValueSetter.Invoke(dtpBillDate, InstanceHolder128.Run(IniUtilities.ParseDateText(TextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(3074))))))
-                            ProtectedInstanceHolder079.Invoke(txtRemarks, TextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(3097))))
-                            Decoder.Invoke(chkPaid, IniUtilities.IsEmptyText(TextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(3114)))))
+                            DateValueSetter.Invoke(dtpBillDate, InstanceHolder128.Run(IniUtilities.ParseDateText(ObjectTextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(3074))))))
+                            ProtectedInstanceHolder079.Invoke(txtRemarks, ObjectTextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(3097))))
+                            Decoder.Invoke(chkPaid, IniUtilities.IsEmptyText(ObjectTextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(3114)))))
                             row = Nothing
                         Else
                             ' When no record is found, only a message is shown. The fields keep

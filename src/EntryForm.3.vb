@@ -81,12 +81,12 @@ Partial Public NotInheritable Class EntryForm
             ExportHelper18.Invoke(txtMeterCode)
         Else
             Dim normalizedName As String = NormalizedTextReader.Invoke(ExportHelper07.Invoke(txtConsumerName))
-            Dim stringsType As Type = InstanceHolder030.Run(VisualBasicStringsTypeAccess.GetHandle())
+            Dim stringsType As Type = InstanceHolder030.Invoke(VisualBasicStringsTypeAccess.GetHandle())
             Dim memberName As String = ResourceStrings.GetString(3345)
             args = ObjectArrayFactory.Create(IntConstantProvider.GetValue(2460))
             Dim argIndex As Integer = IntConstantProvider.GetValue(2464)
             nameBox = txtConsumerName
-            args(argIndex) = HandlerOwnerResolver.Run(ExportHelper80.Invoke(nameBox))
+            args(argIndex) = HandlerOwnerResolver.Run(ExportHelper07.Invoke(nameBox))
             copyBack = BoolArrayFactory.Create(IntConstantProvider.GetValue(2468))
             copyBack(IntConstantProvider.GetValue(2472)) = IntConstantProvider.GetValue(2476) <> 0
             Dim callResult As Object = SharedHolder114.Run(Nothing, stringsType, memberName, args, Nothing, Nothing, copyBack)

@@ -42,7 +42,7 @@ Public NotInheritable Class IniFile
         entryPattern = PrintHelper37.Call(ResourceStrings.GetString(294), CType(IntConstantProvider.GetValue(220), RegexOptions))
         Do While If(StreamEnd.Invoke(reader), 1, 0) = IntConstantProvider.GetValue(276)
             line = LineReader.Invoke(reader)
-            j = (If(LikeMatcher.Call(line, String.Empty, IntConstantProvider.GetValue(224) <> 0) = IntConstantProvider.GetValue(228), 1, 0) = IntConstantProvider.GetValue(232))
+            j = (If(LikeMatcher.Run(line, String.Empty, IntConstantProvider.GetValue(224) <> 0) = IntConstantProvider.GetValue(228), 1, 0) = IntConstantProvider.GetValue(232))
             If j Then
                 found = MatchHolder.Resource
                 j = MatchSuccess.Invoke(RegexMatcher.Invoke(commentPattern, line))
@@ -111,7 +111,7 @@ Public NotInheritable Class IniFile
                     entryEnumerator = SentinelHolder092.Invoke(currentSection.Entries)
                     Do While SentinelHolder026.Invoke(entryEnumerator)
                         currentEntry = CType(EnumeratorCurrent.Invoke(entryEnumerator), Section.Entry)
-                        g = (If(LikeMatcher.Call(currentEntry.Value, String.Empty, IntConstantProvider.GetValue(284) <> 0) = IntConstantProvider.GetValue(288), 1, 0) = IntConstantProvider.GetValue(292))
+                        g = (If(LikeMatcher.Run(currentEntry.Value, String.Empty, IntConstantProvider.GetValue(284) <> 0) = IntConstantProvider.GetValue(288), 1, 0) = IntConstantProvider.GetValue(292))
                         If g Then
                             PrintHelper24.Call(Converter.Call(ResourceStrings.GetString(632), currentEntry.Name, currentEntry.Value))
                             ExportHelper36.Invoke(writer, Converter.Call(ResourceStrings.GetString(673), currentEntry.Name, currentEntry.Value))
@@ -174,7 +174,7 @@ Public NotInheritable Class IniFile
                 Return IntConstantProvider.GetValue(308) <> 0
             Catch ex As Exception
                 PrintHelper14.Call(ex)
-                PrintHelper24.Call(ExceptionText.Invoke(ex))
+                PrintHelper24.Call(ExceptionMessageReader.Invoke(ex))
                 SharedHolder028.Call()
             End Try
         End If
@@ -332,7 +332,7 @@ Public NotInheritable Class IniFile
                     Return IntConstantProvider.GetValue(384) <> 0
                 Catch ex As Exception
                     PrintHelper14.Call(ex)
-                    PrintHelper24.Call(ExceptionText.Invoke(ex))
+                    PrintHelper24.Call(ExceptionMessageReader.Invoke(ex))
                     SharedHolder028.Call()
                 End Try
             End If
@@ -380,7 +380,7 @@ Public NotInheritable Class IniFile
                     Return IntConstantProvider.GetValue(416) <> 0
                 Catch ex As Exception
                     PrintHelper14.Call(ex)
-                    PrintHelper24.Call(ExceptionText.Invoke(ex))
+                    PrintHelper24.Call(ExceptionMessageReader.Invoke(ex))
                     SharedHolder028.Call()
                 End Try
             End If
@@ -457,7 +457,7 @@ Public NotInheritable Class IniFile
                         Return IntConstantProvider.GetValue(444) <> 0
                     Catch ex As Exception
                         PrintHelper14.Call(ex)
-                        PrintHelper24.Call(ExceptionText.Invoke(ex))
+                        PrintHelper24.Call(ExceptionMessageReader.Invoke(ex))
                         SharedHolder028.Call()
                     End Try
                 End If

@@ -49,7 +49,7 @@ Module IniUtilities
     End Function
 
     Public Function NormalizeText(ByVal Text As String) As String
-        Text = NormalizedTextReader.Run(Text)
+        Text = NormalizedTextReader.Invoke(Text)
         ' Three different substrings are all replaced by the same text, so they come out
         ' identical. The check below may append that text once more, depending on the end of
         ' Result.
@@ -157,7 +157,7 @@ Module IniUtilities
             Next
             Result = StringConcat.Invoke(Result, ResourceStrings.GetString(23909))
         End If
-        FirstPart = Queue.Invoke(Factory.Invoke(FirstPart, IntConstantProvider.GetInt(11384)))
+        FirstPart = Queue.Run(Factory.Invoke(FirstPart, IntConstantProvider.GetInt(11384)))
         For Index = IntConstantProvider.GetInt(11388) To DefaultValueHolder.Invoke(FirstPart) Step IntConstantProvider.GetInt(11412)
             Check = If(DbNullConverter.Invoke(Outline.Invoke(FirstPart, Index, IntConstantProvider.GetInt(11392))) = IntConstantProvider.GetNumber(11396), 1, 0) = IntConstantProvider.GetInt(11404)
             If Check Then Result = MessageFormatter.Invoke(Result, GetDigitText(SentinelHolder098.Invoke(Outline.Invoke(FirstPart, Index, IntConstantProvider.GetInt(11408)))), Places(DefaultValueHolder.Invoke(FirstPart) - Index))
@@ -230,7 +230,7 @@ Module IniUtilities
 
     Public Function IsValidImageFile(ByVal pic As String) As Boolean
         Try
-            Dim imgdata As Image = PrintHelper31.Invoke(pic)
+            Dim imgdata As Image = PrintHelper31.Execute(pic)
         Catch ex As OutOfMemoryException
             Return IntConstantProvider.GetInt(11572) <> 0
         End Try
@@ -298,7 +298,7 @@ Module IniUtilities
     Public Function GetDayOfWeekIndex() As Byte
         Dim DayValue As Integer
         Dim Today As Date = PrintHelper05.Invoke()
-        DayValue = DateToInt.Invoke(Today)
+        DayValue = DateOrdinalCalculator.Invoke(Today)
         ' CByte raises OverflowException if the difference is negative or above 255.
         Return CByte(DayValue - IntConstantProvider.GetInt(11620))
     End Function

@@ -58,7 +58,7 @@ Partial Public NotInheritable Class InventoryReport
     ''' comparison with PrintSettings.MaxRecords sees the new value, and whether rows keep coming
     ''' depends on that value.
     ''' </summary>
-    Private Sub HandleFetch(ByVal sender As Object, ByVal e As DataDynamics.ActiveReports.ActiveReport.FetchEventArgs)
+    Private Sub HandleFetch(ByVal sender As Object, ByVal e As DataDynamics.ActiveReports.ActiveReport.FetchEventArgs) Handles MyBase.FetchData
         _currentRecordId += IntConstantProvider.GetValue(14572)
         ' The comparison is turned into 1 or 0 so it can be matched against a provider value;
         ' which branch means "below the limit" depends on that value.
@@ -72,15 +72,15 @@ Partial Public NotInheritable Class InventoryReport
     End Sub
 
     ''' <summary>
-    ''' Runs at the start of each report run and either resets _instanceLimit or steps it, so the
+    ''' Runs at the start of each report run and either resets _itemCount or steps it, so the
     ''' counter carries over between runs instead of starting fresh each time.
     ''' </summary>
-    Private Sub HandleReportStart(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub HandleReportStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ReportStart
         ' The bound, the reset value and the step all come from IntConstantProvider.
-        If If(_instanceLimit < IntConstantProvider.GetValue(14588), 1, 0) = IntConstantProvider.GetValue(14592) Then
-            _instanceLimit = IntConstantProvider.GetValue(14596)
+        If If(_itemCount < IntConstantProvider.GetValue(14588), 1, 0) = IntConstantProvider.GetValue(14592) Then
+            _itemCount = IntConstantProvider.GetValue(14596)
         Else
-            _instanceLimit += IntConstantProvider.GetValue(14600)
+            _itemCount += IntConstantProvider.GetValue(14600)
         End If
     End Sub
 

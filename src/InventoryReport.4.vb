@@ -5,7 +5,7 @@ Partial Public NotInheritable Class InventoryReport
     ''' Sets up paper and margins from the paper selector on the main window, then blanks the fields
     ''' the other handlers fill.
     ''' </summary>
-    Private Sub ConfigurePage(sender As Object, e As EventArgs)
+    Private Sub ConfigurePage(sender As Object, e As EventArgs) Handles MyBase.ReportStart
         Dim c As DataDynamics.ActiveReports.PageSettings = ExportHelper77.Invoke(Me)
         ' This is applied before the Select, so it holds for every selector value, including ones
         ' other than 0 and 1.
@@ -34,91 +34,91 @@ Partial Public NotInheritable Class InventoryReport
         c = SharedHolder073.ReportPageSettings
         ' These are the same labels that FillHeaderFields and FillSummaryFields write to. If this
         ' handler ran after them, it would wipe their values.
-        ExportHelper81.Invoke(lbTenChiNhanh, "")
-        ExportHelper81.Invoke(lbTenDonVi, "")
-        ExportHelper81.Invoke(lbDiaChi, "")
-        ExportHelper81.Invoke(lbDienThoai, "")
-        ExportHelper81.Invoke(lbFax, "")
-        ExportHelper81.Invoke(lbTongTien, "")
-        ExportHelper16.Invoke(lbTongSo, "")
-        ExportHelper81.Invoke(lbMaSoThue, "")
-        ExportHelper81.Invoke(lbEmail1, "")
-        ExportHelper16.Invoke(lbKyHieu3, "")
-        ExportHelper16.Invoke(lbChucVu3, "")
+        ExportHelper81.Invoke(txt_customer_name, "")
+        ExportHelper81.Invoke(txt_account_no, "")
+        ExportHelper81.Invoke(txt_address, "")
+        ExportHelper81.Invoke(txt_account_name, "")
+        ExportHelper81.Invoke(txt_cycle_name, "")
+        ExportHelper81.Invoke(txt_page_no, "")
+        ExportHelper16.Invoke(Label16, "")
+        ExportHelper81.Invoke(txt_route_name, "")
+        ExportHelper81.Invoke(txt_grand_total_amount, "")
+        ExportHelper16.Invoke(Label17, "")
+        ExportHelper16.Invoke(Label18, "")
     End Sub
 
-    Private Sub FillHeaderFields(sender As Object, e As EventArgs)
-        ExportHelper81.Invoke(lbHeaderTenChiNhanh, SettingsModule.Current.CompanyBranch)
-        ExportHelper81.Invoke(lbHeaderTenDonVi, SettingsModule.Current.CompanyName)
-        ExportHelper81.Invoke(lbHeaderDiaChi, SettingsModule.Current.CompanyAddress)
-        ExportHelper81.Invoke(lbHeaderDienThoai, StringConcat.Evaluate(ResourceStrings.GetString(31060), SettingsModule.Current.PhoneNumber))
-        ExportHelper81.Invoke(lbHeaderFax, StringConcat.Evaluate(ResourceStrings.GetString(31429), SettingsModule.Current.TaxCode))
+    Private Sub FillHeaderFields(sender As Object, e As EventArgs) Handles PageHeader.Format
+        ExportHelper81.Invoke(txt_customer_name, SettingsModule.Current.CompanyBranch)
+        ExportHelper81.Invoke(txt_account_no, SettingsModule.Current.CompanyName)
+        ExportHelper81.Invoke(txt_address, SettingsModule.Current.CompanyAddress)
+        ExportHelper81.Invoke(txt_account_name, StringConcat.Evaluate(ResourceStrings.GetString(31060), SettingsModule.Current.PhoneNumber))
+        ExportHelper81.Invoke(txt_cycle_name, StringConcat.Evaluate(ResourceStrings.GetString(31429), SettingsModule.Current.TaxCode))
         ' The company name and address, tax code and e-mail come from the main window, not from
         ' SettingsModule.
         Dim c As MainForm
         c = My.Forms.MainForm
-        ExportHelper81.Invoke(lbCompanyNameTCT, StringHelper1.Invoke(ExportHelper22.Invoke(c.CompanyInfo, StringHelper2.Invoke(c.CompanyInfo), StringHelper3.Invoke(ProtectedInstanceHolder105.Invoke(c.CompanyInfo), ResourceStrings.GetString(2899)))))
-        ExportHelper81.Invoke(lbCompanyAddressTCT, StringHelper1.Invoke(ExportHelper22.Invoke(c.CompanyInfo, StringHelper2.Invoke(c.CompanyInfo), StringHelper3.Invoke(ProtectedInstanceHolder105.Invoke(c.CompanyInfo), ResourceStrings.GetString(2943)))))
-        ExportHelper81.Invoke(lbMaSoThue, Directory.Invoke(c.TaxCode))
-        ExportHelper81.Invoke(lbEmail1, TextSanitizer.Invoke(c.EmailAddress))
+        ExportHelper81.Invoke(txt_price, ObjectTextConverter.Invoke(ExportHelper22.Invoke(c.CompanyInfo, RowHandleReader.Invoke(c.CompanyInfo), StringHelper3.Invoke(ProtectedInstanceHolder105.Invoke(c.CompanyInfo), ResourceStrings.GetString(2899)))))
+        ExportHelper81.Invoke(txt_normal_latrine_rate, ObjectTextConverter.Invoke(ExportHelper22.Invoke(c.CompanyInfo, RowHandleReader.Invoke(c.CompanyInfo), StringHelper3.Invoke(ProtectedInstanceHolder105.Invoke(c.CompanyInfo), ResourceStrings.GetString(2943)))))
+        ExportHelper81.Invoke(txt_route_name, Directory.Invoke(c.TaxCode))
+        ExportHelper81.Invoke(txt_grand_total_amount, TextSanitizer.Invoke(c.EmailAddress))
         Dim flag As Boolean
         c = SettingsHolder.Selection
-        ' Each report mode gives lbCCuTroNV its own text: blank for the first mode and a resource
+        ' Each report mode gives txt_cr_no its own text: blank for the first mode and a resource
         ' string for each of the next two. Any other mode leaves the label's current text as it
         ' is.
         flag = (PrintSettings.ReportMode = IntConstantProvider.GetInt32(14668))
         If flag Then
-            ExportHelper81.Invoke(lbCCuTroNV, "")
+            ExportHelper81.Invoke(txt_cr_no, "")
         Else
             flag = PrintSettings.ReportMode = IntConstantProvider.GetInt32(14672)
             If flag Then
-                ExportHelper81.Invoke(lbCCuTroNV, ResourceStrings.GetString(31448))
+                ExportHelper81.Invoke(txt_cr_no, ResourceStrings.GetString(31448))
             Else
                 flag = PrintSettings.ReportMode = IntConstantProvider.GetInt32(14676)
                 If flag Then
-                    ExportHelper81.Invoke(lbCCuTroNV, ResourceStrings.GetString(31463))
+                    ExportHelper81.Invoke(txt_cr_no, ResourceStrings.GetString(31463))
                 End If
             End If
         End If
     End Sub
 
-    Private Sub FillSummaryFields(sender As Object, e As EventArgs)
-        ExportHelper81.Invoke(lbTongTien, FormatHelper.Evaluate(_runningTotal, ResourceStrings.GetString(11139)))
+    Private Sub FillSummaryFields(sender As Object, e As EventArgs) Handles PageFooter.Format
+        ExportHelper81.Invoke(txt_page_no, FormatHelper.Invoke(_runningTotal, ResourceStrings.GetString(11139)))
         ' Writes the total in words between two fixed resource strings, using the same
-        ' _runningTotal as lbTongTien so figures and words always agree.
-        ExportHelper16.Invoke(lbTongSo, MessageFormatter.Evaluate(ResourceStrings.GetString(31174), IniUtilities.ParseDelimitedText(SentinelHolder080.Evaluate(_runningTotal)), ResourceStrings.GetString(31177)))
-        ExportHelper16.Invoke(lbKyHieu3, SettingsModule.Current.HeaderText1)
-        ExportHelper16.Invoke(lbChucVu3, SettingsModule.Current.HeaderText2)
-        ExportHelper16.Invoke(lbTenHienThi3, SettingsModule.Current.HeaderText3)
-        ' Every branch below writes lbFooterName3 and all three signer labels. This means the
+        ' _runningTotal as txt_page_no so figures and words always agree.
+        ExportHelper16.Invoke(Label16, MessageFormatter.Invoke(ResourceStrings.GetString(31174), IniUtilities.ParseDelimitedText(SentinelHolder080.Invoke(_runningTotal)), ResourceStrings.GetString(31177)))
+        ExportHelper16.Invoke(Label17, SettingsModule.Current.HeaderText1)
+        ExportHelper16.Invoke(Label18, SettingsModule.Current.HeaderText2)
+        ExportHelper16.Invoke(Label19, SettingsModule.Current.HeaderText3)
+        ' Every branch below writes Picture1 and all three signer labels. This means the
         ' signer layout never carries over from an earlier run.
         If If(LikeMatcher.Evaluate(SettingsModule.Current.LogoFileName, "", IntConstantProvider.GetInt32(14680) <> 0) = IntConstantProvider.GetInt32(14684), 1, 0) = IntConstantProvider.GetInt32(14688) Then
             ' The path is SqliteDatabase.ConnectionTag joined with SignatureFile. The check and
             ' the image load must build the same string.
-            If SharedHolder131.Evaluate(StringConcat.Evaluate(SqliteDatabase.ConnectionTag, SettingsModule.Current.LogoFileName)) Then
-                PropertyWriter.Invoke(lbFooterName3, PrintHelper31.Evaluate(StringConcat.Evaluate(SqliteDatabase.ConnectionTag, SettingsModule.Current.LogoFileName)))
-                DefaultValueSetter.Invoke(lbFooterName3, (IntConstantProvider.GetInt32(14692) <> 0))
-                SentinelHolder071.Invoke(lbKyHieu3, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(14696)))
-                SentinelHolder071.Invoke(lbChucVu3, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(14700)))
-                SentinelHolder071.Invoke(lbTenHienThi3, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(14704)))
+            If SharedHolder131.Execute(StringConcat.Evaluate(SqliteDatabase.ConnectionTag, SettingsModule.Current.LogoFileName)) Then
+                PropertyWriter.Invoke(Picture1, PrintHelper31.Execute(StringConcat.Evaluate(SqliteDatabase.ConnectionTag, SettingsModule.Current.LogoFileName)))
+                DefaultValueSetter.Invoke(Picture1, (IntConstantProvider.GetInt32(14692) <> 0))
+                SentinelHolder071.Invoke(Label17, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(14696)))
+                SentinelHolder071.Invoke(Label18, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(14700)))
+                SentinelHolder071.Invoke(Label19, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(14704)))
             Else
-                DefaultValueSetter.Invoke(lbFooterName3, (IntConstantProvider.GetInt32(14708) <> 0))
-                SentinelHolder071.Invoke(lbKyHieu3, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(14712)))
-                SentinelHolder071.Invoke(lbChucVu3, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(14716)))
-                SentinelHolder071.Invoke(lbTenHienThi3, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(14720)))
+                DefaultValueSetter.Invoke(Picture1, (IntConstantProvider.GetInt32(14708) <> 0))
+                SentinelHolder071.Invoke(Label17, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(14712)))
+                SentinelHolder071.Invoke(Label18, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(14716)))
+                SentinelHolder071.Invoke(Label19, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(14720)))
             End If
         Else
-            DefaultValueSetter.Invoke(lbFooterName3, (IntConstantProvider.GetInt32(14724) <> 0))
-            SentinelHolder071.Invoke(lbKyHieu3, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(14728)))
-            SentinelHolder071.Invoke(lbChucVu3, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(14732)))
-            SentinelHolder071.Invoke(lbTenHienThi3, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(14736)))
+            DefaultValueSetter.Invoke(Picture1, (IntConstantProvider.GetInt32(14724) <> 0))
+            SentinelHolder071.Invoke(Label17, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(14728)))
+            SentinelHolder071.Invoke(Label18, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(14732)))
+            SentinelHolder071.Invoke(Label19, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(14736)))
         End If
         ' These run on every path, after the signer block is laid out.
-        DefaultValueSetter.Invoke(linh11, (IntConstantProvider.GetInt32(14740) <> 0))
-        DefaultValueSetter.Invoke(lbTongTien, (IntConstantProvider.GetInt32(14744) <> 0))
-        DefaultValueSetter.Invoke(lbTongSo, (IntConstantProvider.GetInt32(14748) <> 0))
-        DefaultValueSetter.Invoke(linh14, (IntConstantProvider.GetInt32(14752) <> 0))
-        DefaultValueSetter.Invoke(linh15, (IntConstantProvider.GetInt32(14756) <> 0))
+        DefaultValueSetter.Invoke(Label13, (IntConstantProvider.GetInt32(14740) <> 0))
+        DefaultValueSetter.Invoke(txt_page_no, (IntConstantProvider.GetInt32(14744) <> 0))
+        DefaultValueSetter.Invoke(Label16, (IntConstantProvider.GetInt32(14748) <> 0))
+        DefaultValueSetter.Invoke(Label20, (IntConstantProvider.GetInt32(14752) <> 0))
+        DefaultValueSetter.Invoke(txt_user_name, (IntConstantProvider.GetInt32(14756) <> 0))
     End Sub
 
 End Class

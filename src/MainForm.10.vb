@@ -123,8 +123,8 @@ Partial Public NotInheritable Class MainForm
             Try
                 ' The key and the display text both come from the focused row, so the prompt and
                 ' the database command refer to the same customer.
-                p = PrintHelper06.Run(ValueTextReader.Invoke(ExportHelper22.Invoke(grdView, FocusedRowReader.Invoke(grdView), ColumnLookup.Invoke(ProtectedInstanceHolder105.Invoke(grdView), ResourceStrings.GetString(10677)))))
-                result = ValueTextReader.Invoke(ExportHelper22.Invoke(grdView, FocusedRowReader.Invoke(grdView), ColumnLookup.Invoke(ProtectedInstanceHolder105.Invoke(grdView), ResourceStrings.GetString(2899))))
+                p = PrintHelper06.Run(ObjectTextConverter.Invoke(ExportHelper22.Invoke(grdView, FocusedRowReader.Invoke(grdView), ColumnLookup.Invoke(ProtectedInstanceHolder105.Invoke(grdView), ResourceStrings.GetString(10677)))))
+                result = ObjectTextConverter.Invoke(ExportHelper22.Invoke(grdView, FocusedRowReader.Invoke(grdView), ColumnLookup.Invoke(ProtectedInstanceHolder105.Invoke(grdView), ResourceStrings.GetString(2899))))
                 If p = IntConstantProvider.GetValue(6960) Then Exit Sub
                 Dim bThanhToanHet As Boolean = ExportHelper18.Invoke(grdDataKH)
                 ' The prompt includes the customer text, and the answer is narrowed to a byte for
@@ -134,11 +134,11 @@ Partial Public NotInheritable Class MainForm
                 ' answer leaves the data untouched.
                 If b = IntConstantProvider.GetValue(6976) Then
                     ' The command text is kept in PendingText before it runs.
-                    SqliteDatabase.PendingText = StringConcat.Run(ResourceStrings.GetString(18244), NumberText.Run(p))
+                    SqliteDatabase.PendingText = StringConcat.Run(ResourceStrings.GetString(18244), LongTextConverter.Invoke(p))
                     Dim ok As Boolean = SqliteDatabase.TryExecute(SqliteDatabase.PendingText)
                     SharedHolder125.Invoke(My.Forms.SplashForm2)
                     Ticker.Invoke(grdView, FocusedRowReader.Invoke(grdView))
-                    Exporter.Invoke(lblStatus, MessageFormatter.Run(ResourceStrings.GetString(11101), SharedHolder106.Run(SharedHolder065.Invoke(grdView)), ResourceStrings.GetString(11120)))
+                    Exporter.Invoke(lblStatus, MessageFormatter.Run(ResourceStrings.GetString(11101), SharedHolder106.Invoke(SharedHolder065.Invoke(grdView)), ResourceStrings.GetString(11120)))
                 End If
             Catch ex As Exception
                 ' Any failure while reading the row, prompting or executing is logged here and
@@ -164,10 +164,10 @@ Partial Public NotInheritable Class MainForm
             Else
                 DialogFileNameWriter.Invoke(dlgRef, ResourceStrings.GetString(18396))
             End If
-            DialogCaptionWriter.Invoke(dlgRef, ResourceStrings.GetString(18433))
+            DialogFilterSetter.Invoke(dlgRef, ResourceStrings.GetString(18433))
             ProtectedInstanceHolder085.Invoke(dlgRef, ResourceStrings.GetString(18470))
             ExportHelper53.Invoke(dlgRef, IniUtilities.NormalizeText(SharedHolder120.Run()))
-            DialogFlagWriter.Invoke(dlgRef, IntConstantProvider.GetValue(6992) <> 0)
+            DialogOptionSetter.Invoke(dlgRef, IntConstantProvider.GetValue(6992) <> 0)
             ' Only dlgRef is reset; dlg still holds the configured dialog and is used below.
             dlgRef = DialogSentinel.Value
             If CInt(ProtectedInstanceHolder018.Invoke(dlg)) = IntConstantProvider.GetValue(6996) Then

@@ -7,9 +7,9 @@ Partial Public NotInheritable Class MainForm
     Private Sub HandleKeyPress2(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         ' Or does not short-circuit, so both tests on the search text always run. When either
         ' matches, the key press is ignored.
-        Dim isInvalid As Boolean = LikeMatcher.Run(Queue.Run(ExportHelper07.Invoke(SearchTextBox)), "", IntConstantProvider.GetInt(7020) <> 0) = IntConstantProvider.GetInt(7024) Or DefaultValueHolder.Run(Queue.Run(ExportHelper07.Invoke(SearchTextBox))) = IntConstantProvider.GetInt(7028)
+        Dim isInvalid As Boolean = LikeMatcher.Run(Queue.Run(ExportHelper07.Invoke(SearchTextBox)), "", IntConstantProvider.GetInt(7020) <> 0) = IntConstantProvider.GetInt(7024) Or DefaultValueHolder.Invoke(Queue.Run(ExportHelper07.Invoke(SearchTextBox))) = IntConstantProvider.GetInt(7028)
         If Not isInvalid Then
-            isInvalid = KeyCharReader.Invoke(e) = IntConstantProvider.GetInt(7032)
+            isInvalid = CharCodeConverter.Run(KeyCharReader.Invoke(e)) = IntConstantProvider.GetInt(7032)
             If isInvalid Then
                 ' Both filter-box tests always run. A match clears the search box and returns
                 ' before the grid is reloaded.
@@ -21,7 +21,7 @@ Partial Public NotInheritable Class MainForm
                 SentinelHolder062.Invoke(e, IntConstantProvider.GetInt(7052) <> 0)
                 ' The search text is rewritten by one replacement and two plain substitutions
                 ' before the grid is rebuilt. It is cleared only after the rebuild.
-                ProtectedInstanceHolder079.Invoke(SearchTextBox, ProtectedInstanceHolder040.Invoke(ProtectedInstanceHolder040.Invoke(InstanceHolder123.Run(Queue.Run(ExportHelper07.Invoke(SearchTextBox)), ResourceStrings.GetString(3516), "", IntConstantProvider.GetInt(7056), IntConstantProvider.GetInt(7060), CType(IntConstantProvider.GetInt(7064), CompareMethod)), ResourceStrings.GetString(18486), ""), ResourceStrings.GetString(18489), ""))
+                ProtectedInstanceHolder079.Invoke(SearchTextBox, ProtectedInstanceHolder040.Run(ProtectedInstanceHolder040.Run(InstanceHolder123.Invoke(Queue.Run(ExportHelper07.Invoke(SearchTextBox)), ResourceStrings.GetString(3516), "", IntConstantProvider.GetInt(7056), IntConstantProvider.GetInt(7060), CType(IntConstantProvider.GetInt(7064), CompareMethod)), ResourceStrings.GetString(18486), ""), ResourceStrings.GetString(18489), ""))
                 ExportHelper56.Invoke(RecordsGrid, BuildRecordTable(IntConstantProvider.GetInt(7068) <> 0, IntConstantProvider.GetInt(7072)))
                 ' Columns and group summaries are set up again after each new table is bound.
                 ' Every search resets them.
@@ -48,7 +48,7 @@ Partial Public NotInheritable Class MainForm
                 ' The exception is passed on before the dialog is shown, so it is handled even if
                 ' the user dismisses the box.
                 PrintHelper14.Run(ex)
-                Dim result As DialogResult = MessageBoxes.Run(StringConcat.Run(ResourceStrings.GetString(18492), ExceptionText.Invoke(ex)), ResourceStrings.GetString(11304), CType(IntConstantProvider.GetInt(7096), MessageBoxButtons), CType(IntConstantProvider.GetInt(7100), MessageBoxIcon))
+                Dim result As DialogResult = MessageBoxes.Run(StringConcat.Run(ResourceStrings.GetString(18492), ExceptionMessageReader.Invoke(ex)), ResourceStrings.GetString(11304), CType(IntConstantProvider.GetInt(7096), MessageBoxButtons), CType(IntConstantProvider.GetInt(7100), MessageBoxIcon))
                 SharedHolder028.Run()
             End Try
         End If
@@ -70,7 +70,7 @@ Partial Public NotInheritable Class MainForm
                 _detailForm = New SalesReport()
                 ItemList.Invoke(_detailForm)
                 SentinelHolder068.Invoke(ReportViewer, ProtectedInstanceHolder060.Invoke(_detailForm))
-                SharedHolder124.Invoke(ViewerDocument.Invoke(ReportViewer), IntConstantProvider.GetValue(7116))
+                SharedHolder124.Invoke(ViewerPartAccessor.Invoke(ReportViewer), IntConstantProvider.GetValue(7116))
             Else
                 PrintSettings.ReportMode = CByte(IntConstantProvider.GetInt(7120))
                 _detailForm = New SalesReport()
@@ -87,7 +87,7 @@ Partial Public NotInheritable Class MainForm
                     i += IntConstantProvider.GetInt(7132)
                 Loop
                 SentinelHolder068.Invoke(ReportViewer, ProtectedInstanceHolder060.Invoke(_detailForm))
-                SharedHolder124.Invoke(ViewerDocument.Invoke(ReportViewer), IntConstantProvider.GetValue(7136))
+                SharedHolder124.Invoke(ViewerPartAccessor.Invoke(ReportViewer), IntConstantProvider.GetValue(7136))
             End If
             ViewNavigator.Invoke(MainTabControl, ReportTabPage)
         End If
@@ -121,7 +121,7 @@ Partial Public NotInheritable Class MainForm
                     ProtectedInstanceHolder096.Invoke(SentinelHolder078.Invoke(ProtectedInstanceHolder060.Invoke(_currentRow)), i, ExportHelper37.Invoke(SentinelHolder078.Invoke(ProtectedInstanceHolder060.Invoke(pageReport)), IntConstantProvider.GetInt(7184)))
                     i += IntConstantProvider.GetInt(7188)
                 Loop
-                SharedHolder124.Invoke(ViewerDocument.Invoke(ReportViewer), IntConstantProvider.GetValue(7192))
+                SharedHolder124.Invoke(ViewerPartAccessor.Invoke(ReportViewer), IntConstantProvider.GetValue(7192))
                 SentinelHolder068.Invoke(ReportViewer, ProtectedInstanceHolder060.Invoke(_currentRow))
             Else
                 _currentRow = New DesignedReport()
@@ -151,7 +151,7 @@ Partial Public NotInheritable Class MainForm
                 Loop
 
                 SentinelHolder068.Invoke(ReportViewer, ProtectedInstanceHolder060.Invoke(_currentRow))
-                SharedHolder124.Invoke(ViewerDocument.Invoke(ReportViewer), IntConstantProvider.GetValue(7236))
+                SharedHolder124.Invoke(ViewerPartAccessor.Invoke(ReportViewer), IntConstantProvider.GetValue(7236))
             End If
             ViewNavigator.Invoke(MainTabControl, ReportTabPage)
         End If

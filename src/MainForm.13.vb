@@ -75,26 +75,26 @@ Partial Public NotInheritable Class MainForm
                         values(IntConstantProvider.GetInt(7536)) =
                             Factory.Run(
                                 StringConcat.Run(ResourceStrings.GetString(18071),
-                                                 SharedHolder106.Run(SharedHolder008.Invoke(StartNumberEdit) +
+                                                 SharedHolder106.Invoke(SharedHolder008.Invoke(StartNumberEdit) +
                                                                      IntConstantProvider.GetInt(7540))),
                                 IntConstantProvider.GetInt(7544))
                         values(IntConstantProvider.GetInt(7548)) = ResourceStrings.GetString(18884)
                         ' Taken from the counter before it advances, so each page gets a different
                         ' number.
                         nextNumber = pageNumber + IntConstantProvider.GetInt(7556)
-                        values(IntConstantProvider.GetInt(7552)) = InstanceHolder125.Run(nextNumber)
+                        values(IntConstantProvider.GetInt(7552)) = InstanceHolder125.Invoke(nextNumber)
                         values(IntConstantProvider.GetInt(7560)) = ResourceStrings.GetString(18887)
-                        Notifier.Invoke(pageBitmap, Toolbar.Run(values), ImageFormatProvider.Run())
+                        Notifier.Invoke(pageBitmap, Toolbar.Invoke(values), ImageFormatProvider.Run())
                         pageNumber += IntConstantProvider.GetInt(7564)
                     Next
                     ' Runs only after every page has been saved, then opens the folder.
                     SharedHolder125.Invoke(My.Forms.SplashForm2)
-                    ExportCompletion.Run()
+                    U.HideWaiting()
                     InstanceHolder001.Run(SentinelHolder011.Invoke(folderDialog))
                 End If
             Catch ex As Exception
                 ' Any failure ends the loop early, and pages already written stay in the folder.
-                MessageBoxes.Run(ExceptionMessage.Invoke(ex),
+                MessageBoxes.Run(ExceptionMessageReader.Invoke(ex),
                                  ResourceStrings.GetString(11304),
                                  IntConstantProvider.GetInt(7572),
                                  IntConstantProvider.GetInt(7576))

@@ -27,20 +27,20 @@ Partial Public NotInheritable Class MainForm
         Dim result As Byte
         ' Or does not short-circuit, so both tests always run, and either one alone is enough to
         ' skip the delete.
-        Dim isEmpty As Boolean = Channel.GetLength(ExportHelper07.GetText(txtCode)) = IntConstantProvider.GetValue(8104) Or LikeMatcher.Compare(Parser.TrimText(ExportHelper07.GetText(txtCode)), "", IntConstantProvider.GetValue(8108) <> 0) = IntConstantProvider.GetValue(8112)
+        Dim isEmpty As Boolean = Channel.Invoke(ExportHelper07.Invoke(txtCode)) = IntConstantProvider.GetValue(8104) Or LikeMatcher.Run(Parser.Invoke(ExportHelper07.Invoke(txtCode)), "", IntConstantProvider.GetValue(8108) <> 0) = IntConstantProvider.GetValue(8112)
         If isEmpty Then
         Else
             ' Settings are saved before the prompt, so they are kept even when the user declines.
             SaveSettings()
-            result = CByte(Mapper.ShowMessage(ResourceStrings.GetString(20132), ResourceStrings.GetString(20203), CType(IntConstantProvider.GetValue(8116), MessageBoxButtons), CType(IntConstantProvider.GetValue(8120), MessageBoxIcon), CType(IntConstantProvider.GetValue(8124), MessageBoxDefaultButton)))
+            result = CByte(Mapper.Run(ResourceStrings.GetString(20132), ResourceStrings.GetString(20203), CType(IntConstantProvider.GetValue(8116), MessageBoxButtons), CType(IntConstantProvider.GetValue(8120), MessageBoxIcon), CType(IntConstantProvider.GetValue(8124), MessageBoxDefaultButton)))
             ' isEmpty is reused here to hold whether the answer matched the confirming value.
             ' Nothing is removed otherwise.
             isEmpty = result = IntConstantProvider.GetValue(8128)
             If isEmpty Then
                 ' The trimmed code is passed, so spaces around the field text do not change the
                 ' target.
-                SqliteDatabase.CloseConnection(Parser.TrimText(ExportHelper07.GetText(txtCode)))
-                ProtectedInstanceHolder079.SetText(txtCode, "")
+                SqliteDatabase.CloseConnection(Parser.Invoke(ExportHelper07.Invoke(txtCode)))
+                ProtectedInstanceHolder079.Invoke(txtCode, "")
                 SqliteDatabase.DatabasePath = String.Empty
                 InitializeComponent()
                 ResetSessions()

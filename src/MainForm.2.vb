@@ -31,11 +31,11 @@ Partial Public NotInheritable Class MainForm
 
         If isFiltered Then
             If filterId = IntConstantProvider.GetValue(5160) Then
-                Dim searchText As String = Queue.Invoke(ExportHelper07.Execute(tctlFSearch))
+                Dim searchText As String = Queue.Run(ExportHelper07.Invoke(tctlFSearch))
                 If searchText IsNot Nothing Then
                     searchText = searchText.Replace("'", "''")
                 End If
-                Dim parts As String() = StringArrayFactory.CreateArray(IntConstantProvider.GetValue(5164))
+                Dim parts As String() = StringArrayFactory.Create(IntConstantProvider.GetValue(5164))
                 parts(IntConstantProvider.GetValue(5168)) = query
                 parts(IntConstantProvider.GetValue(5172)) = ResourceStrings.GetString(10762)
                 parts(IntConstantProvider.GetValue(5176)) = searchText
@@ -52,17 +52,17 @@ Partial Public NotInheritable Class MainForm
             query = StringConcat.Invoke(query, ResourceStrings.GetString(11058))
         End If
 
-        connection = ConnectionFactory.Invoke(SqliteDatabase.OpenConnection(SqliteDatabase.DatabasePath))
+        connection = ConnectionFactory.Run(SqliteDatabase.OpenConnection(SqliteDatabase.DatabasePath))
 
         Try
-            command = Wrapper.Invoke(query, connection)
+            command = Wrapper.Run(query, connection)
 
             Try
-                reader = ProtectedInstanceHolder042.Execute(command)
+                reader = ProtectedInstanceHolder042.Invoke(command)
 
                 Try
-                    While SentinelHolder102.Execute(reader)
-                        Dim recordId As Integer = SentinelHolder041.Invoke(HandlerOwnerResolver.Invoke(ProtectedInstanceHolder064.Execute(reader, ResourceStrings.GetString(10677))))
+                    While SentinelHolder102.Invoke(reader)
+                        Dim recordId As Integer = SentinelHolder041.Execute(HandlerOwnerResolver.Invoke(ProtectedInstanceHolder064.Execute(reader, ResourceStrings.GetString(10677))))
                         Dim secondText As String = Parser.Execute(ObjectTextConverter.Execute(ProtectedInstanceHolder064.Execute(reader, ResourceStrings.GetString(2899))))
                         Dim firstText As String = Parser.Execute(ObjectTextConverter.Execute(ProtectedInstanceHolder064.Execute(reader, ResourceStrings.GetString(2924))))
                         Dim thirdText As String = Parser.Execute(ObjectTextConverter.Execute(ProtectedInstanceHolder064.Execute(reader, ResourceStrings.GetString(2943))))
@@ -75,8 +75,8 @@ Partial Public NotInheritable Class MainForm
                         Dim recordDate As Date = PrintHelper02.Invoke(HandlerOwnerResolver.Invoke(ProtectedInstanceHolder064.Execute(reader, ResourceStrings.GetString(3074))))
                         Dim fifthAmount As Decimal = InstanceHolder047.Invoke(HandlerOwnerResolver.Invoke(ProtectedInstanceHolder064.Execute(reader, ResourceStrings.GetString(3057))))
 
-                        Dim rows As DataRowCollection = ProtectedInstanceHolder080.Execute(table)
-                        Dim values As Object() = ObjectArrayFactory.CreateArray(IntConstantProvider.GetValue(5200))
+                        Dim rows As DataRowCollection = ProtectedInstanceHolder080.Invoke(table)
+                        Dim values As Object() = ObjectArrayFactory.Create(IntConstantProvider.GetValue(5200))
                         values(IntConstantProvider.GetValue(5204)) = recordId
                         values(IntConstantProvider.GetValue(5208)) = firstText
                         values(IntConstantProvider.GetValue(5212)) = secondText
@@ -107,19 +107,19 @@ Partial Public NotInheritable Class MainForm
             End If
         End Try
 
-        Exporter.Execute(tctlFAttachment,
+        Exporter.Invoke(tctlFAttachment,
                          MessageFormatter.Invoke(ResourceStrings.GetString(11101),
-                                                 SharedHolder106.Invoke(ExportHelper10.Execute(ProtectedInstanceHolder080.Execute(table))),
+                                                 SharedHolder106.Invoke(ExportHelper10.Invoke(ProtectedInstanceHolder080.Invoke(table))),
                                                  ResourceStrings.GetString(11120)))
         Return table
     End Function
 
     Private Sub ConfigureControls()
         SharedHolder044.Execute(tctlFFishID, IniUtilities.GetDayOfWeekIndex())
-        ProtectedInstanceHolder079.Execute(tctlPoolID, IniUtilities.GetCurrentDateText())
+        ProtectedInstanceHolder079.Invoke(tctlPoolID, IniUtilities.GetCurrentDateText())
         SharedHolder044.Execute(tctlQuantity, IntConstantProvider.GetValue(5264))
         SharedHolder044.Execute(tctlRealQuantity, IntConstantProvider.GetValue(5268))
-        DateValueSetter.Execute(dtpFHarvestDate, SentinelHolder018.Invoke())
+        DateValueSetter.Invoke(dtpFHarvestDate, SentinelHolder018.Execute())
         Decoder.Execute(chkIsCalculateByTotalWeight, IntConstantProvider.GetValue(5272) <> 0)
         Decoder.Execute(tctlFShellPrice, IntConstantProvider.GetValue(5276) <> 0)
         Decoder.Execute(tctlFTotalWeightPrice, IntConstantProvider.GetValue(5280) <> 0)

@@ -65,7 +65,7 @@ Partial Public NotInheritable Class MainForm
 
     Private Sub OnBrowseClick(sender As Object, e As EventArgs)
         Dim dialog As OpenFileDialog
-        Dim flag As Boolean = (If(Channel.Invoke(ExportHelper07.Invoke(txtDatabasePath)) = IntConstantProvider.GetValue(5644), 1, 0) = IntConstantProvider.GetValue(5648)) Or (If(LikeMatcher.Execute(Parser.Invoke(ExportHelper07.Invoke(txtDatabasePath)), "", IntConstantProvider.GetValue(5652) <> 0) = IntConstantProvider.GetValue(5656), 1, 0) = IntConstantProvider.GetValue(5660))
+        Dim flag As Boolean = (If(Channel.Invoke(ExportHelper07.Invoke(txtDatabasePath)) = IntConstantProvider.GetValue(5644), 1, 0) = IntConstantProvider.GetValue(5648)) Or (If(LikeMatcher.Run(Parser.Invoke(ExportHelper07.Invoke(txtDatabasePath)), "", IntConstantProvider.GetValue(5652) <> 0) = IntConstantProvider.GetValue(5656), 1, 0) = IntConstantProvider.GetValue(5660))
         If flag Then SaveSettings()
         ' Errors from the dialog or from any reload step below are shown in a message box. A
         ' failure partway through keeps the steps already done, for example a new path but an
@@ -75,7 +75,7 @@ Partial Public NotInheritable Class MainForm
             DialogTitleSetter.Invoke(dialog, ResourceStrings.GetString(11185))
             DialogFilterSetter.Invoke(dialog, ResourceStrings.GetString(11268))
             ProtectedInstanceHolder085.Invoke(dialog, ResourceStrings.GetString(11299))
-            ExportHelper53.Invoke(dialog, IniUtilities.NormalizeText(SharedHolder120.Execute()))
+            ExportHelper53.Invoke(dialog, IniUtilities.NormalizeText(SharedHolder120.Run()))
             DialogOptionSetter.Invoke(dialog, IntConstantProvider.GetValue(5664) <> 0)
             flag = ProtectedInstanceHolder018.Invoke(dialog) = IntConstantProvider.GetValue(5668)
             If flag Then
@@ -86,7 +86,7 @@ Partial Public NotInheritable Class MainForm
                 ExportHelper56.Invoke(gcData, BuildRecordTable(IntConstantProvider.GetValue(5672) <> 0, IntConstantProvider.GetValue(5676)))
                 InitializeColumns()
                 ConfigureGroupSummaries()
-                Exporter.Invoke(lblStatus, MessageFormatter.Execute(ResourceStrings.GetString(11101), SharedHolder106.Execute(SharedHolder065.Invoke(gvData)), ResourceStrings.GetString(11120)))
+                Exporter.Invoke(lblStatus, MessageFormatter.Invoke(ResourceStrings.GetString(11101), SharedHolder106.Invoke(SharedHolder065.Invoke(gvData)), ResourceStrings.GetString(11120)))
                 ViewNavigator.Invoke(ctlNavigator, ctlTarget)
                 SetupComboBoxes()
                 LoadReportData()
@@ -142,7 +142,7 @@ Partial Public NotInheritable Class MainForm
             tempRow = NewRowFactory.Invoke(table)
             ' The current row's values are copied aside first, because the next line
             ' overwrites them.
-            SharedHolder039.Invoke(tempRow, ArrayCaster.Convert(ProtectedInstanceHolder073.Invoke(SharedHolder103.Invoke(ExportHelper48.Invoke(ProtectedInstanceHolder080.Invoke(table), current)))))
+            SharedHolder039.Invoke(tempRow, ItemArrayConverter.Cast(ProtectedInstanceHolder073.Invoke(SharedHolder103.Invoke(ExportHelper48.Invoke(ProtectedInstanceHolder080.Invoke(table), current)))))
             SharedHolder039.Invoke(ExportHelper48.Invoke(ProtectedInstanceHolder080.Invoke(table), current), SharedHolder103.Invoke(ExportHelper48.Invoke(ProtectedInstanceHolder080.Invoke(table), target)))
             SharedHolder039.Invoke(ExportHelper48.Invoke(ProtectedInstanceHolder080.Invoke(table), target), SharedHolder103.Invoke(tempRow))
             ' Focus follows the moved values to their new position.
@@ -162,8 +162,8 @@ Partial Public NotInheritable Class MainForm
                 Dim table As DataTable
                 Dim query As String = ResourceStrings.GetString(11454)
                 command = Wrapper.Execute(query, connection)
-                adapter = PrintHelper12.Execute(command)
-                table = InstanceHolder095.Execute()
+                adapter = PrintHelper12.Run(command)
+                table = InstanceHolder095.Invoke()
                 Dim rowCount As Integer = AdapterFiller.Invoke(adapter, table)
                 ExportHelper56.Invoke(gcData, table)
             Catch ex As Exception

@@ -15,7 +15,7 @@ Partial Public NotInheritable Class MainForm
     ''' </summary>
     Private Sub SaveRowsToDatabase(ByVal table As DataTable)
         Dim connectionString As String = MessageFormatter.Run(ResourceStrings.GetString(12018), IniUtilities.NormalizeText(SharedHolder120.Run()), ResourceStrings.GetString(12043))
-        Using connection As SQLiteConnection = SentinelHolder091.Run(connectionString)
+        Using connection As SQLiteConnection = SentinelHolder091.Execute(connectionString)
             SharedHolder100.Invoke(connection)
 
             Dim sql As String = ResourceStrings.GetString(12098)
@@ -49,9 +49,9 @@ Partial Public NotInheritable Class MainForm
     Public Sub ConfigureGroupSummaries()
         ViewInvoker.Invoke(MainGridView)
         SentinelHolder022.Invoke(SharedHolder009.Invoke(MainGridView))
-        OptionFlagSetter.Invoke(ViewOptionsReader.Invoke(MainGridView), True)
+        ViewOptionFlagSetter.Invoke(ViewOptionsAccessor.Invoke(MainGridView), True)
         ' Group footers stay visible even for collapsed groups, so the group sums always show.
-        ExportHelper28.Invoke(ViewOptionsReader.Invoke(MainGridView), GroupFooterShowMode.VisibleAlways)
+        ExportHelper28.Invoke(ViewOptionsAccessor.Invoke(MainGridView), GroupFooterShowMode.VisibleAlways)
 
         Dim secondColumn As GridColumn
         Dim firstColumn As GridColumn = ColumnFactory.Run()

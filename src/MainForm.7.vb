@@ -7,7 +7,7 @@ Partial Public NotInheritable Class MainForm
         ExportHelper56.Invoke(Me.ReportPanel, StateHolder.Payload)
         Call Me.InitializeColumns()
         Call Me.ConfigureGroupSummaries()
-        Exporter.Invoke(Me.TitleLabel, MessageFormatter.Execute(ResourceStrings.GetString(11101), SharedHolder106.Execute(SharedHolder065.Invoke(Me.PeriodControl)), ResourceStrings.GetString(11120)))
+        Exporter.Invoke(Me.TitleLabel, MessageFormatter.Invoke(ResourceStrings.GetString(11101), SharedHolder106.Invoke(SharedHolder065.Invoke(Me.PeriodControl)), ResourceStrings.GetString(11120)))
         Call Me.SetupComboBoxes()
         Call Me.ConfigureControls()
         DateValueSetter.Invoke(Me.ReportDateEdit, SentinelHolder018.Execute())
@@ -43,7 +43,7 @@ Partial Public NotInheritable Class MainForm
         x = SelectorHolder129.Selector
         ' The selection is set only after all year items are added, so it points into a filled
         ' list. Its value is the integer from the date helper minus a configured offset.
-        Call SharedHolder044.Invoke(Me.YearComboBox, DateToInt.Execute(SentinelHolder018.Execute()) - IntConstantProvider.GetValue(6468))
+        Call SharedHolder044.Invoke(Me.YearComboBox, DateOrdinalCalculator.Invoke(SentinelHolder018.Execute()) - IntConstantProvider.GetValue(6468))
     End Sub
     ''' <summary>
     ''' Restores saved report options from the settings database into the form controls.
@@ -53,7 +53,7 @@ Partial Public NotInheritable Class MainForm
         Try
             ' The Using blocks dispose the reader, command and connection even when an exception
             ' is caught below.
-            Using connection As SQLiteConnection = ConnectionFactory.Execute(SqliteDatabase.OpenConnection(SqliteDatabase.DatabasePath))
+            Using connection As SQLiteConnection = ConnectionFactory.Run(SqliteDatabase.OpenConnection(SqliteDatabase.DatabasePath))
                 If ProtectedInstanceHolder017.Invoke(connection) = IntConstantProvider.GetValue(6472) Then
                     SharedHolder100.Invoke(connection)
                 End If
@@ -70,7 +70,7 @@ Partial Public NotInheritable Class MainForm
                             Decoder.Invoke(Me.SecondOptionCheckBox, SharedHolder095.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13490)))))
                             Decoder.Invoke(Me.ThirdOptionCheckBox, SharedHolder095.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13509)))))
                             SharedHolder044.Invoke(Me.YearComboBox, SentinelHolder041.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13534)))))
-                            ProtectedInstanceHolder079.Invoke(Me.ValueEdit, SentinelHolder059.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13549))))
+                            ProtectedInstanceHolder079.Invoke(Me.ValueEdit, SentinelHolder059.Invoke(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13549))))
                         End If
                     End Using
                 End Using
@@ -91,7 +91,7 @@ Partial Public NotInheritable Class MainForm
 
         Dim cQuery As String = String.Empty
         cQuery = ResourceStrings.GetString(13573)
-        Using connection As SQLiteConnection = ConnectionFactory.Execute(SqliteDatabase.OpenConnection(SqliteDatabase.DatabasePath))
+        Using connection As SQLiteConnection = ConnectionFactory.Run(SqliteDatabase.OpenConnection(SqliteDatabase.DatabasePath))
             Using cmd As SQLiteCommand = Wrapper.Execute(cQuery, connection)
                 Dim cParam As SQLiteParameterCollection = ProtectedInstanceHolder099.Invoke(cmd)
 

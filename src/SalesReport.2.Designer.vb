@@ -3,6 +3,9 @@ Imports DataDynamics.ActiveReports.Document
 Partial Public NotInheritable Class SalesReport
     Inherits DataDynamics.ActiveReports.ActiveReport
 
+    Friend WithEvents PageHeader As DataDynamics.ActiveReports.PageHeader
+    Friend WithEvents Detail As DataDynamics.ActiveReports.Detail
+    Friend WithEvents PageFooter As DataDynamics.ActiveReports.PageFooter
     Private WithEvents TextBox1 As DataDynamics.ActiveReports.TextBox
     Private WithEvents TextBox2 As DataDynamics.ActiveReports.TextBox
     Private WithEvents Line1 As DataDynamics.ActiveReports.Line

@@ -3,7 +3,7 @@ Partial Public NotInheritable Class SalesReport
     
     Private Shared _cacheSlot As Integer
     
-    Private Sub OnReportStart(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnReportStart(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.ReportStart
         Dim ps As DataDynamics.ActiveReports.PageSettings = Me.PageSettings
         ps.Orientation = DataDynamics.ActiveReports.Document.PageOrientation.Landscape
         ' Only settings 0 and 1 change the margins and paper size; any other value keeps the
@@ -27,29 +27,29 @@ Partial Public NotInheritable Class SalesReport
                 ps.PaperHeight = CmToInch(IntConstantProvider.GetSingle(13048))
                 ps.PaperWidth = CmToInch(IntConstantProvider.GetSingle(13052))
         End Select
-        ' These labels start empty; only lblLBDetail8 and lbDetail9 are refilled in
+        ' These fields start empty; only TextBox1 and TextBox2 are refilled in
         ' PopulateFields.
-        lbDetail1.Text = ""
-        lbDetail2.Text = ""
-        lbDetail3.Text = ""
-        lbDetail4.Text = ""
-        lblLBDetail5.Text = ""
-        lblLBDetail6.Text = ""
-        lblLBDetail7.Text = ""
-        lblLBDetail8.Text = ""
-        lbDetail9.Text = ""
-        lblLBDetail10.Text = ""
-        Label100.Text = ""
+        TextBox11.Text = ""
+        TextBox12.Text = ""
+        TextBox13.Text = ""
+        TextBox14.Text = ""
+        TextBox15.Text = ""
+        TextBox16.Text = ""
+        Label17.Text = ""
+        TextBox1.Text = ""
+        TextBox2.Text = ""
+        Label18.Text = ""
+        Label19.Text = ""
     End Sub
     
-    Private Sub OnFetchData(ByVal sender As System.Object, ByVal eArgs As DataDynamics.ActiveReports.ActiveReport.FetchEventArgs)
+    Private Sub OnFetchData(ByVal sender As System.Object, ByVal eArgs As DataDynamics.ActiveReports.ActiveReport.FetchEventArgs) Handles MyBase.FetchData
         _currentRow = (_currentRow + 1)
         ' Starting from zero, the first fetch leaves EOF False and the second sets it True, which
         ' ends the data.
         eArgs.EOF = (_currentRow >= 2)
     End Sub
     
-    Private Sub OnPageStart(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnPageStart(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.PageStart
         ' _cacheSlot is Shared, so it keeps counting page starts across every SalesReport
         ' instance, not just this run. A value below 1 restarts the count at 1, and each later
         ' page adds one (1, 2, 3...).
@@ -60,50 +60,50 @@ Partial Public NotInheritable Class SalesReport
         End If
     End Sub
     
-    Private Sub PopulateFields(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        lbUnitName.Text = SettingsModule.Current.CompanyName
-        lbUnitAddress.Text = SettingsModule.Current.CompanyAddress
-        lbParentUnit.Text = SettingsModule.Current.CompanyBranch
+    Private Sub PopulateFields(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PageHeader.Format
+        TextBox8.Text = SettingsModule.Current.CompanyName
+        TextBox9.Text = SettingsModule.Current.CompanyAddress
+        TextBox10.Text = SettingsModule.Current.CompanyBranch
         Dim frm As MainForm
         Dim hasValue As Boolean = SettingsModule.Current.PhoneNumber <> ""
         If hasValue Then
-            lbPhone.Text = ResourceStrings.GetString(31060) & SettingsModule.Current.PhoneNumber
+            TextBox6.Text = ResourceStrings.GetString(31060) & SettingsModule.Current.PhoneNumber
         Else
-            lbPhone.Text = ""
+            TextBox6.Text = ""
         End If
         ' hasValue is reused here with the opposite meaning: True means there is no tax code.
         hasValue = SettingsModule.Current.TaxCode = ""
         If hasValue Then
-            lbTaxCode.Text = ""
+            TextBox7.Text = ""
         Else
-            lbTaxCode.Text = ResourceStrings.GetString(31109) & SettingsModule.Current.TaxCode
+            TextBox7.Text = ResourceStrings.GetString(31109) & SettingsModule.Current.TaxCode
         End If
         frm = My.Forms.MainForm
-        lbPeriod.Text = CStr(frm.gvPeriod.GetRowCellValue(frm.gvPeriod.FocusedRowHandle, frm.gvPeriod.Columns(ResourceStrings.GetString(2899)))) & ResourceStrings.GetString(31130) & CStr(frm.gvPeriod.GetRowCellValue(frm.gvPeriod.FocusedRowHandle, frm.gvPeriod.Columns(ResourceStrings.GetString(2924)))) & ResourceStrings.GetString(31137)
-        lbPeriodYear.Text = CStr(frm.gvPeriod.GetRowCellValue(frm.gvPeriod.FocusedRowHandle, frm.gvPeriod.Columns(ResourceStrings.GetString(2943))))
-        lblLBDetail8.Text = frm.cboArea.Text
+        TextBox3.Text = CStr(frm.gvPeriod.GetRowCellValue(frm.gvPeriod.FocusedRowHandle, frm.gvPeriod.Columns(ResourceStrings.GetString(2899)))) & ResourceStrings.GetString(31130) & CStr(frm.gvPeriod.GetRowCellValue(frm.gvPeriod.FocusedRowHandle, frm.gvPeriod.Columns(ResourceStrings.GetString(2924)))) & ResourceStrings.GetString(31137)
+        TextBox4.Text = CStr(frm.gvPeriod.GetRowCellValue(frm.gvPeriod.FocusedRowHandle, frm.gvPeriod.Columns(ResourceStrings.GetString(2943))))
+        TextBox1.Text = frm.cboArea.Text
         ' The route name is printed only when a route code has been entered.
         hasValue = frm.txtRoute.Text <> ""
         If hasValue Then
-            lbDetail9.Text = frm.txtRouteName.Text
+            TextBox2.Text = frm.txtRouteName.Text
         Else
-            lbDetail9.Text = ""
+            TextBox2.Text = ""
         End If
         ' The note depends on that count: slot 1 shows text 31140 or clears the label, slot 2
-        ' shows text 31159 when the box is checked, and any other slot leaves lbNote unchanged.
+        ' shows text 31159 when the box is checked, and any other slot leaves TextBox5 unchanged.
         hasValue = _cacheSlot = 1
         Dim showNote As Boolean
         If hasValue Then
             showNote = frm.chkShowNote.Checked
             If showNote Then
-                lbNote.Text = ResourceStrings.GetString(31140)
+                TextBox5.Text = ResourceStrings.GetString(31140)
             Else
-                lbNote.Text = ""
+                TextBox5.Text = ""
             End If
         Else
             showNote = _cacheSlot = 2 And frm.chkShowNote.Checked
             If showNote Then
-                lbNote.Text = ResourceStrings.GetString(31159)
+                TextBox5.Text = ResourceStrings.GetString(31159)
             End If
         End If
     End Sub

@@ -16,70 +16,70 @@ Partial Public NotInheritable Class SalesReport
     Friend WithEvents txtPrice As DataDynamics.ActiveReports.TextBox
     Friend WithEvents txtAmount As DataDynamics.ActiveReports.TextBox
 
-    Private Sub OnReportStart2(ByVal sender As Object, ByVal e As System.EventArgs)
-        ' txtGrandTotal is filled from _pageScale, which only OnDetailFormat adds to. It uses the
+    Private Sub OnReportStart2(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageFooter.Format
+        ' TextBox16 is filled from _pageScale, which only OnDetailFormat adds to. It uses the
         ' same format string as the row amounts, so the total looks like the rows.
-        ExportHelper81.Apply(txtGrandTotal, FormatHelper.Invoke(_pageScale, ResourceStrings.GetString(11139)))
-        ExportHelper16.Apply(lblTitle, MessageFormatter.Invoke(ResourceStrings.GetString(31174), IniUtilities.ParseDelimitedText(SentinelHolder080.Invoke(_pageScale)), ResourceStrings.GetString(31177)))
-        ExportHelper16.Apply(lblCompanyName, SettingsModule.Current.CompanyName)
-        ExportHelper16.Apply(lblCompanyAddress, SettingsModule.Current.CompanyAddress)
-        ExportHelper16.Apply(lblCompanyPhone, SettingsModule.Current.TaxCode)
+        ExportHelper81.Apply(TextBox16, FormatHelper.Invoke(_pageScale, ResourceStrings.GetString(11139)))
+        ExportHelper16.Apply(Label17, MessageFormatter.Invoke(ResourceStrings.GetString(31174), IniUtilities.ParseDelimitedText(SentinelHolder080.Invoke(_pageScale)), ResourceStrings.GetString(31177)))
+        ExportHelper16.Apply(Label18, SettingsModule.Current.CompanyName)
+        ExportHelper16.Apply(Label19, SettingsModule.Current.CompanyAddress)
+        ExportHelper16.Apply(Label20, SettingsModule.Current.TaxCode)
         Dim flag As Boolean
-        ' Each of the three branches sets picLogo and all three company labels. Nothing later
+        ' Each of the three branches sets Picture1 and all three company labels. Nothing later
         ' touches them, so a new branch must set all four.
         If If(LikeMatcher.Invoke(SettingsModule.Current.LogoFileName, "", IntConstantProvider.GetInt(13132) <> 0) = IntConstantProvider.GetInt(13136), 1, 0) = IntConstantProvider.GetInt(13140) Then
             ' The same path, built from ConnectionTag and LogoFileName, is both tested here and
             ' loaded as the image below. Both expressions must change together.
-            flag = SharedHolder131.Invoke(StringConcat.Invoke(SqliteDatabase.ConnectionTag, SettingsModule.Current.LogoFileName))
+            flag = SharedHolder131.Execute(StringConcat.Invoke(SqliteDatabase.ConnectionTag, SettingsModule.Current.LogoFileName))
             If flag Then
-                PropertyWriter.Apply(picLogo, PrintHelper31.Invoke(StringConcat.Invoke(SqliteDatabase.ConnectionTag, SettingsModule.Current.LogoFileName)))
-                DefaultValueSetter.Apply(picLogo, IntConstantProvider.GetInt(13144) <> 0)
-                SentinelHolder071.Apply(lblCompanyName, NumberFormatter.Invoke(IntConstantProvider.GetNumber(13148)))
-                SentinelHolder071.Apply(lblCompanyAddress, NumberFormatter.Invoke(IntConstantProvider.GetNumber(13152)))
-                SentinelHolder071.Apply(lblCompanyPhone, NumberFormatter.Invoke(IntConstantProvider.GetNumber(13156)))
+                PropertyWriter.Invoke(Picture1, PrintHelper31.Execute(StringConcat.Invoke(SqliteDatabase.ConnectionTag, SettingsModule.Current.LogoFileName)))
+                DefaultValueSetter.Apply(Picture1, IntConstantProvider.GetInt(13144) <> 0)
+                SentinelHolder071.Apply(Label18, NumberFormatter.Invoke(IntConstantProvider.GetNumber(13148)))
+                SentinelHolder071.Apply(Label19, NumberFormatter.Invoke(IntConstantProvider.GetNumber(13152)))
+                SentinelHolder071.Apply(Label20, NumberFormatter.Invoke(IntConstantProvider.GetNumber(13156)))
             Else
-                DefaultValueSetter.Apply(picLogo, IntConstantProvider.GetInt(13160) <> 0)
-                SentinelHolder071.Apply(lblCompanyName, NumberFormatter.Invoke(IntConstantProvider.GetNumber(13164)))
-                SentinelHolder071.Apply(lblCompanyAddress, NumberFormatter.Invoke(IntConstantProvider.GetNumber(13168)))
-                SentinelHolder071.Apply(lblCompanyPhone, NumberFormatter.Invoke(IntConstantProvider.GetNumber(13172)))
+                DefaultValueSetter.Apply(Picture1, IntConstantProvider.GetInt(13160) <> 0)
+                SentinelHolder071.Apply(Label18, NumberFormatter.Invoke(IntConstantProvider.GetNumber(13164)))
+                SentinelHolder071.Apply(Label19, NumberFormatter.Invoke(IntConstantProvider.GetNumber(13168)))
+                SentinelHolder071.Apply(Label20, NumberFormatter.Invoke(IntConstantProvider.GetNumber(13172)))
             End If
         Else
-            DefaultValueSetter.Apply(picLogo, IntConstantProvider.GetInt(13176) <> 0)
-            SentinelHolder071.Apply(lblCompanyName, NumberFormatter.Invoke(IntConstantProvider.GetNumber(13180)))
-            SentinelHolder071.Apply(lblCompanyAddress, NumberFormatter.Invoke(IntConstantProvider.GetNumber(13184)))
-            SentinelHolder071.Apply(lblCompanyPhone, NumberFormatter.Invoke(IntConstantProvider.GetNumber(13188)))
+            DefaultValueSetter.Apply(Picture1, IntConstantProvider.GetInt(13176) <> 0)
+            SentinelHolder071.Apply(Label18, NumberFormatter.Invoke(IntConstantProvider.GetNumber(13180)))
+            SentinelHolder071.Apply(Label19, NumberFormatter.Invoke(IntConstantProvider.GetNumber(13184)))
+            SentinelHolder071.Apply(Label20, NumberFormatter.Invoke(IntConstantProvider.GetNumber(13188)))
         End If
-        DefaultValueSetter.Apply(lblHeader, IntConstantProvider.GetInt(13192) <> 0)
-        DefaultValueSetter.Apply(txtGrandTotal, IntConstantProvider.GetInt(13196) <> 0)
-        DefaultValueSetter.Apply(lblTitle, IntConstantProvider.GetInt(13200) <> 0)
+        DefaultValueSetter.Apply(Label15, IntConstantProvider.GetInt(13192) <> 0)
+        DefaultValueSetter.Apply(TextBox16, IntConstantProvider.GetInt(13196) <> 0)
+        DefaultValueSetter.Apply(Label17, IntConstantProvider.GetInt(13200) <> 0)
         ' flag is reused here for the extra-columns option, after the logo branches are finished.
-        flag = BoolConverter.Apply(My.Forms.MainForm.ShowExtraColumnsCheck)
+        flag = BoolConverter.Invoke(My.Forms.MainForm.ShowExtraColumnsCheck)
         If flag Then
             ' The optional label and text box are always switched together, so the header and
             ' detail columns stay aligned.
-            DefaultValueSetter.Apply(lblOptional, IntConstantProvider.GetInt(13204) <> 0)
-            DefaultValueSetter.Apply(txtOptional, IntConstantProvider.GetInt(13208) <> 0)
+            DefaultValueSetter.Apply(Label21, IntConstantProvider.GetInt(13204) <> 0)
+            DefaultValueSetter.Apply(Label16, IntConstantProvider.GetInt(13208) <> 0)
         Else
-            DefaultValueSetter.Apply(lblOptional, IntConstantProvider.GetInt(13212) <> 0)
-            DefaultValueSetter.Apply(txtOptional, IntConstantProvider.GetInt(13216) <> 0)
+            DefaultValueSetter.Apply(Label21, IntConstantProvider.GetInt(13212) <> 0)
+            DefaultValueSetter.Apply(Label16, IntConstantProvider.GetInt(13216) <> 0)
         End If
     End Sub
 
-    Private Sub OnDetailFormat(ByVal sender As Object, ByVal e As System.EventArgs)
-        ExportHelper81.Apply(txtRowNumber, StringConcat.Invoke(SharedHolder106.Invoke(_currentRow), ResourceStrings.GetString(23865)))
+    Private Sub OnDetailFormat(ByVal sender As Object, ByVal e As System.EventArgs) Handles Detail.Format
+        ExportHelper81.Apply(TextBox11, StringConcat.Invoke(SharedHolder106.Invoke(_currentRow), ResourceStrings.GetString(23865)))
         ' All grid values are converted to Double before formatting.
         Dim quantity, detailValue1, detailValue2, price, amount As Double
         Dim mainWindow As MainForm = My.Forms.MainForm
         ' Every value is read from the row the grid reports as current when this detail is
         ' formatted. Nothing in this handler moves the grid, so it must already be on the matching
         ' row.
-        detailValue1 = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.SalesGrid, GridRowHandleHelper.Apply(My.Forms.MainForm.SalesGrid), ResourceStrings.GetString(2958)))
-        detailValue2 = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.SalesGrid, GridRowHandleHelper.Apply(My.Forms.MainForm.SalesGrid), ResourceStrings.GetString(2977)))
-        quantity = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.SalesGrid, GridRowHandleHelper.Apply(My.Forms.MainForm.SalesGrid), ResourceStrings.GetString(10698)))
-        price = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.SalesGrid, GridRowHandleHelper.Apply(My.Forms.MainForm.SalesGrid), ResourceStrings.GetString(2994)))
-        amount = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.SalesGrid, GridRowHandleHelper.Apply(My.Forms.MainForm.SalesGrid), ResourceStrings.GetString(3057)))
-        If BoolConverter.Apply(mainWindow.ShowDetailsCheck) Then
-            Dim descriptionBox As DataDynamics.ActiveReports.TextBox = txtDescription
+        detailValue1 = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.SalesGrid, FocusedRowReader.Invoke(My.Forms.MainForm.SalesGrid), ResourceStrings.GetString(2958)))
+        detailValue2 = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.SalesGrid, FocusedRowReader.Invoke(My.Forms.MainForm.SalesGrid), ResourceStrings.GetString(2977)))
+        quantity = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.SalesGrid, FocusedRowReader.Invoke(My.Forms.MainForm.SalesGrid), ResourceStrings.GetString(10698)))
+        price = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.SalesGrid, FocusedRowReader.Invoke(My.Forms.MainForm.SalesGrid), ResourceStrings.GetString(2994)))
+        amount = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.SalesGrid, FocusedRowReader.Invoke(My.Forms.MainForm.SalesGrid), ResourceStrings.GetString(3057)))
+        If BoolConverter.Invoke(mainWindow.ShowDetailsCheck) Then
+            Dim descriptionBox As DataDynamics.ActiveReports.TextBox = TextBox12
             ' The array size and the slot indexes all come from constants. They must agree,
             ' because a write outside the bounds throws.
             Dim parts As String() = StringArrayFactory.Create(IntConstantProvider.GetInt(13220))
@@ -92,14 +92,14 @@ Partial Public NotInheritable Class SalesReport
             parts(IntConstantProvider.GetInt(13244)) = ResourceStrings.GetString(31192)
             ExportHelper81.Apply(descriptionBox, Toolbar.Invoke(parts))
         Else
-            ExportHelper81.Apply(txtDescription, SettingsModule.Current.ItemName)
+            ExportHelper81.Apply(TextBox12, SettingsModule.Current.ItemName)
         End If
-        ExportHelper81.Apply(txtQuantity, FormatHelper.Invoke(quantity, ResourceStrings.GetString(11139)))
-        ExportHelper81.Apply(txtPrice, FormatHelper.Invoke(price, ResourceStrings.GetString(11139)))
-        ExportHelper81.Apply(txtAmount, FormatHelper.Invoke(amount, ResourceStrings.GetString(11139)))
-        ' The total adds the text already written to txtAmount, not the raw amount, so it sums the
+        ExportHelper81.Apply(TextBox14, FormatHelper.Invoke(quantity, ResourceStrings.GetString(11139)))
+        ExportHelper81.Apply(TextBox13, FormatHelper.Invoke(price, ResourceStrings.GetString(11139)))
+        ExportHelper81.Apply(TextBox15, FormatHelper.Invoke(amount, ResourceStrings.GetString(11139)))
+        ' The total adds the text already written to TextBox15, not the raw amount, so it sums the
         ' values as formatted and printed. A row's amount must be written before this line runs.
-        _pageScale += DbNullConverter.Invoke(ControlTextReader.Apply(txtAmount))
+        _pageScale += DbNullConverter.Invoke(ControlTextReader.Apply(TextBox15))
     End Sub
 
 End Class
