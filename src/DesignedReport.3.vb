@@ -6,7 +6,7 @@ Partial Public NotInheritable Class DesignedReport
         ' Portrait is set first so that only receipt type 1 switches to landscape; any other type
         ' keeps portrait with the default paper and margins.
         pageSetup.Orientation = DataDynamics.ActiveReports.Document.PageOrientation.Portrait
-        Select Case CInt(ReportContext.PageInfo.MainForm.InvoiceType)
+        Select Case CInt(My.Forms.MainForm.PageComboBox.SelectedIndex)
             Case 0
                 pageSetup.Margins.Left = 0.6
                 pageSetup.Margins.Right = 0.8
@@ -40,22 +40,22 @@ Partial Public NotInheritable Class DesignedReport
         ' _loadCount is Shared, so the middle branch adds to the value left by an earlier report,
         ' and when no branch matches the previous value stays.
         If ReportState.PrintBook AndAlso ReportState.BookAtEnd AndAlso Not ReportState.BookAtOffset Then
-            _loadCount = Len(ReportContext.PageInfo.MainForm.BillRecord) + IntConstantProvider.GetInt32(16216)
+            _loadCount = Len(My.Forms.MainForm.ResultsGridView) + IntConstantProvider.GetInt32(16216)
         ElseIf ReportState.PrintBook AndAlso Not ReportState.BookAtEnd AndAlso Not ReportState.BookAtOffset Then
             _loadCount = _loadCount + IntConstantProvider.GetInt32(16228)
         ElseIf ReportState.PrintBook AndAlso Not ReportState.BookAtEnd AndAlso ReportState.BookAtOffset Then
             _loadCount = ReportState.BookOffset + IntConstantProvider.GetInt32(16240)
         End If
-        Dim form As MainForm = ReportContext.PageInfo.MainForm
-        ' The book fields are read only while _loadCount falls inside BillRecord; otherwise both
+        Dim form As MainForm = My.Forms.MainForm
+        ' The book fields are read only while _loadCount falls inside ResultsGridView; otherwise both
         ' print blank.
-        If _loadCount > IntConstantProvider.GetInt32(16244) AndAlso _loadCount <= Len(form.BillRecord) Then
-            If Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16256), Math.Min(Len(form.BillRecord), IntConstantProvider.GetInt32(16260))))) <> "" Then
-                Nam.Text = Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16276), Math.Min(Len(form.BillRecord), IntConstantProvider.GetInt32(16280))))) & ResourceStrings.GetString(31130) & Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16284), Math.Min(Len(form.BillRecord), IntConstantProvider.GetInt32(16288))))) & ResourceStrings.GetString(31137)
+        If _loadCount > IntConstantProvider.GetInt32(16244) AndAlso _loadCount <= Len(form.ResultsGridView) Then
+            If Parser.Parse(Trim(Mid(form.ResultsGridView, _loadCount - IntConstantProvider.GetInt32(16256), Math.Min(Len(form.ResultsGridView), IntConstantProvider.GetInt32(16260))))) <> "" Then
+                Nam.Text = Parser.Parse(Trim(Mid(form.ResultsGridView, _loadCount - IntConstantProvider.GetInt32(16276), Math.Min(Len(form.ResultsGridView), IntConstantProvider.GetInt32(16280))))) & ResourceStrings.GetString(31130) & Parser.Parse(Trim(Mid(form.ResultsGridView, _loadCount - IntConstantProvider.GetInt32(16284), Math.Min(Len(form.ResultsGridView), IntConstantProvider.GetInt32(16288))))) & ResourceStrings.GetString(31137)
             Else
-                Nam.Text = Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16292), Math.Min(Len(form.BillRecord), IntConstantProvider.GetInt32(16296)))))
+                Nam.Text = Parser.Parse(Trim(Mid(form.ResultsGridView, _loadCount - IntConstantProvider.GetInt32(16292), Math.Min(Len(form.ResultsGridView), IntConstantProvider.GetInt32(16296)))))
             End If
-            TextBox10.Text = Trim(Mid(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16300), Math.Min(Len(form.BillRecord), IntConstantProvider.GetInt32(16304))))
+            TextBox10.Text = Trim(Mid(form.ResultsGridView, _loadCount - IntConstantProvider.GetInt32(16300), Math.Min(Len(form.ResultsGridView), IntConstantProvider.GetInt32(16304))))
         Else
             Nam.Text = ""
             TextBox10.Text = ""
@@ -76,15 +76,15 @@ Partial Public NotInheritable Class DesignedReport
         TenKH.Text = CStr(_pageIndex) & ResourceStrings.GetString(23865)
         Dim quantity, oldReading, newReading As Integer
         Dim unitPrice, amount As Double
-        Dim form As MainForm = ReportContext.PageInfo.MainForm
+        Dim form As MainForm = My.Forms.MainForm
         ' Every field is read at an offset from the same _loadCount, so changing it moves all of
         ' them together.
-        oldReading = CInt(SharedHolder051.ReadField(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16332), ResourceStrings.GetString(2958)))
-        newReading = CInt(SharedHolder051.ReadField(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16336), ResourceStrings.GetString(2977)))
-        quantity = CInt(SharedHolder051.ReadField(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16340), ResourceStrings.GetString(10698)))
-        unitPrice = CDbl(SharedHolder051.ReadField(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16344), ResourceStrings.GetString(2994)))
-        amount = CDbl(SharedHolder051.ReadField(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16348), ResourceStrings.GetString(3057)))
-        If CBool(form.ShowMeterReadings) Then
+        oldReading = CInt(SharedHolder051.ReadField(form.ResultsGridView, _loadCount - IntConstantProvider.GetInt32(16332), ResourceStrings.GetString(2958)))
+        newReading = CInt(SharedHolder051.ReadField(form.ResultsGridView, _loadCount - IntConstantProvider.GetInt32(16336), ResourceStrings.GetString(2977)))
+        quantity = CInt(SharedHolder051.ReadField(form.ResultsGridView, _loadCount - IntConstantProvider.GetInt32(16340), ResourceStrings.GetString(10698)))
+        unitPrice = CDbl(SharedHolder051.ReadField(form.ResultsGridView, _loadCount - IntConstantProvider.GetInt32(16344), ResourceStrings.GetString(2994)))
+        amount = CDbl(SharedHolder051.ReadField(form.ResultsGridView, _loadCount - IntConstantProvider.GetInt32(16348), ResourceStrings.GetString(3057)))
+        If CBool(form.ActiveCheckBox.Checked) Then
             DiaChi.Text = SettingsModule.Current.ItemName & ResourceStrings.GetString(31180) & Format(oldReading, ResourceStrings.GetString(11139)) & ResourceStrings.GetString(31185) & Format(newReading, ResourceStrings.GetString(11139)) & ResourceStrings.GetString(31192)
         Else
             DiaChi.Text = SettingsModule.Current.ItemName

@@ -23,19 +23,19 @@ Partial Public NotInheritable Class DesignedReport
         Else
             ExportHelper81.Execute(TextBox6, StringConcat.Evaluate(ResourceStrings.GetString(31109), SettingsModule.Current.TaxCode))
         End If
-        ExportHelper81.Execute(Ngay, Directory.Invoke(ReportContext.PageInfo.Data.CycleName))
+        ExportHelper81.Execute(Ngay, Directory.Invoke(My.Forms.MainForm.StartDatePicker.Text))
         ' The test reads Remark but the text shown comes from RemarkText, so a change to
         ' either field affects this branch.
-        If If(LikeMatcher.Evaluate(ExportHelper07.Invoke(ReportContext.PageInfo.Data.Remark), "", IntConstantProvider.GetInt32(16408) <> 0) = IntConstantProvider.GetInt32(16412), 1, 0) = IntConstantProvider.GetInt32(16416) Then
-            ExportHelper81.Execute(Thang, TextSanitizer.Invoke(ReportContext.PageInfo.Data.RemarkText))
+        If If(LikeMatcher.Evaluate(ExportHelper07.Invoke(My.Forms.MainForm.CategoryComboBox), "", IntConstantProvider.GetInt32(16408) <> 0) = IntConstantProvider.GetInt32(16412), 1, 0) = IntConstantProvider.GetInt32(16416) Then
+            ExportHelper81.Execute(Thang, TextSanitizer.Invoke(My.Forms.MainForm.CategoryComboBox.Text))
         Else
             ExportHelper81.Execute(Thang, "")
         End If
     End Sub
 
     Private Sub DetailFormat(ByVal sender As Object, ByVal e As EventArgs) Handles PageFooter.Format
-        ' The figures and the words are built from _runningTotal as it stands when this line
-        ' is formatted.
+        ' The figures and the words are built from _runningTotal as it stands when the page
+        ' footer is formatted.
         ExportHelper81.Execute(NgayGiaoBaoTruoc3, FormatHelper.Invoke(_runningTotal, ResourceStrings.GetString(11139)))
         ExportHelper16.Execute(Label39, MessageFormatter.Invoke(ResourceStrings.GetString(31174), IniUtilities.ParseDelimitedText(SentinelHolder080.Invoke(_runningTotal)), ResourceStrings.GetString(31177)))
         ExportHelper81.Execute(TextBox7, SettingsModule.Current.CompanyName)
@@ -45,7 +45,7 @@ Partial Public NotInheritable Class DesignedReport
         ExportHelper16.Execute(Label41, SettingsModule.Current.HeaderText2)
         ExportHelper16.Execute(Label38, SettingsModule.Current.HeaderText3)
         ' Every path below sets the logo's visibility and all three company lines, so no
-        ' detail line inherits the layout of the one before.
+        ' page inherits the layout of the one before.
         If If(LikeMatcher.Evaluate(SettingsModule.Current.LogoFileName, "", IntConstantProvider.GetInt32(16420) <> 0) = IntConstantProvider.GetInt32(16424), 1, 0) = IntConstantProvider.GetInt32(16428) Then
             If SharedHolder131.Execute(StringConcat.Evaluate(SqliteDatabase.ConnectionTag, SettingsModule.Current.LogoFileName)) Then
                 ' The image is loaded only after the existence check, so a missing file falls
@@ -70,9 +70,9 @@ Partial Public NotInheritable Class DesignedReport
         DefaultValueSetter.Execute(Label32, IntConstantProvider.GetInt32(16480) <> 0)
         DefaultValueSetter.Execute(NgayGiaoBaoTruoc3, IntConstantProvider.GetInt32(16484) <> 0)
         DefaultValueSetter.Execute(Label39, IntConstantProvider.GetInt32(16488) <> 0)
-        ' Both branches set both labels, so one record's choice never carries over to the
+        ' Both branches set both labels, so one page's choice never carries over to the
         ' next.
-        If BoolConverter.Invoke(ReportContext.PageInfo.Data.ShowExtras) Then
+        If BoolConverter.Invoke(My.Forms.MainForm.PrintReceiptCheckBox) Then
             DefaultValueSetter.Execute(Label42, IntConstantProvider.GetInt32(16492) <> 0)
             DefaultValueSetter.Execute(Label37, IntConstantProvider.GetInt32(16496) <> 0)
         Else

@@ -39,7 +39,7 @@ Partial Public Class EntryForm
             Dim cHead As MainForm = My.Forms.MainForm
             ' The meter number must be set before LoadRecords runs, because it is the only query
             ' parameter.
-            _meterNumber = PrintHelper06.Run(ObjectTextConverter.Invoke(ExportHelper22.Invoke(cHead.MeterCodeText, RowHandleReader.Invoke(cHead.MeterCodeText), LengthAdjuster.Invoke(ProtectedInstanceHolder105.Invoke(cHead.MeterCodeText), IntConstantProvider.GetInt(2288)))))
+            _meterNumber = PrintHelper06.Run(ObjectTextConverter.Invoke(ExportHelper22.Invoke(cHead.ResultsGridView, RowHandleReader.Invoke(cHead.ResultsGridView), LengthAdjuster.Invoke(ProtectedInstanceHolder105.Invoke(cHead.ResultsGridView), IntConstantProvider.GetInt(2288)))))
             cHead = Nothing
             Call LoadRecords()
         End If

@@ -12,7 +12,7 @@ Partial Public NotInheritable Class InventoryReport
         SharedHolder126.Invoke(c, IntConstantProvider.GetInt32(14604))
         ' Only selector values 0 and 1 have their own margin, paper and orientation settings. Any
         ' other value keeps just the setting made above.
-        Select Case SharedHolder008.Invoke(My.Forms.MainForm.PaperSelector)
+        Select Case SharedHolder008.Invoke(My.Forms.MainForm.PageComboBox)
             Case 0
                 SharedHolder077.Invoke(ProtectedInstanceHolder011.Invoke(c), NumberFormatter.Evaluate(IntConstantProvider.GetNumber(14608)))
                 PageSetter1.Invoke(ProtectedInstanceHolder011.Invoke(c), IntConstantProvider.GetNumber(14612))
@@ -57,8 +57,8 @@ Partial Public NotInheritable Class InventoryReport
         ' SettingsModule.
         Dim c As MainForm
         c = My.Forms.MainForm
-        ExportHelper81.Invoke(txt_price, ObjectTextConverter.Invoke(ExportHelper22.Invoke(c.CompanyInfo, RowHandleReader.Invoke(c.CompanyInfo), StringHelper3.Invoke(ProtectedInstanceHolder105.Invoke(c.CompanyInfo), ResourceStrings.GetString(2899)))))
-        ExportHelper81.Invoke(txt_normal_latrine_rate, ObjectTextConverter.Invoke(ExportHelper22.Invoke(c.CompanyInfo, RowHandleReader.Invoke(c.CompanyInfo), StringHelper3.Invoke(ProtectedInstanceHolder105.Invoke(c.CompanyInfo), ResourceStrings.GetString(2943)))))
+        ExportHelper81.Invoke(txt_price, ObjectTextConverter.Invoke(ExportHelper22.Invoke(c.ResultsGridView, RowHandleReader.Invoke(c.ResultsGridView), StringHelper3.Invoke(ProtectedInstanceHolder105.Invoke(c.ResultsGridView), ResourceStrings.GetString(2899)))))
+        ExportHelper81.Invoke(txt_normal_latrine_rate, ObjectTextConverter.Invoke(ExportHelper22.Invoke(c.ResultsGridView, RowHandleReader.Invoke(c.ResultsGridView), StringHelper3.Invoke(ProtectedInstanceHolder105.Invoke(c.ResultsGridView), ResourceStrings.GetString(2943)))))
         ExportHelper81.Invoke(txt_route_name, Directory.Invoke(c.TaxCode))
         ExportHelper81.Invoke(txt_grand_total_amount, TextSanitizer.Invoke(c.EmailAddress))
         Dim flag As Boolean

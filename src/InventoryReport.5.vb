@@ -10,7 +10,7 @@ Partial Public NotInheritable Class InventoryReport
             Dim customerNo As Integer = CInt(.BillTable.Rows.Item(_columnCount).Item(ResourceStrings.GetString(10698)))
             Dim padj As Double = CDbl(.BillTable.Rows.Item(_columnCount).Item(ResourceStrings.GetString(2994)))
             Dim cadj As Double = CDbl(.BillTable.Rows.Item(_columnCount).Item(ResourceStrings.GetString(3057)))
-            If CBool(.ShowBookInfo) Then
+            If CBool(.ActiveCheckBox.Checked) Then
                 txt_different_latrine_rate.Value = SettingsModule.Current.ItemName & ResourceStrings.GetString(31180) & CStr(customerTypeId) & ResourceStrings.GetString(31185) & CStr(bookNo) & ResourceStrings.GetString(31192)
             Else
                 txt_different_latrine_rate.Value = SettingsModule.Current.ItemName

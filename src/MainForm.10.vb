@@ -57,9 +57,9 @@ Partial Public NotInheritable Class MainForm
         End If
     End Sub
     Private Sub MoveRowUp(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim gv As DevExpress.XtraGrid.Views.Grid.GridView = Me.grdView
+        Dim gv As DevExpress.XtraGrid.Views.Grid.GridView = Me.ResultsGridView
         Dim r As Integer = FocusedRowReader.Invoke(gv)
-        Dim dtb As System.Data.DataTable = TableConverter.Cast(DataSourceReader.Invoke(Me.grdDataKH))
+        Dim dtb As System.Data.DataTable = TableConverter.Cast(DataSourceReader.Invoke(Me.ResultsGrid))
         ' The focused row is swapped with its upper neighbour; SwapRows leaves the table unchanged
         ' when that neighbour's index fails its bounds.
         SwapRows(dtb, r, r - IntConstantProvider.GetValue(6876))
@@ -74,9 +74,9 @@ Partial Public NotInheritable Class MainForm
         Dim nFocus As Boolean = SentinelHolder020.Invoke(gv)
     End Sub
     Private Sub MoveRowDown(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim gv As DevExpress.XtraGrid.Views.Grid.GridView = Me.grdView
+        Dim gv As DevExpress.XtraGrid.Views.Grid.GridView = Me.ResultsGridView
         Dim r As Integer = FocusedRowReader.Invoke(gv)
-        Dim dtb As System.Data.DataTable = TableConverter.Cast(DataSourceReader.Invoke(Me.grdDataKH))
+        Dim dtb As System.Data.DataTable = TableConverter.Cast(DataSourceReader.Invoke(Me.ResultsGrid))
         ' The focused row is swapped with its lower neighbour; SwapRows leaves the table unchanged
         ' when that neighbour's index fails its bounds.
         SwapRows(dtb, r, r + IntConstantProvider.GetValue(6892))
@@ -93,40 +93,40 @@ Partial Public NotInheritable Class MainForm
     Private Sub RefreshGridView(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Or evaluates both operands, so the pattern test on the period text runs even when the
         ' first check already matches.
-        If Channel.Invoke(ExportHelper07.Invoke(cboPeriod)) = IntConstantProvider.GetValue(6908) _
-            Or LikeMatcher.Run(Parser.Invoke(ExportHelper07.Invoke(cboPeriod)), "", IntConstantProvider.GetValue(6912) <> 0) = IntConstantProvider.GetValue(6916) Then Exit Sub
+        If Channel.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetValue(6908) _
+            Or LikeMatcher.Run(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetValue(6912) <> 0) = IntConstantProvider.GetValue(6916) Then Exit Sub
         OnImportClick(HandlerOwnerResolver.Run(sender), e)
-        ViewNavigator.Invoke(ctlFrom, ctlTo)
+        ViewNavigator.Invoke(TabHost, ReportTab)
     End Sub
     Private Sub ConfirmAndRefreshGrid(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If Channel.Invoke(ExportHelper07.Invoke(cboPeriod)) = IntConstantProvider.GetValue(6920) Or LikeMatcher.Run(Parser.Invoke(ExportHelper07.Invoke(cboPeriod)), "", IntConstantProvider.GetValue(6924) <> 0) = IntConstantProvider.GetValue(6928) Then Exit Sub
+        If Channel.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetValue(6920) Or LikeMatcher.Run(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetValue(6924) <> 0) = IntConstantProvider.GetValue(6928) Then Exit Sub
         ' The busy flag is set before the progress dialog is shown and the grid is rebound.
         SqliteDatabase.IsBusy = IntConstantProvider.GetValue(6932) <> 0
-        Dim result As DialogResult = SharedHolder125.Invoke(My.Forms.SplashForm2)
-        ExportHelper56.Invoke(grdDataKH, BuildRecordTable(IntConstantProvider.GetValue(6936) <> 0, IntConstantProvider.GetValue(6940)))
+        Dim result As DialogResult = SharedHolder125.Invoke(My.Forms.EntryForm)
+        ExportHelper56.Invoke(ResultsGrid, BuildRecordTable(IntConstantProvider.GetValue(6936) <> 0, IntConstantProvider.GetValue(6940)))
         ' Columns and group summaries are set up after binding, so they apply to the newly bound
         ' table.
         InitializeColumns()
         ConfigureGroupSummaries()
-        ViewNavigator.Invoke(ctlFrom, ctlTo)
+        ViewNavigator.Invoke(TabHost, ReportTab)
     End Sub
     Private Sub ProcessSelectedRecords(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim result As String
         Dim p As Long
         Dim b As Byte
         Dim lastError As System.Exception
-        If Channel.Invoke(ExportHelper07.Invoke(cboPeriod)) = IntConstantProvider.GetValue(6944) Or LikeMatcher.Run(Parser.Invoke(ExportHelper07.Invoke(cboPeriod)), "", IntConstantProvider.GetValue(6948) <> 0) = IntConstantProvider.GetValue(6952) Then
+        If Channel.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetValue(6944) Or LikeMatcher.Run(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetValue(6948) <> 0) = IntConstantProvider.GetValue(6952) Then
             Exit Sub
         Else
             ' Nothing is processed when the grid's count equals this constant.
-            If SharedHolder065.Invoke(grdView) = IntConstantProvider.GetValue(6956) Then Exit Sub
+            If SharedHolder065.Invoke(ResultsGridView) = IntConstantProvider.GetValue(6956) Then Exit Sub
             Try
                 ' The key and the display text both come from the focused row, so the prompt and
                 ' the database command refer to the same customer.
-                p = PrintHelper06.Run(ObjectTextConverter.Invoke(ExportHelper22.Invoke(grdView, FocusedRowReader.Invoke(grdView), ColumnLookup.Invoke(ProtectedInstanceHolder105.Invoke(grdView), ResourceStrings.GetString(10677)))))
-                result = ObjectTextConverter.Invoke(ExportHelper22.Invoke(grdView, FocusedRowReader.Invoke(grdView), ColumnLookup.Invoke(ProtectedInstanceHolder105.Invoke(grdView), ResourceStrings.GetString(2899))))
+                p = PrintHelper06.Run(ObjectTextConverter.Invoke(ExportHelper22.Invoke(ResultsGridView, FocusedRowReader.Invoke(ResultsGridView), ColumnLookup.Invoke(ProtectedInstanceHolder105.Invoke(ResultsGridView), ResourceStrings.GetString(10677)))))
+                result = ObjectTextConverter.Invoke(ExportHelper22.Invoke(ResultsGridView, FocusedRowReader.Invoke(ResultsGridView), ColumnLookup.Invoke(ProtectedInstanceHolder105.Invoke(ResultsGridView), ResourceStrings.GetString(2899))))
                 If p = IntConstantProvider.GetValue(6960) Then Exit Sub
-                Dim bThanhToanHet As Boolean = ExportHelper18.Invoke(grdDataKH)
+                Dim bThanhToanHet As Boolean = ExportHelper18.Invoke(ResultsGrid)
                 ' The prompt includes the customer text, and the answer is narrowed to a byte for
                 ' the comparison below.
                 b = CByte(CInt(Mapper.Run(StringConcat.Run(ResourceStrings.GetString(18114), result), ResourceStrings.GetString(18209), CType(IntConstantProvider.GetValue(6964), MessageBoxButtons), CType(IntConstantProvider.GetValue(6968), MessageBoxIcon), CType(IntConstantProvider.GetValue(6972), MessageBoxDefaultButton))))
@@ -137,8 +137,8 @@ Partial Public NotInheritable Class MainForm
                     SqliteDatabase.PendingText = StringConcat.Run(ResourceStrings.GetString(18244), LongTextConverter.Invoke(p))
                     Dim ok As Boolean = SqliteDatabase.TryExecute(SqliteDatabase.PendingText)
                     SharedHolder125.Invoke(My.Forms.SplashForm2)
-                    Ticker.Invoke(grdView, FocusedRowReader.Invoke(grdView))
-                    Exporter.Invoke(lblStatus, MessageFormatter.Run(ResourceStrings.GetString(11101), SharedHolder106.Invoke(SharedHolder065.Invoke(grdView)), ResourceStrings.GetString(11120)))
+                    Ticker.Invoke(ResultsGridView, FocusedRowReader.Invoke(ResultsGridView))
+                    Exporter.Invoke(RecordCountLabel, MessageFormatter.Run(ResourceStrings.GetString(11101), SharedHolder106.Invoke(SharedHolder065.Invoke(ResultsGridView)), ResourceStrings.GetString(11120)))
                 End If
             Catch ex As Exception
                 ' Any failure while reading the row, prompting or executing is logged here and
@@ -153,13 +153,13 @@ Partial Public NotInheritable Class MainForm
         Dim dlg As System.Windows.Forms.SaveFileDialog
         Dim lastError As System.Exception
         Dim dlgRef As System.Windows.Forms.SaveFileDialog
-        If SharedHolder065.Invoke(grdView) = IntConstantProvider.GetValue(6980) Then Exit Sub
+        If SharedHolder065.Invoke(ResultsGridView) = IntConstantProvider.GetValue(6980) Then Exit Sub
         Try
             dlg = Wizard.Run()
-            SentinelHolder002.Invoke(ctlExportOption, IntConstantProvider.GetValue(6984) <> 0)
+            SentinelHolder002.Invoke(ResultsGrid, IntConstantProvider.GetValue(6984) <> 0)
             dlgRef = dlg
             ' The suggested file name depends on how the grid's count compares with this constant.
-            If SharedHolder065.Invoke(grdView) < IntConstantProvider.GetValue(6988) Then
+            If SharedHolder065.Invoke(ResultsGridView) < IntConstantProvider.GetValue(6988) Then
                 DialogFileNameWriter.Invoke(dlgRef, ResourceStrings.GetString(18325))
             Else
                 DialogFileNameWriter.Invoke(dlgRef, ResourceStrings.GetString(18396))
@@ -174,9 +174,9 @@ Partial Public NotInheritable Class MainForm
                 ' The file name is matched against a pattern to pick the export routine; names
                 ' that do not match go through the other routine.
                 If LikeMatcher.Run(Factory.Run(DialogFileNameReader.Invoke(dlg), IntConstantProvider.GetValue(7000)), ResourceStrings.GetString(18479), IntConstantProvider.GetValue(7004) <> 0) = IntConstantProvider.GetValue(7008) Then
-                    Journal.Invoke(grdDataKH, DialogFileNameReader.Invoke(dlg))
+                    Journal.Invoke(ResultsGrid, DialogFileNameReader.Invoke(dlg))
                 Else
-                    SentinelHolder005.Invoke(grdDataKH, DialogFileNameReader.Invoke(dlg))
+                    SentinelHolder005.Invoke(ResultsGrid, DialogFileNameReader.Invoke(dlg))
                 End If
                 ' Runs only after one of the two exports above completes without an exception.
                 InstanceHolder001.Run(DialogFileNameReader.Invoke(dlg))

@@ -22,13 +22,13 @@ Partial Public NotInheritable Class MainForm
                 ' The search text is rewritten by one replacement and two plain substitutions
                 ' before the grid is rebuilt. It is cleared only after the rebuild.
                 ProtectedInstanceHolder079.Invoke(SearchTextBox, ProtectedInstanceHolder040.Run(ProtectedInstanceHolder040.Run(InstanceHolder123.Invoke(Queue.Run(ExportHelper07.Invoke(SearchTextBox)), ResourceStrings.GetString(3516), "", IntConstantProvider.GetInt(7056), IntConstantProvider.GetInt(7060), CType(IntConstantProvider.GetInt(7064), CompareMethod)), ResourceStrings.GetString(18486), ""), ResourceStrings.GetString(18489), ""))
-                ExportHelper56.Invoke(RecordsGrid, BuildRecordTable(IntConstantProvider.GetInt(7068) <> 0, IntConstantProvider.GetInt(7072)))
+                ExportHelper56.Invoke(ResultsGrid, BuildRecordTable(IntConstantProvider.GetInt(7068) <> 0, IntConstantProvider.GetInt(7072)))
                 ' Columns and group summaries are set up again after each new table is bound.
                 ' Every search resets them.
                 InitializeColumns()
                 ConfigureGroupSummaries()
                 ProtectedInstanceHolder079.Invoke(SearchTextBox, "")
-                ViewNavigator.Invoke(MainTabControl, RecordsTabPage)
+                ViewNavigator.Invoke(TabHost, ReportTab)
             End If
         End If
     End Sub
@@ -40,10 +40,10 @@ Partial Public NotInheritable Class MainForm
             Try
                 ' A failure in any of these four steps skips the tab switch and lands in the
                 ' handler below.
-                ExportHelper56.Invoke(RecordsGrid, BuildRecordTable(IntConstantProvider.GetInt(7088) <> 0, IntConstantProvider.GetInt(7092)))
+                ExportHelper56.Invoke(ResultsGrid, BuildRecordTable(IntConstantProvider.GetInt(7088) <> 0, IntConstantProvider.GetInt(7092)))
                 InitializeColumns()
                 ConfigureGroupSummaries()
-                ViewNavigator.Invoke(MainTabControl, RecordsTabPage)
+                ViewNavigator.Invoke(TabHost, ReportTab)
             Catch ex As Exception
                 ' The exception is passed on before the dialog is shown, so it is handled even if
                 ' the user dismisses the box.
@@ -57,14 +57,14 @@ Partial Public NotInheritable Class MainForm
     Private Sub BuildRows(ByVal sender As Object, ByVal e As System.EventArgs)
         ' When the row count equals this value, no report is built and only the records tab is
         ' shown.
-        Dim isEmpty As Boolean = SharedHolder065.Invoke(RecordsView) = IntConstantProvider.GetInt(7104)
+        Dim isEmpty As Boolean = SharedHolder065.Invoke(ResultsGridView) = IntConstantProvider.GetInt(7104)
         If isEmpty Then
-            ViewNavigator.Invoke(MainTabControl, RecordsTabPage)
+            ViewNavigator.Invoke(TabHost, ReportTab)
         Else
             SqliteDatabase.LoadSettings()
             ' LoadSettings runs first, so the connection is read after settings are loaded.
             _currentRow = ConnectionHolder.Connection
-            Dim isSingle As Boolean = (If(BoolConverter.Invoke(DetailCheckBox), 1, 0)) = IntConstantProvider.GetInt(7108)
+            Dim isSingle As Boolean = (If(BoolConverter.Invoke(IncludeCheckBox), 1, 0)) = IntConstantProvider.GetInt(7108)
             If isSingle Then
                 PrintSettings.ReportMode = CByte(IntConstantProvider.GetInt(7112))
                 _detailForm = New SalesReport()
@@ -89,15 +89,15 @@ Partial Public NotInheritable Class MainForm
                 SentinelHolder068.Invoke(ReportViewer, ProtectedInstanceHolder060.Invoke(_detailForm))
                 SharedHolder124.Invoke(ViewerPartAccessor.Invoke(ReportViewer), IntConstantProvider.GetValue(7136))
             End If
-            ViewNavigator.Invoke(MainTabControl, ReportTabPage)
+            ViewNavigator.Invoke(TabHost, PreviewTab)
         End If
     End Sub
 
     Private Sub RebuildItems(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim isEmpty As Boolean = SharedHolder065.Invoke(RecordsView) = IntConstantProvider.GetInt(7140)
+        Dim isEmpty As Boolean = SharedHolder065.Invoke(ResultsGridView) = IntConstantProvider.GetInt(7140)
         If isEmpty Then
             Dim result As DialogResult = MessageBoxes.Run(ResourceStrings.GetString(18507), ResourceStrings.GetString(3322), CType(IntConstantProvider.GetInt(7144), MessageBoxButtons), CType(IntConstantProvider.GetInt(7148), MessageBoxIcon))
-            ViewNavigator.Invoke(MainTabControl, RecordsTabPage)
+            ViewNavigator.Invoke(TabHost, ReportTab)
         Else
             SqliteDatabase.LoadSettings()
             ' These four fields are set after LoadSettings, so they take these values whatever
@@ -106,7 +106,7 @@ Partial Public NotInheritable Class MainForm
             PrintSettings.Preview = IntConstantProvider.GetInt(7156) <> 0
             PrintSettings.OpenTabOutlook = IntConstantProvider.GetInt(7160) <> 0
             PrintSettings.ReportQuality = CByte(IntConstantProvider.GetInt(7164))
-            Dim isSingle As Boolean = (If(BoolConverter.Invoke(DetailCheckBox), 1, 0)) = IntConstantProvider.GetInt(7168)
+            Dim isSingle As Boolean = (If(BoolConverter.Invoke(IncludeCheckBox), 1, 0)) = IntConstantProvider.GetInt(7168)
             If isSingle Then
                 _currentRow = New DesignedReport()
                 PrintSettings.ReportMode = CByte(IntConstantProvider.GetInt(7172))
@@ -114,7 +114,7 @@ Partial Public NotInheritable Class MainForm
                 Dim i As Integer = IntConstantProvider.GetInt(7176)
                 ' The range follows the grid's row count and is inclusive. If the count leaves j
                 ' below i, no pages are added.
-                Dim j As Integer = SharedHolder065.Invoke(RecordsView) - IntConstantProvider.GetInt(7180)
+                Dim j As Integer = SharedHolder065.Invoke(ResultsGridView) - IntConstantProvider.GetInt(7180)
                 Do While i <= j
                     Dim pageReport As New DesignedReport()
                     ItemList.Invoke(pageReport)
@@ -128,7 +128,7 @@ Partial Public NotInheritable Class MainForm
                 PrintSettings.ReportMode = CByte(IntConstantProvider.GetInt(7196))
                 ItemList.Invoke(_currentRow)
                 Dim i As Integer = IntConstantProvider.GetInt(7200)
-                Dim j As Integer = SharedHolder065.Invoke(RecordsView) - IntConstantProvider.GetInt(7204)
+                Dim j As Integer = SharedHolder065.Invoke(ResultsGridView) - IntConstantProvider.GetInt(7204)
                 Do While i <= j
                     Dim pageReport As New DesignedReport()
                     ItemList.Invoke(pageReport)
@@ -139,7 +139,7 @@ Partial Public NotInheritable Class MainForm
                 ' This second pass goes over the same row range again, building a new page report
                 ' for each row.
                 Dim i2 As Integer = IntConstantProvider.GetInt(7216)
-                Dim j2 As Integer = SharedHolder065.Invoke(RecordsView) - IntConstantProvider.GetInt(7220)
+                Dim j2 As Integer = SharedHolder065.Invoke(ResultsGridView) - IntConstantProvider.GetInt(7220)
                 Do While i2 <= j2
                     Dim pageReport As New DesignedReport()
                     ' ReportMode is set again before each page in this pass. After the loop it
@@ -153,7 +153,7 @@ Partial Public NotInheritable Class MainForm
                 SentinelHolder068.Invoke(ReportViewer, ProtectedInstanceHolder060.Invoke(_currentRow))
                 SharedHolder124.Invoke(ViewerPartAccessor.Invoke(ReportViewer), IntConstantProvider.GetValue(7236))
             End If
-            ViewNavigator.Invoke(MainTabControl, ReportTabPage)
+            ViewNavigator.Invoke(TabHost, PreviewTab)
         End If
     End Sub
 

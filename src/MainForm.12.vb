@@ -6,7 +6,7 @@ Partial Public NotInheritable Class MainForm
     Inherits DevExpress.XtraEditors.XtraForm
 
     Private Sub ExportToPdf(ByVal sender As Object, ByVal e As EventArgs)
-        If Me.BillsGridView.RowCount = 0 Then
+        If Me.ResultsGridView.RowCount = 0 Then
             Return
         End If
 
@@ -42,7 +42,7 @@ Partial Public NotInheritable Class MainForm
     End Sub
 
     Private Sub ExportToExcel(ByVal sender As Object, ByVal e As EventArgs)
-        If Me.BillsGridView.RowCount = 0 Then
+        If Me.ResultsGridView.RowCount = 0 Then
             Return
         End If
 
@@ -82,7 +82,7 @@ Partial Public NotInheritable Class MainForm
 
     Private Sub ExportPagesToImages(ByVal sender As Object, ByVal e As EventArgs)
         Try
-            If Me.BillsGridView.RowCount = 0 Then
+            If Me.ResultsGridView.RowCount = 0 Then
                 Return
             End If
 
@@ -124,7 +124,7 @@ Partial Public NotInheritable Class MainForm
                         ' Right(..., 2) keeps only the last two characters of the month part;
                         ' SelectedIndex 11 yields "12". Page numbers start at 1 while c starts at
                         ' 0.
-                        Dim MyP() As String = {R.page, Strings.Right(ResourceStrings.GetString(18071) & CStr(Me.MonthCombo.SelectedIndex + 1), 2), ResourceStrings.GetString(18884), U.LangInt(c + 1), R.DotPng}
+                        Dim MyP() As String = {R.page, Strings.Right(ResourceStrings.GetString(18071) & CStr(Me.CategoryComboBox.SelectedIndex + 1), 2), ResourceStrings.GetString(18884), U.LangInt(c + 1), R.DotPng}
                         Dim s As String = String.Concat(MyP)
 
                         B.Save(p & s, System.Drawing.Imaging.ImageFormat.Png)

@@ -18,7 +18,7 @@ Partial Public NotInheritable Class MainForm
         Dim nextNumber As Integer
         Dim values As String()
         ' This page-count value makes the export do nothing at all.
-        If SharedHolder065.Invoke(PageCountEdit) = IntConstantProvider.GetInt(7476) Then
+        If SharedHolder065.Invoke(ResultsGridView) = IntConstantProvider.GetInt(7476) Then
         Else
             ' Leaves before any dialog appears when this check on the current report holds.
             If InstanceHolder131.Run(_currentRow) Then
@@ -75,7 +75,7 @@ Partial Public NotInheritable Class MainForm
                         values(IntConstantProvider.GetInt(7536)) =
                             Factory.Run(
                                 StringConcat.Run(ResourceStrings.GetString(18071),
-                                                 SharedHolder106.Invoke(SharedHolder008.Invoke(StartNumberEdit) +
+                                                 SharedHolder106.Invoke(SharedHolder008.Invoke(CategoryComboBox) +
                                                                      IntConstantProvider.GetInt(7540))),
                                 IntConstantProvider.GetInt(7544))
                         values(IntConstantProvider.GetInt(7548)) = ResourceStrings.GetString(18884)
@@ -84,7 +84,7 @@ Partial Public NotInheritable Class MainForm
                         nextNumber = pageNumber + IntConstantProvider.GetInt(7556)
                         values(IntConstantProvider.GetInt(7552)) = InstanceHolder125.Invoke(nextNumber)
                         values(IntConstantProvider.GetInt(7560)) = ResourceStrings.GetString(18887)
-                        Notifier.Invoke(pageBitmap, Toolbar.Invoke(values), ImageFormatProvider.Run())
+                        Notifier.Invoke(pageBitmap, Global.Reports.Toolbar.Invoke(values), ImageFormatProvider.Run())
                         pageNumber += IntConstantProvider.GetInt(7564)
                     Next
                     ' Runs only after every page has been saved, then opens the folder.
@@ -104,8 +104,8 @@ Partial Public NotInheritable Class MainForm
 
     Private Sub LayoutPages(ByVal sender As Object, ByVal e As EventArgs)
         ' With this page count there is nothing to lay out, so the settings tab opens instead.
-        If SharedHolder065.Invoke(PageCountEdit) = IntConstantProvider.GetInt(7580) Then
-            ViewNavigator.Invoke(MainTabs, SettingsTab)
+        If SharedHolder065.Invoke(ResultsGridView) = IntConstantProvider.GetInt(7580) Then
+            ViewNavigator.Invoke(TabHost, ReportTab)
         Else
             ' Settings are reloaded on each layout so the pages reflect the stored values.
             SqliteDatabase.LoadSettings()
@@ -115,13 +115,13 @@ Partial Public NotInheritable Class MainForm
             PrintSettings.ShowLines = IntConstantProvider.GetInt(7592) <> 0
             PrintSettings.ColumnCount = IntConstantProvider.GetInt(7596)
             ' The check picks one of two layouts. The second adds a further set of copies.
-            If If(BoolConverter.Invoke(NewNumberCheck), 1, 0) = IntConstantProvider.GetInt(7600) Then
+            If If(BoolConverter.Invoke(IncludeCheckBox), 1, 0) = IntConstantProvider.GetInt(7600) Then
                 _currentRow = New DesignedReport()
                 PrintSettings.PageMode = IntConstantProvider.GetInt(7604)
                 ItemList.Invoke(_currentRow)
                 ' Each pass builds a new report and inserts one of its pages into the current
                 ' report at the loop index.
-                For index As Integer = IntConstantProvider.GetInt(7608) To SharedHolder065.Invoke(PageCountEdit) - IntConstantProvider.GetInt(7612) Step IntConstantProvider.GetInt(7620)
+                For index As Integer = IntConstantProvider.GetInt(7608) To SharedHolder065.Invoke(ResultsGridView) - IntConstantProvider.GetInt(7612) Step IntConstantProvider.GetInt(7620)
                     Dim copy As New DesignedReport()
                     ItemList.Invoke(copy)
                     ProtectedInstanceHolder096.Invoke(
@@ -129,13 +129,13 @@ Partial Public NotInheritable Class MainForm
                         ExportHelper37.Invoke(SentinelHolder078.Invoke(ProtectedInstanceHolder060.Invoke(copy)),
                                               IntConstantProvider.GetInt(7616)))
                 Next
-                SharedHolder124.Invoke(ViewerPartAccessor.Invoke(ReportPreview), IntConstantProvider.GetSingle(7624))
-                SentinelHolder068.Invoke(ReportPreview, ProtectedInstanceHolder060.Invoke(_currentRow))
+                SharedHolder124.Invoke(ViewerPartAccessor.Invoke(ReportViewer), IntConstantProvider.GetSingle(7624))
+                SentinelHolder068.Invoke(ReportViewer, ProtectedInstanceHolder060.Invoke(_currentRow))
             Else
                 _currentRow = New DesignedReport()
                 PrintSettings.PageMode = IntConstantProvider.GetInt(7628)
                 ItemList.Invoke(_currentRow)
-                For index As Integer = IntConstantProvider.GetInt(7632) To SharedHolder065.Invoke(PageCountEdit) - IntConstantProvider.GetInt(7636) Step IntConstantProvider.GetInt(7644)
+                For index As Integer = IntConstantProvider.GetInt(7632) To SharedHolder065.Invoke(ResultsGridView) - IntConstantProvider.GetInt(7636) Step IntConstantProvider.GetInt(7644)
                     Dim copy As New DesignedReport()
                     ItemList.Invoke(copy)
                     ProtectedInstanceHolder096.Invoke(
@@ -145,7 +145,7 @@ Partial Public NotInheritable Class MainForm
                 Next
                 ' PageMode is set before each copy is built. It still holds this value after the
                 ' method returns.
-                For index As Integer = IntConstantProvider.GetInt(7648) To SharedHolder065.Invoke(PageCountEdit) - IntConstantProvider.GetInt(7652) Step IntConstantProvider.GetInt(7664)
+                For index As Integer = IntConstantProvider.GetInt(7648) To SharedHolder065.Invoke(ResultsGridView) - IntConstantProvider.GetInt(7652) Step IntConstantProvider.GetInt(7664)
                     Dim extraCopy As New DesignedReport()
                     PrintSettings.PageMode = IntConstantProvider.GetInt(7656)
                     ItemList.Invoke(extraCopy)
@@ -154,11 +154,11 @@ Partial Public NotInheritable Class MainForm
                         ExportHelper37.Invoke(SentinelHolder078.Invoke(ProtectedInstanceHolder060.Invoke(extraCopy)),
                                               IntConstantProvider.GetInt(7660)))
                 Next
-                SentinelHolder068.Invoke(ReportPreview, ProtectedInstanceHolder060.Invoke(_currentRow))
-                SharedHolder124.Invoke(ViewerPartAccessor.Invoke(ReportPreview), IntConstantProvider.GetSingle(7668))
+                SentinelHolder068.Invoke(ReportViewer, ProtectedInstanceHolder060.Invoke(_currentRow))
+                SharedHolder124.Invoke(ViewerPartAccessor.Invoke(ReportViewer), IntConstantProvider.GetSingle(7668))
             End If
             ' The preview tab opens only after the document has been given to the viewer.
-            ViewNavigator.Invoke(MainTabs, PreviewTab)
+            ViewNavigator.Invoke(TabHost, PreviewTab)
         End If
     End Sub
 

@@ -27,10 +27,10 @@ Partial Public NotInheritable Class MainForm
             End If
             Dim fileName As String = save.FileName
 
-            If Len(Trim(DatabasePathTextBox.Text)) <> 0 Then
+            If Len(Trim(FilterTextBox.Text)) <> 0 Then
                 ' Full paths are compared case-insensitively, so the file the screen has open
                 ' can't be picked as the target under a different spelling.
-                If String.Equals(Path.GetFullPath(fileName), Path.GetFullPath(Trim(DatabasePathTextBox.Text)), StringComparison.OrdinalIgnoreCase) Then
+                If String.Equals(Path.GetFullPath(fileName), Path.GetFullPath(Trim(FilterTextBox.Text)), StringComparison.OrdinalIgnoreCase) Then
                     XtraMessageBox.Show(ResourceStrings.GetString(18988), ResourceStrings.GetString(19067), MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Exit Sub
                 End If
@@ -164,17 +164,17 @@ Partial Public NotInheritable Class MainForm
                     tran.Commit()
                     My.Forms.SplashForm2.ShowDialog()
                     SqliteDatabase.DatabasePath = fileName
-                    DatabasePathTextBox.Text = SqliteDatabase.DatabasePath
-                    RecordGridControl.DataSource = BuildRecordTable(False, 0)
+                    FilterTextBox.Text = SqliteDatabase.DatabasePath
+                    ResultsGrid.DataSource = BuildRecordTable(False, 0)
                     InitializeColumns()
                     ConfigureGroupSummaries()
                     ' RowCount is read after the grid is rebound, so it counts the new file's
                     ' rows.
-                    StatusLabel.Text = ResourceStrings.GetString(11101) & CStr(RecordGridView.RowCount) & ResourceStrings.GetString(11120)
+                    RecordCountLabel.Text = ResourceStrings.GetString(11101) & CStr(ResultsGridView.RowCount) & ResourceStrings.GetString(11120)
                     SetupComboBoxes()
                     LoadReportData()
                     SqliteDatabase.LoadSettings()
-                    SummaryNavigator.NavigatableControl = SummaryGridControl
+                    SummaryNavigator.NavigatableControl = ResultsGrid
                     ResetSessions()
                     XtraMessageBox.Show(ResourceStrings.GetString(19984), ResourceStrings.GetString(14749), MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Catch ex As Exception

@@ -27,7 +27,7 @@ Partial Public NotInheritable Class MainForm
         Dim result As Byte
         ' Or does not short-circuit, so both tests always run, and either one alone is enough to
         ' skip the delete.
-        Dim isEmpty As Boolean = Channel.Invoke(ExportHelper07.Invoke(txtCode)) = IntConstantProvider.GetValue(8104) Or LikeMatcher.Run(Parser.Invoke(ExportHelper07.Invoke(txtCode)), "", IntConstantProvider.GetValue(8108) <> 0) = IntConstantProvider.GetValue(8112)
+        Dim isEmpty As Boolean = Channel.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetValue(8104) Or LikeMatcher.Run(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetValue(8108) <> 0) = IntConstantProvider.GetValue(8112)
         If isEmpty Then
         Else
             ' Settings are saved before the prompt, so they are kept even when the user declines.
@@ -39,10 +39,10 @@ Partial Public NotInheritable Class MainForm
             If isEmpty Then
                 ' The trimmed code is passed, so spaces around the field text do not change the
                 ' target.
-                SqliteDatabase.CloseConnection(Parser.Invoke(ExportHelper07.Invoke(txtCode)))
-                ProtectedInstanceHolder079.Invoke(txtCode, "")
+                SqliteDatabase.CloseConnection(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)))
+                ProtectedInstanceHolder079.Invoke(FilterTextBox, "")
                 SqliteDatabase.DatabasePath = String.Empty
-                InitializeComponent()
+                InitializeData()
                 ResetSessions()
             End If
         End If

@@ -31,7 +31,7 @@ Partial Public NotInheritable Class MainForm
 
         If isFiltered Then
             If filterId = IntConstantProvider.GetValue(5160) Then
-                Dim searchText As String = Queue.Run(ExportHelper07.Invoke(tctlFSearch))
+                Dim searchText As String = Queue.Run(ExportHelper07.Invoke(SearchTextBox))
                 If searchText IsNot Nothing Then
                     searchText = searchText.Replace("'", "''")
                 End If
@@ -44,7 +44,7 @@ Partial Public NotInheritable Class MainForm
                 parts(IntConstantProvider.GetValue(5188)) = ResourceStrings.GetString(10874)
                 parts(IntConstantProvider.GetValue(5192)) = searchText
                 parts(IntConstantProvider.GetValue(5196)) = ResourceStrings.GetString(10921)
-                query = Toolbar.Invoke(parts)
+                query = Global.Reports.Toolbar.Invoke(parts)
             Else
                 query = InstanceHolder088.Invoke(query, ResourceStrings.GetString(10970), LongTextConverter.Invoke(filterId), ResourceStrings.GetString(11013))
             End If
@@ -107,7 +107,7 @@ Partial Public NotInheritable Class MainForm
             End If
         End Try
 
-        Exporter.Invoke(tctlFAttachment,
+        Exporter.Invoke(RecordCountLabel,
                          MessageFormatter.Invoke(ResourceStrings.GetString(11101),
                                                  SharedHolder106.Invoke(ExportHelper10.Invoke(ProtectedInstanceHolder080.Invoke(table))),
                                                  ResourceStrings.GetString(11120)))
@@ -115,14 +115,14 @@ Partial Public NotInheritable Class MainForm
     End Function
 
     Private Sub ConfigureControls()
-        SharedHolder044.Execute(tctlFFishID, IniUtilities.GetDayOfWeekIndex())
-        ProtectedInstanceHolder079.Invoke(tctlPoolID, IniUtilities.GetCurrentDateText())
-        SharedHolder044.Execute(tctlQuantity, IntConstantProvider.GetValue(5264))
-        SharedHolder044.Execute(tctlRealQuantity, IntConstantProvider.GetValue(5268))
-        DateValueSetter.Invoke(dtpFHarvestDate, SentinelHolder018.Execute())
-        Decoder.Execute(chkIsCalculateByTotalWeight, IntConstantProvider.GetValue(5272) <> 0)
-        Decoder.Execute(tctlFShellPrice, IntConstantProvider.GetValue(5276) <> 0)
-        Decoder.Execute(tctlFTotalWeightPrice, IntConstantProvider.GetValue(5280) <> 0)
+        SharedHolder044.Execute(CategoryComboBox, IniUtilities.GetDayOfWeekIndex())
+        ProtectedInstanceHolder079.Invoke(SearchTextBox2, IniUtilities.GetCurrentDateText())
+        SharedHolder044.Execute(PageComboBox, IntConstantProvider.GetValue(5264))
+        SharedHolder044.Execute(StatusComboBox, IntConstantProvider.GetValue(5268))
+        DateValueSetter.Invoke(StartDatePicker, SentinelHolder018.Execute())
+        Decoder.Execute(ActiveCheckBox, IntConstantProvider.GetValue(5272) <> 0)
+        Decoder.Execute(IncludeCheckBox, IntConstantProvider.GetValue(5276) <> 0)
+        Decoder.Execute(PrintReceiptCheckBox, IntConstantProvider.GetValue(5280) <> 0)
     End Sub
 
 #End Region

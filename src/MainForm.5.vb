@@ -6,7 +6,7 @@ Partial Public NotInheritable Class MainForm
     Inherits DevExpress.XtraEditors.XtraForm
     ''' <summary>
     ''' Builds the ten-column billing table, fills it with eight fixed sample rows, binds it to
-    ''' dgList, then sets up the grid's columns and group totals.
+    ''' ResultsGrid, then sets up the grid's columns and group totals.
     ''' </summary>
     Private Sub InitializeDataTable()
         ' Column names come from ResourceStrings, so two keys that resolve to the same text make
@@ -43,7 +43,7 @@ Partial Public NotInheritable Class MainForm
 
         ' Column and group-total setup run only after binding, once the grid has this table's
         ' columns to work on.
-        dgList.DataSource = _dt
+        ResultsGrid.DataSource = _dt
         InitializeColumns()
         ConfigureGroupSummaries()
     End Sub

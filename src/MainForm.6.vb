@@ -47,25 +47,25 @@ Partial Public NotInheritable Class MainForm
     ''' Adds a Sum total and a Sum group summary to each of two columns found by field name.
     ''' </summary>
     Public Sub ConfigureGroupSummaries()
-        ViewInvoker.Invoke(MainGridView)
-        SentinelHolder022.Invoke(SharedHolder009.Invoke(MainGridView))
-        ViewOptionFlagSetter.Invoke(ViewOptionsAccessor.Invoke(MainGridView), True)
+        ViewInvoker.Invoke(ResultsGridView)
+        SentinelHolder022.Invoke(SharedHolder009.Invoke(ResultsGridView))
+        ViewOptionFlagSetter.Invoke(ViewOptionsAccessor.Invoke(ResultsGridView), True)
         ' Group footers stay visible even for collapsed groups, so the group sums always show.
-        ExportHelper28.Invoke(ViewOptionsAccessor.Invoke(MainGridView), GroupFooterShowMode.VisibleAlways)
+        ExportHelper28.Invoke(ViewOptionsAccessor.Invoke(ResultsGridView), GroupFooterShowMode.VisibleAlways)
 
         Dim secondColumn As GridColumn
         Dim firstColumn As GridColumn = ColumnFactory.Run()
-        firstColumn = ColumnLookup.Invoke(ProtectedInstanceHolder105.Invoke(MainGridView), ResourceStrings.GetString(2924))
+        firstColumn = ColumnLookup.Invoke(ProtectedInstanceHolder105.Invoke(ResultsGridView), ResourceStrings.GetString(2924))
         SentinelHolder004.Invoke(SentinelHolder057.Invoke(firstColumn), DevExpress.Data.SummaryItemType.Sum)
         Registry.Invoke(SentinelHolder057.Invoke(firstColumn), ResourceStrings.GetString(12728))
         ' The group summary is keyed to the same field as the column total above it, so both sum
         ' the same values.
-        Dim groupSummaryItem As GridGroupSummaryItem = GroupSummaryAdder.Invoke(SharedHolder009.Invoke(MainGridView), DevExpress.Data.SummaryItemType.Sum, ResourceStrings.GetString(2924))
+        Dim groupSummaryItem As GridGroupSummaryItem = GroupSummaryAdder.Invoke(SharedHolder009.Invoke(ResultsGridView), DevExpress.Data.SummaryItemType.Sum, ResourceStrings.GetString(2924))
         secondColumn = ColumnFactory.Run()
-        secondColumn = ColumnLookup.Invoke(ProtectedInstanceHolder105.Invoke(MainGridView), ResourceStrings.GetString(3057))
+        secondColumn = ColumnLookup.Invoke(ProtectedInstanceHolder105.Invoke(ResultsGridView), ResourceStrings.GetString(3057))
         SentinelHolder004.Invoke(SentinelHolder057.Invoke(secondColumn), DevExpress.Data.SummaryItemType.Sum)
         Registry.Invoke(SentinelHolder057.Invoke(secondColumn), ResourceStrings.GetString(12765))
-        GroupSummaryAdder.Invoke(SharedHolder009.Invoke(MainGridView), DevExpress.Data.SummaryItemType.Sum, ResourceStrings.GetString(3057))
+        GroupSummaryAdder.Invoke(SharedHolder009.Invoke(ResultsGridView), DevExpress.Data.SummaryItemType.Sum, ResourceStrings.GetString(3057))
     End Sub
 
     Private Sub HandleKeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
@@ -85,7 +85,7 @@ Partial Public NotInheritable Class MainForm
         If answer = DialogResult.OK Then
             ' Or does not short-circuit in Visual Basic, so both checks on the input control
             ' always run.
-            If Channel.Invoke(ExportHelper07.Invoke(InputControl)) Or Parser.Invoke(ExportHelper07.Invoke(InputControl)) = ResourceStrings.GetString(3310) Then
+            If Channel.Invoke(ExportHelper07.Invoke(FilterTextBox)) Or Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)) = ResourceStrings.GetString(3310) Then
                 SaveSettings()
             End If
             ProtectedInstanceHolder094.Invoke(Me)
@@ -121,21 +121,21 @@ Partial Public NotInheritable Class MainForm
         ' set.
         PrintHelper22.Run(Merger.Run(ResourceStrings.GetString(821), IntConstantProvider.GetSingle(6424), FontStyle.Bold, GraphicsUnit.Point, CType(163, Byte)))
         SentinelHolder013.Invoke(Me, MessageFormatter.Run(ResourceStrings.GetString(12906), TextSlicer.Invoke(InstanceHolder012.Run(), 10, 11), ResourceStrings.GetString(13027)))
-        SentinelHolder008.Invoke(HeaderControl, Archive.Run())
+        SentinelHolder008.Invoke(HeaderLabel, Archive.Run())
         ExportHelper58.Invoke(Me, FormWindowState.Maximized)
 
-        ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(ComboBox1), ResourceStrings.GetString(13064))
-        ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(ComboBox1), ResourceStrings.GetString(13101))
+        ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(PageComboBox), ResourceStrings.GetString(13064))
+        ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(PageComboBox), ResourceStrings.GetString(13101))
         ' The selected index must fall within the two items added just above.
-        SharedHolder044.Invoke(ComboBox1, IntConstantProvider.GetInt32(6452))
+        SharedHolder044.Invoke(PageComboBox, IntConstantProvider.GetInt32(6452))
 
-        ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(ComboBox2), ResourceStrings.GetString(13158))
-        ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(ComboBox2), ResourceStrings.GetString(13163))
-        ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(ComboBox2), ResourceStrings.GetString(13172))
-        ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(ComboBox2), ResourceStrings.GetString(13181))
+        ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(StatusComboBox), ResourceStrings.GetString(13158))
+        ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(StatusComboBox), ResourceStrings.GetString(13163))
+        ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(StatusComboBox), ResourceStrings.GetString(13172))
+        ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(StatusComboBox), ResourceStrings.GetString(13181))
         ' The selected index must fall within the four items added above.
-        SharedHolder044.Invoke(ComboBox2, IntConstantProvider.GetInt32(6456))
-        InitializeComponent()
+        SharedHolder044.Invoke(StatusComboBox, IntConstantProvider.GetInt32(6456))
+        InitializeData()
         SetupToolbar()
     End Sub
 

@@ -3,17 +3,17 @@ Imports System.Data.SQLite
 Partial Public NotInheritable Class MainForm
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub InitializeComponent()
-        ExportHelper56.Invoke(Me.ReportPanel, StateHolder.Payload)
+    Private Sub InitializeData()
+        ExportHelper56.Invoke(Me.ResultsGrid, StateHolder.Payload)
         Call Me.InitializeColumns()
         Call Me.ConfigureGroupSummaries()
-        Exporter.Invoke(Me.TitleLabel, MessageFormatter.Invoke(ResourceStrings.GetString(11101), SharedHolder106.Invoke(SharedHolder065.Invoke(Me.PeriodControl)), ResourceStrings.GetString(11120)))
+        Exporter.Invoke(Me.RecordCountLabel, MessageFormatter.Invoke(ResourceStrings.GetString(11101), SharedHolder106.Invoke(SharedHolder065.Invoke(Me.ResultsGridView)), ResourceStrings.GetString(11120)))
         Call Me.SetupComboBoxes()
         Call Me.ConfigureControls()
-        DateValueSetter.Invoke(Me.ReportDateEdit, SentinelHolder018.Execute())
-        SharedHolder044.Invoke(Me.StartComboBox, IntConstantProvider.GetValue(6460))
-        SharedHolder044.Invoke(Me.EndComboBox, IntConstantProvider.GetValue(6464))
-        ViewNavigator.Invoke(Me.NavigationControl, Me.NavigationTarget)
+        DateValueSetter.Invoke(Me.StartDatePicker, SentinelHolder018.Execute())
+        SharedHolder044.Invoke(Me.PageComboBox, IntConstantProvider.GetValue(6460))
+        SharedHolder044.Invoke(Me.StatusComboBox, IntConstantProvider.GetValue(6464))
+        ViewNavigator.Invoke(Me.TabHost, Me.ReportTab)
 
     End Sub
     ''' <summary>
@@ -22,11 +22,11 @@ Partial Public NotInheritable Class MainForm
     Private Sub SetupComboBoxes()
 
 
-        Call Index.Invoke(ExportHelper87.Invoke(Me.YearComboBox))
+        Call Index.Invoke(ExportHelper87.Invoke(Me.CategoryComboBox))
 
         ' Year items are added one at a time in this fixed order, and selection values refer to
         ' positions in it. Reordering these calls changes which year a saved value selects.
-        Dim x As ComboBox = Me.YearComboBox
+        Dim x As ComboBox = Me.CategoryComboBox
         Dim dcmbCurYear As Integer = ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(x), ResourceStrings.GetString(13188))
         Call ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(x), ResourceStrings.GetString(13201))
         Dim dcmbCurYear6 As Integer = ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(x), ResourceStrings.GetString(13222))
@@ -43,7 +43,7 @@ Partial Public NotInheritable Class MainForm
         x = SelectorHolder129.Selector
         ' The selection is set only after all year items are added, so it points into a filled
         ' list. Its value is the integer from the date helper minus a configured offset.
-        Call SharedHolder044.Invoke(Me.YearComboBox, DateOrdinalCalculator.Invoke(SentinelHolder018.Execute()) - IntConstantProvider.GetValue(6468))
+        Call SharedHolder044.Invoke(Me.CategoryComboBox, DateOrdinalCalculator.Invoke(SentinelHolder018.Execute()) - IntConstantProvider.GetValue(6468))
     End Sub
     ''' <summary>
     ''' Restores saved report options from the settings database into the form controls.
@@ -64,13 +64,13 @@ Partial Public NotInheritable Class MainForm
                         ' Only this one check guards the assignments; when it fails, every control
                         ' keeps the value it already had.
                         If SentinelHolder102.Invoke(reader) Then
-                            SharedHolder044.Invoke(Me.StartComboBox, SentinelHolder041.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13429)))))
-                            SharedHolder044.Invoke(Me.EndComboBox, SentinelHolder041.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13448)))))
-                            Decoder.Invoke(Me.FirstOptionCheckBox, SharedHolder095.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13471)))))
-                            Decoder.Invoke(Me.SecondOptionCheckBox, SharedHolder095.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13490)))))
-                            Decoder.Invoke(Me.ThirdOptionCheckBox, SharedHolder095.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13509)))))
-                            SharedHolder044.Invoke(Me.YearComboBox, SentinelHolder041.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13534)))))
-                            ProtectedInstanceHolder079.Invoke(Me.ValueEdit, SentinelHolder059.Invoke(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13549))))
+                            SharedHolder044.Invoke(Me.PageComboBox, SentinelHolder041.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13429)))))
+                            SharedHolder044.Invoke(Me.StatusComboBox, SentinelHolder041.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13448)))))
+                            Decoder.Invoke(Me.ActiveCheckBox, SharedHolder095.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13471)))))
+                            Decoder.Invoke(Me.IncludeCheckBox, SharedHolder095.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13490)))))
+                            Decoder.Invoke(Me.PrintReceiptCheckBox, SharedHolder095.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13509)))))
+                            SharedHolder044.Invoke(Me.CategoryComboBox, SentinelHolder041.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13534)))))
+                            ProtectedInstanceHolder079.Invoke(Me.SearchTextBox2, SentinelHolder059.Invoke(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13549))))
                         End If
                     End Using
                 End Using
@@ -99,15 +99,15 @@ Partial Public NotInheritable Class MainForm
                 ' on every save.
                 Dim param As SQLiteParameter = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(13995), IntConstantProvider.GetValue(6496))
 
-                Call ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14012), SharedHolder008.Invoke(Me.StartComboBox))
-                Call ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14033), SharedHolder008.Invoke(Me.EndComboBox))
+                Call ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14012), SharedHolder008.Invoke(Me.PageComboBox))
+                Call ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14033), SharedHolder008.Invoke(Me.StatusComboBox))
                 ' Each checkbox is stored as one of two integer constants. LoadReportData turns
                 ' the stored value back into a checkbox state.
-                param = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14058), If(BoolConverter.Invoke(Me.FirstOptionCheckBox), IntConstantProvider.GetValue(6504), IntConstantProvider.GetValue(6500)))
-                param = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14079), If(BoolConverter.Invoke(Me.SecondOptionCheckBox), IntConstantProvider.GetValue(6512), IntConstantProvider.GetValue(6508)))
-                param = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14100), If(BoolConverter.Invoke(Me.ThirdOptionCheckBox), IntConstantProvider.GetValue(6520), IntConstantProvider.GetValue(6516)))
-                param = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14127), SharedHolder008.Invoke(Me.YearComboBox))
-                Call ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14144), Parser.Invoke(ExportHelper07.Invoke(Me.ValueEdit)))
+                param = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14058), If(BoolConverter.Invoke(Me.ActiveCheckBox), IntConstantProvider.GetValue(6504), IntConstantProvider.GetValue(6500)))
+                param = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14079), If(BoolConverter.Invoke(Me.IncludeCheckBox), IntConstantProvider.GetValue(6512), IntConstantProvider.GetValue(6508)))
+                param = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14100), If(BoolConverter.Invoke(Me.PrintReceiptCheckBox), IntConstantProvider.GetValue(6520), IntConstantProvider.GetValue(6516)))
+                param = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14127), SharedHolder008.Invoke(Me.CategoryComboBox))
+                Call ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14144), Parser.Invoke(ExportHelper07.Invoke(Me.SearchTextBox2)))
 
 
                 cParam = SharedHolder003.Parameters
@@ -127,11 +127,11 @@ Partial Public NotInheritable Class MainForm
     Private Sub SetupToolbar()
 
         ' One default tool is removed before the three custom buttons are inserted.
-        ToolItemRemover.Invoke(ToolsAccessor.Invoke(ExportHelper68.Invoke(SharedHolder012.Invoke(Me.ReportViewerControl))), IntConstantProvider.GetValue(6532))
+        ToolItemRemover.Invoke(ToolsAccessor.Invoke(ExportHelper68.Invoke(SharedHolder012.Invoke(Me.ReportViewer))), IntConstantProvider.GetValue(6532))
 
         Dim cPrint As Windows.Forms.ToolStripButton
         Dim cPdf As Windows.Forms.ToolStripButton = InstanceHolder130.Execute(ResourceStrings.GetString(14159))
-        Dim toolIndex As Integer = Slicer.Invoke(ToolsAccessor.Invoke(ExportHelper68.Invoke(SharedHolder012.Invoke(Me.ReportViewerControl))), cPdf)
+        Dim toolIndex As Integer = Slicer.Invoke(ToolsAccessor.Invoke(ExportHelper68.Invoke(SharedHolder012.Invoke(Me.ReportViewer))), cPdf)
         Dim eXport As Windows.Forms.ToolStripButton
         Dim viwer As DataDynamics.ActiveReports.Viewer.Viewer
 
@@ -146,7 +146,7 @@ Partial Public NotInheritable Class MainForm
         SharedHolder086.Invoke(cPdf, New EventHandler(AddressOf Me.ExportToPdf))
 
         eXport = InstanceHolder130.Execute(ResourceStrings.GetString(14211))
-        Call Slicer.Invoke(ToolsAccessor.Invoke(ExportHelper68.Invoke(SharedHolder012.Invoke(Me.ReportViewerControl))), eXport)
+        Call Slicer.Invoke(ToolsAccessor.Invoke(ExportHelper68.Invoke(SharedHolder012.Invoke(Me.ReportViewer))), eXport)
         If SharedHolder131.Execute(StringConcat.Execute(SqliteDatabase.ConnectionTag, ResourceStrings.GetString(14240))) = True Then
             Call SentinelHolder058.Invoke(eXport, PrintHelper31.Execute(StringConcat.Execute(SqliteDatabase.ConnectionTag, ResourceStrings.GetString(14240))))
         End If
@@ -155,12 +155,12 @@ Partial Public NotInheritable Class MainForm
         ' The enabled state comes from a constant compared with zero, not from the data.
         ButtonStateSetter.Invoke(eXport, IntConstantProvider.GetValue(6536) <> 0)
         cPrint = InstanceHolder130.Execute(ResourceStrings.GetString(14263))
-        toolIndex = Slicer.Invoke(ToolsAccessor.Invoke(ExportHelper68.Invoke(SharedHolder012.Invoke(Me.ReportViewerControl))), cPrint)
+        toolIndex = Slicer.Invoke(ToolsAccessor.Invoke(ExportHelper68.Invoke(SharedHolder012.Invoke(Me.ReportViewer))), cPrint)
         If SharedHolder131.Execute(StringConcat.Execute(SqliteDatabase.ConnectionTag, ResourceStrings.GetString(14292))) = True Then
             Call SentinelHolder058.Invoke(cPrint, PrintHelper31.Execute(StringConcat.Execute(SqliteDatabase.ConnectionTag, ResourceStrings.GetString(14292))))
         End If
         SharedHolder086.Invoke(cPrint, New EventHandler(AddressOf Me.ExportPagesToImages))
-        viwer = Me.ReportViewerControl
+        viwer = Me.ReportViewer
         ViewerFlagSetter.Invoke(SharedHolder056.Invoke(viwer), IntConstantProvider.GetValue(6540) <> 0)
 
         viwer = SharedHolder081.ReportViewer

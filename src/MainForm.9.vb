@@ -59,9 +59,9 @@ Partial Public NotInheritable Class MainForm
     Private Sub ValidateInput(ByVal sender As Object, ByVal e As EventArgs)
         ' The settings dialog opens only when a path has been entered. An empty or unset path does
         ' nothing.
-        If IsNothing(txtPath.EditValue) = True Or CStr(txtPath.EditValue) = "" Then
+        If IsNothing(FilterTextBox.Text) = True Or CStr(FilterTextBox.Text) = "" Then
         Else
-            Dim result As DialogResult = My.Forms.frmSettings.ShowDialog()
+            Dim result As DialogResult = My.Forms.BillingSettingsForm.ShowDialog()
             ' The settings are reloaded only when the dialog reports a change. The flag is then
             ' cleared so the next dialog starts from unchanged.
             If PrintSettings.SettingsChanged Then
@@ -142,7 +142,7 @@ Partial Public NotInheritable Class MainForm
     End Sub
 
     Private Sub InitializeView(ByVal sender As Object, ByVal e As EventArgs)
-        SetupForm(Me)
+        My.Forms.BillingSettingsForm.ShowDialog(Me)
     End Sub
 
     Private Sub HandleEnterKey(sender As System.Object, e As System.Windows.Forms.KeyEventArgs)
@@ -156,15 +156,15 @@ Partial Public NotInheritable Class MainForm
     Private Sub OnTabPositionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Indexes 0 to 3 map to top, left, bottom and right. Any other index leaves the current
         ' alignment unchanged.
-        Select Case xtraTabMain.SelectedTabIndex
+        Select Case StatusComboBox.SelectedIndex
             Case 0
-                Me.btnExportWaterBillToXML.TabStripAlignment = eTabStripAlignment.Top
+                Me.TabHost.TabStripAlignment = eTabStripAlignment.Top
             Case 1
-                Me.btnExportWaterBillToXML.TabStripAlignment = eTabStripAlignment.Left
+                Me.TabHost.TabStripAlignment = eTabStripAlignment.Left
             Case 2
-                Me.btnExportWaterBillToXML.TabStripAlignment = eTabStripAlignment.Bottom
+                Me.TabHost.TabStripAlignment = eTabStripAlignment.Bottom
             Case 3
-                Me.btnExportWaterBillToXML.TabStripAlignment = eTabStripAlignment.Right
+                Me.TabHost.TabStripAlignment = eTabStripAlignment.Right
         End Select
     End Sub
 

@@ -34,4 +34,261 @@ Partial Public NotInheritable Class MainForm
     Friend WithEvents SaveButton As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents CloseButton As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents HelpButton As DevComponents.DotNetBar.ButtonItem
+
+    ' Controls that the reports and the import read and that no other declaration holds.
+    Friend WithEvents SummaryNavigator As DevExpress.XtraEditors.ControlNavigator
+    Friend WithEvents cboArea As System.Windows.Forms.ComboBox
+    Friend WithEvents txtRoute As System.Windows.Forms.TextBox
+    Friend WithEvents txtRouteName As System.Windows.Forms.TextBox
+    Friend WithEvents chkShowNote As System.Windows.Forms.CheckBox
+
+    'Creates the controls the code uses: the toolbars with their items, the records tab (the path,
+    'search and print options above the grid, the navigator below it), the report tab with the
+    'viewer and the status bar; then attaches the handlers.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.MainToolbar = New DevComponents.DotNetBar.Metro.MetroToolbar()
+        Me.OpenItem = New DevComponents.DotNetBar.ButtonItem()
+        Me.SaveButton = New DevComponents.DotNetBar.ButtonItem()
+        Me.ExportButton = New DevComponents.DotNetBar.ButtonItem()
+        Me.ExportItem2 = New DevComponents.DotNetBar.ButtonItem()
+        Me.FileCloseItem = New DevComponents.DotNetBar.ButtonItem()
+        Me.SettingsItem = New DevComponents.DotNetBar.ButtonItem()
+        Me.ClearItem = New DevComponents.DotNetBar.ButtonItem()
+        Me.HelpItem = New DevComponents.DotNetBar.ButtonItem()
+        Me.HelpButton = New DevComponents.DotNetBar.ButtonItem()
+        Me.AboutItem = New DevComponents.DotNetBar.ButtonItem()
+        Me.NavigationToolbar = New DevComponents.DotNetBar.Metro.MetroToolbar()
+        Me.NewItem = New DevComponents.DotNetBar.ButtonItem()
+        Me.EditItem = New DevComponents.DotNetBar.ButtonItem()
+        Me.DeleteItem = New DevComponents.DotNetBar.ButtonItem()
+        Me.ShowAllItem = New DevComponents.DotNetBar.ButtonItem()
+        Me.SaleReportItem = New DevComponents.DotNetBar.ButtonItem()
+        Me.PrintBillItem = New DevComponents.DotNetBar.ButtonItem()
+        Me.PrintAllItem = New DevComponents.DotNetBar.ButtonItem()
+        Me.ExportItem = New DevComponents.DotNetBar.ButtonItem()
+        Me.ExportExcelItem = New DevComponents.DotNetBar.ButtonItem()
+        Me.ToolBar = New DevComponents.DotNetBar.Bar()
+        Me.PageInfoLabelItem = New DevComponents.DotNetBar.LabelItem()
+        Me.TabHost = New DevComponents.DotNetBar.SuperTabControl()
+        Me.SearchPanel = New DevComponents.DotNetBar.SuperTabControlPanel()
+        Me.ReportTab = New DevComponents.DotNetBar.SuperTabItem()
+        Me.PreviewPanel = New DevComponents.DotNetBar.SuperTabControlPanel()
+        Me.PreviewTab = New DevComponents.DotNetBar.SuperTabItem()
+        Me.ReportViewer = New DataDynamics.ActiveReports.Viewer.Viewer()
+        Me.ResultsGrid = New DevExpress.XtraGrid.GridControl()
+        Me.ResultsGridView = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.SummaryNavigator = New DevExpress.XtraEditors.ControlNavigator()
+        Me.HeaderLabel = New System.Windows.Forms.Label()
+        Me.RecordCountLabel = New System.Windows.Forms.Label()
+        Me.FilterTextBox = New System.Windows.Forms.TextBox()
+        Me.SearchButton = New System.Windows.Forms.Button()
+        Me.SearchTextBox = New System.Windows.Forms.TextBox()
+        Me.ResetButton = New System.Windows.Forms.Button()
+        Me.SearchButton2 = New System.Windows.Forms.Button()
+        Me.RefreshButton = New System.Windows.Forms.Button()
+        Me.CategoryComboBox = New System.Windows.Forms.ComboBox()
+        Me.SearchTextBox2 = New System.Windows.Forms.TextBox()
+        Me.PageComboBox = New System.Windows.Forms.ComboBox()
+        Me.StatusComboBox = New System.Windows.Forms.ComboBox()
+        Me.StartDatePicker = New System.Windows.Forms.DateTimePicker()
+        Me.ActiveCheckBox = New System.Windows.Forms.CheckBox()
+        Me.IncludeCheckBox = New System.Windows.Forms.CheckBox()
+        Me.PrintReceiptCheckBox = New System.Windows.Forms.CheckBox()
+        Me.chkShowNote = New System.Windows.Forms.CheckBox()
+        Me.cboArea = New System.Windows.Forms.ComboBox()
+        Me.txtRoute = New System.Windows.Forms.TextBox()
+        Me.txtRouteName = New System.Windows.Forms.TextBox()
+        CType(Me.ResultsGrid, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ResultsGridView, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.TabHost.SuspendLayout()
+        Me.SearchPanel.SuspendLayout()
+        Me.PreviewPanel.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'MainToolbar: the database, settings and help items
+        '
+        Me.MainToolbar.Dock = System.Windows.Forms.DockStyle.Top
+        Me.MainToolbar.Items.Add(Me.OpenItem)
+        Me.MainToolbar.Items.Add(Me.SaveButton)
+        Me.MainToolbar.Items.Add(Me.ExportButton)
+        Me.MainToolbar.Items.Add(Me.ExportItem2)
+        Me.MainToolbar.Items.Add(Me.FileCloseItem)
+        Me.MainToolbar.Items.Add(Me.SettingsItem)
+        Me.MainToolbar.Items.Add(Me.ClearItem)
+        Me.MainToolbar.Items.Add(Me.HelpItem)
+        Me.MainToolbar.Items.Add(Me.HelpButton)
+        Me.MainToolbar.Items.Add(Me.AboutItem)
+        '
+        'NavigationToolbar: the record, report and export items
+        '
+        Me.NavigationToolbar.Dock = System.Windows.Forms.DockStyle.Top
+        Me.NavigationToolbar.Items.Add(Me.NewItem)
+        Me.NavigationToolbar.Items.Add(Me.EditItem)
+        Me.NavigationToolbar.Items.Add(Me.DeleteItem)
+        Me.NavigationToolbar.Items.Add(Me.ShowAllItem)
+        Me.NavigationToolbar.Items.Add(Me.SaleReportItem)
+        Me.NavigationToolbar.Items.Add(Me.PrintBillItem)
+        Me.NavigationToolbar.Items.Add(Me.PrintAllItem)
+        Me.NavigationToolbar.Items.Add(Me.ExportItem)
+        Me.NavigationToolbar.Items.Add(Me.ExportExcelItem)
+        '
+        'ToolBar: the status bar
+        '
+        Me.ToolBar.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.ToolBar.Items.Add(Me.PageInfoLabelItem)
+        '
+        'Records tab: path, search and print options in the top 92 pixels, the grid below them
+        '
+        Me.HeaderLabel.Location = New System.Drawing.Point(8, 8)
+        Me.HeaderLabel.Size = New System.Drawing.Size(400, 20)
+        Me.RecordCountLabel.Location = New System.Drawing.Point(420, 8)
+        Me.RecordCountLabel.Size = New System.Drawing.Size(300, 20)
+        Me.FilterTextBox.Location = New System.Drawing.Point(8, 34)
+        Me.FilterTextBox.Size = New System.Drawing.Size(420, 22)
+        Me.SearchButton.Location = New System.Drawing.Point(432, 33)
+        Me.SearchButton.Size = New System.Drawing.Size(32, 24)
+        Me.SearchTextBox.Location = New System.Drawing.Point(476, 34)
+        Me.SearchTextBox.Size = New System.Drawing.Size(220, 22)
+        Me.ResetButton.Location = New System.Drawing.Point(708, 33)
+        Me.ResetButton.Size = New System.Drawing.Size(32, 24)
+        Me.SearchButton2.Location = New System.Drawing.Point(744, 33)
+        Me.SearchButton2.Size = New System.Drawing.Size(32, 24)
+        Me.RefreshButton.Location = New System.Drawing.Point(780, 33)
+        Me.RefreshButton.Size = New System.Drawing.Size(32, 24)
+        Me.CategoryComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CategoryComboBox.Location = New System.Drawing.Point(8, 64)
+        Me.CategoryComboBox.Size = New System.Drawing.Size(90, 22)
+        Me.SearchTextBox2.Location = New System.Drawing.Point(104, 64)
+        Me.SearchTextBox2.Size = New System.Drawing.Size(60, 22)
+        Me.PageComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.PageComboBox.Location = New System.Drawing.Point(170, 64)
+        Me.PageComboBox.Size = New System.Drawing.Size(200, 22)
+        Me.StatusComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.StatusComboBox.Location = New System.Drawing.Point(376, 64)
+        Me.StatusComboBox.Size = New System.Drawing.Size(100, 22)
+        Me.StartDatePicker.Location = New System.Drawing.Point(482, 64)
+        Me.StartDatePicker.Size = New System.Drawing.Size(130, 22)
+        Me.ActiveCheckBox.Location = New System.Drawing.Point(620, 66)
+        Me.ActiveCheckBox.Size = New System.Drawing.Size(20, 20)
+        Me.IncludeCheckBox.Location = New System.Drawing.Point(644, 66)
+        Me.IncludeCheckBox.Size = New System.Drawing.Size(20, 20)
+        Me.PrintReceiptCheckBox.Location = New System.Drawing.Point(668, 66)
+        Me.PrintReceiptCheckBox.Size = New System.Drawing.Size(20, 20)
+        Me.chkShowNote.Location = New System.Drawing.Point(692, 66)
+        Me.chkShowNote.Size = New System.Drawing.Size(20, 20)
+        Me.cboArea.Location = New System.Drawing.Point(720, 64)
+        Me.cboArea.Size = New System.Drawing.Size(100, 22)
+        Me.txtRoute.Location = New System.Drawing.Point(826, 64)
+        Me.txtRoute.Size = New System.Drawing.Size(60, 22)
+        Me.txtRouteName.Location = New System.Drawing.Point(892, 64)
+        Me.txtRouteName.Size = New System.Drawing.Size(100, 22)
+        Me.ResultsGrid.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.ResultsGrid.MainView = Me.ResultsGridView
+        Me.ResultsGridView.GridControl = Me.ResultsGrid
+        Me.SummaryNavigator.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.SummaryNavigator.NavigatableControl = Me.ResultsGrid
+        Me.SearchPanel.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SearchPanel.Padding = New System.Windows.Forms.Padding(0, 92, 0, 0)
+        Me.SearchPanel.Controls.Add(Me.ResultsGrid)
+        Me.SearchPanel.Controls.Add(Me.SummaryNavigator)
+        Me.SearchPanel.Controls.Add(Me.HeaderLabel)
+        Me.SearchPanel.Controls.Add(Me.RecordCountLabel)
+        Me.SearchPanel.Controls.Add(Me.FilterTextBox)
+        Me.SearchPanel.Controls.Add(Me.SearchButton)
+        Me.SearchPanel.Controls.Add(Me.SearchTextBox)
+        Me.SearchPanel.Controls.Add(Me.ResetButton)
+        Me.SearchPanel.Controls.Add(Me.SearchButton2)
+        Me.SearchPanel.Controls.Add(Me.RefreshButton)
+        Me.SearchPanel.Controls.Add(Me.CategoryComboBox)
+        Me.SearchPanel.Controls.Add(Me.SearchTextBox2)
+        Me.SearchPanel.Controls.Add(Me.PageComboBox)
+        Me.SearchPanel.Controls.Add(Me.StatusComboBox)
+        Me.SearchPanel.Controls.Add(Me.StartDatePicker)
+        Me.SearchPanel.Controls.Add(Me.ActiveCheckBox)
+        Me.SearchPanel.Controls.Add(Me.IncludeCheckBox)
+        Me.SearchPanel.Controls.Add(Me.PrintReceiptCheckBox)
+        Me.SearchPanel.Controls.Add(Me.chkShowNote)
+        Me.SearchPanel.Controls.Add(Me.cboArea)
+        Me.SearchPanel.Controls.Add(Me.txtRoute)
+        Me.SearchPanel.Controls.Add(Me.txtRouteName)
+        Me.SearchPanel.TabItem = Me.ReportTab
+        Me.ReportTab.AttachedControl = Me.SearchPanel
+        '
+        'Report tab: the viewer
+        '
+        Me.ReportViewer.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PreviewPanel.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.PreviewPanel.Controls.Add(Me.ReportViewer)
+        Me.PreviewPanel.TabItem = Me.PreviewTab
+        Me.PreviewTab.AttachedControl = Me.PreviewPanel
+        '
+        'TabHost
+        '
+        Me.TabHost.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabHost.Controls.Add(Me.SearchPanel)
+        Me.TabHost.Controls.Add(Me.PreviewPanel)
+        Me.TabHost.Tabs.Add(Me.ReportTab)
+        Me.TabHost.Tabs.Add(Me.PreviewTab)
+        '
+        'MainForm
+        '
+        Me.ClientSize = New System.Drawing.Size(1000, 700)
+        Me.KeyPreview = True
+        Me.Controls.Add(Me.TabHost)
+        Me.Controls.Add(Me.NavigationToolbar)
+        Me.Controls.Add(Me.MainToolbar)
+        Me.Controls.Add(Me.ToolBar)
+        CType(Me.ResultsGrid, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ResultsGridView, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PreviewPanel.ResumeLayout(False)
+        Me.SearchPanel.ResumeLayout(False)
+        Me.SearchPanel.PerformLayout()
+        Me.TabHost.ResumeLayout(False)
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+        AddHandler Me.Load, AddressOf OnFormLoad
+        AddHandler Me.FormClosing, AddressOf HandleFormClosing
+        AddHandler Me.KeyDown, AddressOf HandleKeyDown2
+        AddHandler Me.OpenItem.Click, AddressOf ForwardClick
+        AddHandler Me.SaveButton.Click, AddressOf SaveDatabaseAs
+        AddHandler Me.ExportButton.Click, AddressOf SaveDatabaseWithBackup
+        AddHandler Me.ExportItem2.Click, AddressOf OnImportButtonClick
+        AddHandler Me.FileCloseItem.Click, AddressOf ConfirmDeleteSelected
+        AddHandler Me.SettingsItem.Click, AddressOf ValidateInput
+        AddHandler Me.ClearItem.Click, AddressOf InitializeView
+        AddHandler Me.HelpItem.Click, AddressOf ShowHelpTopic
+        AddHandler Me.HelpButton.Click, AddressOf OpenManual
+        AddHandler Me.AboutItem.Click, AddressOf HandleDialogResult
+        AddHandler Me.PageInfoLabelItem.Click, AddressOf OpenWebsite
+        AddHandler Me.NewItem.Click, AddressOf ConfirmAndRefreshGrid
+        AddHandler Me.EditItem.Click, AddressOf OnImportClick
+        AddHandler Me.DeleteItem.Click, AddressOf ProcessSelectedRecords
+        AddHandler Me.ShowAllItem.Click, AddressOf SaveChanges
+        AddHandler Me.SaleReportItem.Click, AddressOf BuildRows
+        AddHandler Me.PrintBillItem.Click, AddressOf RebuildItems
+        AddHandler Me.PrintAllItem.Click, AddressOf LayoutPages
+        AddHandler Me.ExportItem.Click, AddressOf ExportPages
+        AddHandler Me.ExportExcelItem.Click, AddressOf ExportGridToFile
+        AddHandler Me.SearchButton.Click, AddressOf OnBrowseClick
+        AddHandler Me.ResetButton.Click, AddressOf MoveRowUp
+        AddHandler Me.SearchButton2.Click, AddressOf MoveRowDown
+        AddHandler Me.RefreshButton.Click, AddressOf RefreshGridView
+        AddHandler Me.ResultsGridView.KeyDown, AddressOf HandleEnterKey2
+        AddHandler Me.FilterTextBox.KeyPress, AddressOf HandleKeyPress
+        AddHandler Me.FilterTextBox.KeyDown, AddressOf HandleEnterKey
+        AddHandler Me.SearchTextBox.KeyPress, AddressOf HandleKeyPress2
+        AddHandler Me.SearchTextBox2.KeyPress, AddressOf FilterKeyPress
+        AddHandler Me.SearchTextBox2.KeyDown, AddressOf HandleTabKey
+        AddHandler Me.StartDatePicker.KeyDown, AddressOf HandleEditKey
+        AddHandler Me.PageComboBox.KeyDown, AddressOf ToggleFirstShortcut
+        AddHandler Me.StatusComboBox.KeyDown, AddressOf ToggleSecondShortcut
+        AddHandler Me.CategoryComboBox.KeyDown, AddressOf ToggleThirdShortcut
+        AddHandler Me.StatusComboBox.SelectedIndexChanged, AddressOf OnTabPositionChanged
+        AddHandler Me.ActiveCheckBox.KeyDown, AddressOf OnFirstToggleKeyDown
+        AddHandler Me.ActiveCheckBox.CheckedChanged, AddressOf OnFirstNoOpEvent
+        AddHandler Me.IncludeCheckBox.KeyDown, AddressOf OnSecondToggleKeyDown
+        AddHandler Me.IncludeCheckBox.CheckedChanged, AddressOf OnSecondNoOpEvent
+        AddHandler Me.PrintReceiptCheckBox.KeyDown, AddressOf OnThirdToggleKeyDown
+    End Sub
 End Class

@@ -87,6 +87,22 @@ Partial Public NotInheritable Class MainForm
     Dim _reportFolder As String = IniUtilities.NormalizeText(Environment.MachineName)
 
     ''' <summary>
+    ''' The company's tax code and e-mail address as the reports read them from the main window;
+    ''' nothing here sets them, so they stay empty.
+    ''' </summary>
+    Friend TaxCode As String
+    Friend EmailAddress As String
+
+    ''' <summary>
+    ''' The records table bound to the grid, which the reports read row by row.
+    ''' </summary>
+    Friend ReadOnly Property BillTable As DataTable
+        Get
+            Return TryCast(ResultsGrid.DataSource, DataTable)
+        End Get
+    End Property
+
+    ''' <summary>
     ''' InitializeComponent creates the controls declared above. Any code that touches them must run
     ''' after this call, or it will meet Nothing.
     ''' </summary>

@@ -8,7 +8,7 @@ Partial Public NotInheritable Class SalesReport
         ps.Orientation = DataDynamics.ActiveReports.Document.PageOrientation.Landscape
         ' Only settings 0 and 1 change the margins and paper size; any other value keeps the
         ' defaults, still in landscape.
-        Select Case CInt(My.Forms.MainForm.caotGiayInBCChuaTB)
+        Select Case CInt(My.Forms.MainForm.PageComboBox.SelectedIndex)
             Case 0
                 ps.Margins.Top = CmToInch(IntConstantProvider.GetSingle(12996))
                 ps.Margins.Bottom = IntConstantProvider.GetSingle(13000)
@@ -79,8 +79,8 @@ Partial Public NotInheritable Class SalesReport
             TextBox7.Text = ResourceStrings.GetString(31109) & SettingsModule.Current.TaxCode
         End If
         frm = My.Forms.MainForm
-        TextBox3.Text = CStr(frm.gvPeriod.GetRowCellValue(frm.gvPeriod.FocusedRowHandle, frm.gvPeriod.Columns(ResourceStrings.GetString(2899)))) & ResourceStrings.GetString(31130) & CStr(frm.gvPeriod.GetRowCellValue(frm.gvPeriod.FocusedRowHandle, frm.gvPeriod.Columns(ResourceStrings.GetString(2924)))) & ResourceStrings.GetString(31137)
-        TextBox4.Text = CStr(frm.gvPeriod.GetRowCellValue(frm.gvPeriod.FocusedRowHandle, frm.gvPeriod.Columns(ResourceStrings.GetString(2943))))
+        TextBox3.Text = CStr(frm.ResultsGridView.GetRowCellValue(frm.ResultsGridView.FocusedRowHandle, frm.ResultsGridView.Columns(ResourceStrings.GetString(2899)))) & ResourceStrings.GetString(31130) & CStr(frm.ResultsGridView.GetRowCellValue(frm.ResultsGridView.FocusedRowHandle, frm.ResultsGridView.Columns(ResourceStrings.GetString(2924)))) & ResourceStrings.GetString(31137)
+        TextBox4.Text = CStr(frm.ResultsGridView.GetRowCellValue(frm.ResultsGridView.FocusedRowHandle, frm.ResultsGridView.Columns(ResourceStrings.GetString(2943))))
         TextBox1.Text = frm.cboArea.Text
         ' The route name is printed only when a route code has been entered.
         hasValue = frm.txtRoute.Text <> ""

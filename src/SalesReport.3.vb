@@ -53,10 +53,10 @@ Partial Public NotInheritable Class SalesReport
         DefaultValueSetter.Apply(TextBox16, IntConstantProvider.GetInt(13196) <> 0)
         DefaultValueSetter.Apply(Label17, IntConstantProvider.GetInt(13200) <> 0)
         ' flag is reused here for the extra-columns option, after the logo branches are finished.
-        flag = BoolConverter.Invoke(My.Forms.MainForm.ShowExtraColumnsCheck)
+        flag = BoolConverter.Invoke(My.Forms.MainForm.PrintReceiptCheckBox)
         If flag Then
-            ' The optional label and text box are always switched together, so the header and
-            ' detail columns stay aligned.
+            ' The optional caption and its value are always switched together, so the pair shows
+            ' or hides as one.
             DefaultValueSetter.Apply(Label21, IntConstantProvider.GetInt(13204) <> 0)
             DefaultValueSetter.Apply(Label16, IntConstantProvider.GetInt(13208) <> 0)
         Else
@@ -73,12 +73,12 @@ Partial Public NotInheritable Class SalesReport
         ' Every value is read from the row the grid reports as current when this detail is
         ' formatted. Nothing in this handler moves the grid, so it must already be on the matching
         ' row.
-        detailValue1 = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.SalesGrid, FocusedRowReader.Invoke(My.Forms.MainForm.SalesGrid), ResourceStrings.GetString(2958)))
-        detailValue2 = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.SalesGrid, FocusedRowReader.Invoke(My.Forms.MainForm.SalesGrid), ResourceStrings.GetString(2977)))
-        quantity = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.SalesGrid, FocusedRowReader.Invoke(My.Forms.MainForm.SalesGrid), ResourceStrings.GetString(10698)))
-        price = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.SalesGrid, FocusedRowReader.Invoke(My.Forms.MainForm.SalesGrid), ResourceStrings.GetString(2994)))
-        amount = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.SalesGrid, FocusedRowReader.Invoke(My.Forms.MainForm.SalesGrid), ResourceStrings.GetString(3057)))
-        If BoolConverter.Invoke(mainWindow.ShowDetailsCheck) Then
+        detailValue1 = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.ResultsGridView, FocusedRowReader.Invoke(My.Forms.MainForm.ResultsGridView), ResourceStrings.GetString(2958)))
+        detailValue2 = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.ResultsGridView, FocusedRowReader.Invoke(My.Forms.MainForm.ResultsGridView), ResourceStrings.GetString(2977)))
+        quantity = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.ResultsGridView, FocusedRowReader.Invoke(My.Forms.MainForm.ResultsGridView), ResourceStrings.GetString(10698)))
+        price = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.ResultsGridView, FocusedRowReader.Invoke(My.Forms.MainForm.ResultsGridView), ResourceStrings.GetString(2994)))
+        amount = TypeConverter.Invoke(SharedHolder051.Apply(mainWindow.ResultsGridView, FocusedRowReader.Invoke(My.Forms.MainForm.ResultsGridView), ResourceStrings.GetString(3057)))
+        If BoolConverter.Invoke(mainWindow.ActiveCheckBox) Then
             Dim descriptionBox As DataDynamics.ActiveReports.TextBox = TextBox12
             ' The array size and the slot indexes all come from constants. They must agree,
             ' because a write outside the bounds throws.

@@ -102,7 +102,7 @@ Public NotInheritable Partial Class SplashForm
     Private Sub ShowMainForm()
         Try
             Dim frm As MainForm = Nothing
-            frm = New MainForm()
+            frm = My.Forms.MainForm
             frm.Show()
             Me.Hide()
         Catch ex As Exception

@@ -1,0 +1,6 @@
+''' <summary>
+''' The information window that MainForm opens from its menu (HandleDialogResult).
+''' </summary>
+Public NotInheritable Class frmInfo
+    Inherits System.Windows.Forms.Form
+End Class
