@@ -40,22 +40,22 @@ Partial Public NotInheritable Class DesignedReport
         ' _loadCount is Shared, so the middle branch adds to the value left by an earlier report,
         ' and when no branch matches the previous value stays.
         If ReportState.PrintBook AndAlso ReportState.BookAtEnd AndAlso Not ReportState.BookAtOffset Then
-            _loadCount = Len(My.Forms.MainForm.ResultsGridView) + IntConstantProvider.GetInt32(16216)
+            _loadCount = Len(My.Forms.MainForm.BillRecord) + IntConstantProvider.GetInt32(16216)
         ElseIf ReportState.PrintBook AndAlso Not ReportState.BookAtEnd AndAlso Not ReportState.BookAtOffset Then
             _loadCount = _loadCount + IntConstantProvider.GetInt32(16228)
         ElseIf ReportState.PrintBook AndAlso Not ReportState.BookAtEnd AndAlso ReportState.BookAtOffset Then
             _loadCount = ReportState.BookOffset + IntConstantProvider.GetInt32(16240)
         End If
         Dim form As MainForm = My.Forms.MainForm
-        ' The book fields are read only while _loadCount falls inside ResultsGridView; otherwise both
+        ' The book fields are read only while _loadCount falls inside BillRecord; otherwise both
         ' print blank.
-        If _loadCount > IntConstantProvider.GetInt32(16244) AndAlso _loadCount <= Len(form.ResultsGridView) Then
-            If Parser.Parse(Trim(Mid(form.ResultsGridView, _loadCount - IntConstantProvider.GetInt32(16256), Math.Min(Len(form.ResultsGridView), IntConstantProvider.GetInt32(16260))))) <> "" Then
-                Nam.Text = Parser.Parse(Trim(Mid(form.ResultsGridView, _loadCount - IntConstantProvider.GetInt32(16276), Math.Min(Len(form.ResultsGridView), IntConstantProvider.GetInt32(16280))))) & ResourceStrings.GetString(31130) & Parser.Parse(Trim(Mid(form.ResultsGridView, _loadCount - IntConstantProvider.GetInt32(16284), Math.Min(Len(form.ResultsGridView), IntConstantProvider.GetInt32(16288))))) & ResourceStrings.GetString(31137)
+        If _loadCount > IntConstantProvider.GetInt32(16244) AndAlso _loadCount <= Len(form.BillRecord) Then
+            If Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16256), Math.Min(Len(form.BillRecord), IntConstantProvider.GetInt32(16260))))) <> "" Then
+                Nam.Text = Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16276), Math.Min(Len(form.BillRecord), IntConstantProvider.GetInt32(16280))))) & ResourceStrings.GetString(31130) & Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16284), Math.Min(Len(form.BillRecord), IntConstantProvider.GetInt32(16288))))) & ResourceStrings.GetString(31137)
             Else
-                Nam.Text = Parser.Parse(Trim(Mid(form.ResultsGridView, _loadCount - IntConstantProvider.GetInt32(16292), Math.Min(Len(form.ResultsGridView), IntConstantProvider.GetInt32(16296)))))
+                Nam.Text = Parser.Parse(Trim(Mid(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16292), Math.Min(Len(form.BillRecord), IntConstantProvider.GetInt32(16296)))))
             End If
-            TextBox10.Text = Trim(Mid(form.ResultsGridView, _loadCount - IntConstantProvider.GetInt32(16300), Math.Min(Len(form.ResultsGridView), IntConstantProvider.GetInt32(16304))))
+            TextBox10.Text = Trim(Mid(form.BillRecord, _loadCount - IntConstantProvider.GetInt32(16300), Math.Min(Len(form.BillRecord), IntConstantProvider.GetInt32(16304))))
         Else
             Nam.Text = ""
             TextBox10.Text = ""

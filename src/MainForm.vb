@@ -103,6 +103,16 @@ Partial Public NotInheritable Class MainForm
     End Property
 
     ''' <summary>
+    ''' The records grid's view as DesignedReport reads it: as the grid view for row values, and
+    ''' through Len and Mid for the book fields.
+    ''' </summary>
+    Friend ReadOnly Property BillRecord As Object
+        Get
+            Return ResultsGridView
+        End Get
+    End Property
+
+    ''' <summary>
     ''' InitializeComponent creates the controls declared above. Any code that touches them must run
     ''' after this call, or it will meet Nothing.
     ''' </summary>

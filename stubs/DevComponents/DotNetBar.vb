@@ -9,6 +9,11 @@ Namespace DevComponents.DotNetBar
         End Sub
     End Class
 
+    ''' <summary>Something a DotNetBar container holds.</summary>
+    Public MustInherit Class BaseItem
+        Inherits System.ComponentModel.Component
+    End Class
+
     ''' <summary>A toolbar button; clicking it raises Click.</summary>
     Public Class ButtonItem
         Inherits ToolStripButton
@@ -26,10 +31,11 @@ Namespace DevComponents.DotNetBar
         Office2007Blue
     End Enum
 
+    ''' <summary>In the order of Windows Forms' TabAlignment, so one converts to the other.</summary>
     Public Enum eTabStripAlignment
         Top
-        Left
         Bottom
+        Left
         Right
     End Enum
 
@@ -44,6 +50,27 @@ Namespace DevComponents.DotNetBar
 
     Public Class LabelX
         Inherits Label
+    End Class
+
+    ''' <summary>The items of a container; a SuperTabItem added to a SuperTabControl's Tabs makes its page a tab there.</summary>
+    Public Class SubItemsCollection
+        Inherits System.Collections.CollectionBase
+        Private ReadOnly _owner As Control
+
+        Friend Sub New(owner As Control)
+            _owner = owner
+        End Sub
+
+        Public Function Add(item As BaseItem) As Integer
+            Return List.Add(item)
+        End Function
+
+        Protected Overrides Sub OnInsertComplete(index As Integer, value As Object)
+            Dim tab As SuperTabItem = TryCast(value, SuperTabItem)
+            Dim tabs As TabControl = TryCast(_owner, TabControl)
+            Dim page As TabPage = If(tab Is Nothing, Nothing, TryCast(tab.AttachedControl, TabPage))
+            If tabs IsNot Nothing AndAlso page IsNot Nothing AndAlso Not tabs.TabPages.Contains(page) Then tabs.TabPages.Add(page)
+        End Sub
     End Class
 
     ''' <summary>Holds the program's look; setting it draws every toolbar with the matching renderer.</summary>
@@ -65,6 +92,11 @@ Namespace DevComponents.DotNetBar
     ''' <summary>Tabs whose pages are SuperTabControlPanels, each shown by its SuperTabItem.</summary>
     Public Class SuperTabControl
         Inherits TabControl
+        Private ReadOnly _tabs As SubItemsCollection
+
+        Public Sub New()
+            _tabs = New SubItemsCollection(Me)
+        End Sub
 
         Public Shadows Property SelectedTab As SuperTabItem
             Get
@@ -77,13 +109,10 @@ Namespace DevComponents.DotNetBar
             End Set
         End Property
 
-        Public Property SelectedTabIndex As Integer
+        Public ReadOnly Property Tabs As SubItemsCollection
             Get
-                Return SelectedIndex
+                Return _tabs
             End Get
-            Set(value As Integer)
-                SelectedIndex = value
-            End Set
         End Property
 
         Public Property TabStripAlignment As eTabStripAlignment
@@ -91,12 +120,7 @@ Namespace DevComponents.DotNetBar
                 Return CType(Alignment, eTabStripAlignment)
             End Get
             Set(value As eTabStripAlignment)
-                Select Case value
-                    Case eTabStripAlignment.Left : Alignment = TabAlignment.Left
-                    Case eTabStripAlignment.Bottom : Alignment = TabAlignment.Bottom
-                    Case eTabStripAlignment.Right : Alignment = TabAlignment.Right
-                    Case Else : Alignment = TabAlignment.Top
-                End Select
+                Alignment = CType(value, TabAlignment)
             End Set
         End Property
     End Class
@@ -119,7 +143,7 @@ Namespace DevComponents.DotNetBar
 
     ''' <summary>The tab of one page; its Text is the page's caption.</summary>
     Public Class SuperTabItem
-        Inherits System.ComponentModel.Component
+        Inherits BaseItem
         Private _attachedControl As Control
         Private _text As String = ""
 

@@ -9,7 +9,6 @@ Namespace DevExpress.XtraEditors
     ''' <summary>First, previous, next and last buttons that move the focused row of a grid.</summary>
     Public Class ControlNavigator
         Inherits ToolStrip
-        Private _target As DevExpress.XtraGrid.GridControl
 
         Public Sub New()
             MyBase.New()
@@ -20,22 +19,15 @@ Namespace DevExpress.XtraEditors
         End Sub
 
         Public Property NavigatableControl As DevExpress.XtraGrid.GridControl
-            Get
-                Return _target
-            End Get
-            Set(value As DevExpress.XtraGrid.GridControl)
-                _target = value
-            End Set
-        End Property
 
         Private Sub MoveBy(offset As Integer)
-            If _target Is Nothing Then Return
-            MoveTo(Math.Max(0, CType(_target.MainView, DevExpress.XtraGrid.Views.Base.ColumnView).FocusedRowHandle) + offset)
+            If NavigatableControl Is Nothing Then Return
+            MoveTo(Math.Max(0, CType(NavigatableControl.MainView, DevExpress.XtraGrid.Views.Base.ColumnView).FocusedRowHandle) + offset)
         End Sub
 
         Private Sub MoveTo(handle As Integer)
-            If _target Is Nothing Then Return
-            Dim view As DevExpress.XtraGrid.Views.Base.ColumnView = CType(_target.MainView, DevExpress.XtraGrid.Views.Base.ColumnView)
+            If NavigatableControl Is Nothing Then Return
+            Dim view As DevExpress.XtraGrid.Views.Base.ColumnView = CType(NavigatableControl.MainView, DevExpress.XtraGrid.Views.Base.ColumnView)
             If view.RowCount = 0 Then Return
             view.FocusedRowHandle = Math.Max(0, Math.Min(handle, view.RowCount - 1))
         End Sub
@@ -102,20 +94,6 @@ Namespace DevExpress.XtraEditors
             Get
                 Return _properties
             End Get
-        End Property
-    End Class
-
-    ''' <summary>A text box whose EditValue is its text.</summary>
-    Public Class TextEdit
-        Inherits TextBox
-
-        Public Property EditValue As Object
-            Get
-                Return Text
-            End Get
-            Set(value As Object)
-                Text = If(value Is Nothing OrElse TypeOf value Is DBNull, "", value.ToString())
-            End Set
         End Property
     End Class
 

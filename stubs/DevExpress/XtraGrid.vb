@@ -136,6 +136,12 @@ Namespace DevExpress.XtraGrid
             If view IsNot Nothing Then view.OnDataSourceChanged()
         End Sub
 
+        ''' <summary>The view hears a key first; one it handles goes no further.</summary>
+        Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+            If _mainView IsNot Nothing Then _mainView.OnGridKeyDown(e)
+            If Not e.Handled Then MyBase.OnKeyDown(e)
+        End Sub
+
         Protected Overrides Sub OnCurrentCellChanged(e As EventArgs)
             MyBase.OnCurrentCellChanged(e)
             Dim view As ColumnView = TryCast(_mainView, ColumnView)
@@ -266,7 +272,7 @@ Namespace DevExpress.XtraGrid.Columns
             End Get
         End Property
 
-        Public Property VisibleIndex As Integer
+        Friend Property VisibleIndex As Integer
             Get
                 Return _visibleIndex
             End Get
@@ -366,6 +372,9 @@ Namespace DevExpress.XtraGrid.Views.Base
         Implements ISupportInitialize
         Private _grid As GridControl
 
+        ''' <summary>Raised for a key pressed in the grid.</summary>
+        Public Event KeyDown As KeyEventHandler
+
         Public Property GridControl As GridControl
             Get
                 Return _grid
@@ -379,6 +388,10 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Property
 
         Protected Overridable Sub OnGridChanged()
+        End Sub
+
+        Friend Sub OnGridKeyDown(e As KeyEventArgs)
+            RaiseEvent KeyDown(Me, e)
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
