@@ -39,7 +39,7 @@ Partial Public Class EntryForm
             Dim cHead As MainForm = My.Forms.MainForm
             ' The meter number must be set before LoadRecords runs, because it is the only query
             ' parameter.
-            _meterNumber = PrintHelper06.Run(ObjectTextConverter.Invoke(ExportHelper22.Invoke(cHead.ResultsGridView, RowHandleReader.Invoke(cHead.ResultsGridView), LengthAdjuster.Invoke(ProtectedInstanceHolder105.Invoke(cHead.ResultsGridView), IntConstantProvider.GetInt(2288)))))
+            _meterNumber = PrintHelper06.Run(ObjectTextConverter.Invoke(ExportHelper22.Invoke(cHead.ResultsGridView, FocusedRowReader.Invoke(cHead.ResultsGridView), LengthAdjuster.Invoke(ProtectedInstanceHolder105.Invoke(cHead.ResultsGridView), IntConstantProvider.GetInt(2288)))))
             cHead = Nothing
             Call LoadRecords()
         End If
@@ -62,7 +62,7 @@ Partial Public Class EntryForm
         ProtectedInstanceHolder079.Invoke(txtUsage, ResourceStrings.GetString(2792))
         ProtectedInstanceHolder079.Invoke(txtUnitPrice, FormatHelper.Run(SettingsModule.Current.DefaultRate, ResourceStrings.GetString(2792)))
         ProtectedInstanceHolder079.Invoke(txtAmount, ResourceStrings.GetString(2792))
-        ValueAssigner.Invoke(dtpBillDate, SentinelHolder018.Execute())
+        DateValueSetter.Invoke(dtpBillDate, SentinelHolder018.Execute())
         ' The editability and colours of the amount box depend on the fixed-charge box. Keep these
         ' two branches matching the ones in LoadRecords.
         If BoolConverter.Invoke(chkFixedCharge) Then

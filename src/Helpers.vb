@@ -168,14 +168,6 @@ Friend NotInheritable Class DataSourceReader
         Return grid.DataSource
     End Function
 End Class
-''' <summary>
-''' Nothing when the value is not a DataTable.
-''' </summary>
-Friend NotInheritable Class DataTableCaster
-    Friend Shared Function Convert(value As Object) As DataTable
-        Return TryCast(value, DataTable)
-    End Function
-End Class
 Friend NotInheritable Class DateOrdinalCalculator
     Friend Shared Function Invoke(value As Date) As Integer
         Return Year(value)
@@ -711,11 +703,6 @@ Friend NotInheritable Class Reporter
         Invoke(e, value)
     End Sub
 End Class
-Friend NotInheritable Class RowHandleReader
-    Friend Shared Function Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView) As Integer
-        Return view.FocusedRowHandle
-    End Function
-End Class
 Friend NotInheritable Class SelectionFlagSetter
     Friend Shared Sub Invoke(options As DevExpress.XtraGrid.Views.Grid.GridOptionsSelection, value As Boolean)
         options.EnableAppearanceFocusedCell = value
@@ -856,11 +843,6 @@ End Class
 Friend NotInheritable Class UpdateStarter
     Friend Shared Sub Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView)
         view.BeginUpdate()
-    End Sub
-End Class
-Friend NotInheritable Class ValueAssigner
-    Friend Shared Sub Invoke(picker As DateTimePicker, value As Date)
-        picker.Value = value
     End Sub
 End Class
 Friend NotInheritable Class ViewerFlagSetter

@@ -57,8 +57,8 @@ Partial Public NotInheritable Class InventoryReport
         ' SettingsModule.
         Dim c As MainForm
         c = My.Forms.MainForm
-        ExportHelper81.Invoke(txt_price, ObjectTextConverter.Invoke(ExportHelper22.Invoke(c.ResultsGridView, RowHandleReader.Invoke(c.ResultsGridView), StringHelper3.Invoke(ProtectedInstanceHolder105.Invoke(c.ResultsGridView), ResourceStrings.GetString(2899)))))
-        ExportHelper81.Invoke(txt_normal_latrine_rate, ObjectTextConverter.Invoke(ExportHelper22.Invoke(c.ResultsGridView, RowHandleReader.Invoke(c.ResultsGridView), StringHelper3.Invoke(ProtectedInstanceHolder105.Invoke(c.ResultsGridView), ResourceStrings.GetString(2943)))))
+        ExportHelper81.Invoke(txt_price, ObjectTextConverter.Invoke(ExportHelper22.Invoke(c.ResultsGridView, FocusedRowReader.Invoke(c.ResultsGridView), StringHelper3.Invoke(ProtectedInstanceHolder105.Invoke(c.ResultsGridView), ResourceStrings.GetString(2899)))))
+        ExportHelper81.Invoke(txt_normal_latrine_rate, ObjectTextConverter.Invoke(ExportHelper22.Invoke(c.ResultsGridView, FocusedRowReader.Invoke(c.ResultsGridView), StringHelper3.Invoke(ProtectedInstanceHolder105.Invoke(c.ResultsGridView), ResourceStrings.GetString(2943)))))
         ExportHelper81.Invoke(txt_route_name, Directory.Invoke(c.TaxCode))
         ExportHelper81.Invoke(txt_grand_total_amount, TextSanitizer.Invoke(c.EmailAddress))
         Dim flag As Boolean

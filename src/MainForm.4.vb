@@ -16,7 +16,7 @@ Partial Public NotInheritable Class MainForm
         If flag Then
         Else
             SqliteDatabase.IsBusy = IntConstantProvider.GetValue(5580) <> 0
-            previousHandle = RowHandleReader.Invoke(ResultsGridView)
+            previousHandle = FocusedRowReader.Invoke(ResultsGridView)
             recordId = IntConstantProvider.GetValue(5584)
             Try
                 recordId = CLng(ExportHelper22.Invoke(ResultsGridView, previousHandle, ColumnLookup.Invoke(ProtectedInstanceHolder105.Invoke(ResultsGridView), IntConstantProvider.GetValue(5588))))
@@ -121,15 +121,15 @@ Partial Public NotInheritable Class MainForm
         Dim table As DataTable
         Dim target As Integer
         Dim tempRow As DataRow
-        Dim flag As Boolean = RowHandleReader.Invoke(view) < IntConstantProvider.GetValue(5696)
+        Dim flag As Boolean = FocusedRowReader.Invoke(view) < IntConstantProvider.GetValue(5696)
         If flag Then
         Else
-            table = DataTableCaster.Convert(ProtectedInstanceHolder046.Invoke(view))
+            table = TableConverter.Cast(ProtectedInstanceHolder046.Invoke(view))
             flag = table Is TableHolder.Table
             If flag Then
                 Return
             End If
-            current = RowHandleReader.Invoke(view)
+            current = FocusedRowReader.Invoke(view)
             target = current + offset
             Dim outOfRange As Integer
             ' A target outside the table's rows ends the move. Moving the first row up or the
