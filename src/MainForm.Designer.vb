@@ -275,6 +275,7 @@ Partial Public NotInheritable Class MainForm
         AddHandler Me.SearchButton2.Click, AddressOf MoveRowDown
         AddHandler Me.RefreshButton.Click, AddressOf RefreshGridView
         AddHandler Me.ResultsGridView.KeyDown, AddressOf HandleEnterKey2
+        AddHandler Me.ResultsGrid.KeyDown, AddressOf OnSaveKeyDown
         AddHandler Me.FilterTextBox.KeyPress, AddressOf HandleKeyPress
         AddHandler Me.FilterTextBox.KeyDown, AddressOf HandleEnterKey
         AddHandler Me.SearchTextBox.KeyPress, AddressOf HandleKeyPress2

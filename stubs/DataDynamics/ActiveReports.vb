@@ -18,7 +18,6 @@ Namespace DataDynamics.ActiveReports
         Public Event ReportStart As EventHandler
         Public Event FetchData As FetchEventHandler
         Public Event PageStart As EventHandler
-        Public Event ReportEnd As EventHandler
 
         Public Property MasterReport As Boolean
         Public Property PrintWidth As Single
@@ -34,7 +33,7 @@ Namespace DataDynamics.ActiveReports
         ''' <summary>
         ''' Runs the report: ReportStart, the first FetchData, PageStart and the page header's
         ''' Format, then the detail's Format for each record until a FetchData handler sets EOF,
-        ''' then the page footer's Format and ReportEnd. With no FetchData handler the detail
+        ''' then the page footer's Format. With no FetchData handler the detail
         ''' prints once. The document gets one page of the paper size.
         ''' </summary>
         Public Sub Run()
@@ -49,7 +48,6 @@ Namespace DataDynamics.ActiveReports
             Loop
             FormatSections(Of PageFooter)()
             Document.Pages.Add(New Global.DataDynamics.ActiveReports.Document.Page(PageSettings))
-            RaiseEvent ReportEnd(Me, EventArgs.Empty)
         End Sub
 
         Private Function Fetch(first As Boolean) As Boolean

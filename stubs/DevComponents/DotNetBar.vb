@@ -27,10 +27,6 @@ Namespace DevComponents.DotNetBar
         Office2007
     End Enum
 
-    Public Enum eStyle
-        Office2007Blue
-    End Enum
-
     ''' <summary>In the order of Windows Forms' TabAlignment, so one converts to the other.</summary>
     Public Enum eTabStripAlignment
         Top
@@ -73,20 +69,9 @@ Namespace DevComponents.DotNetBar
         End Sub
     End Class
 
-    ''' <summary>Holds the program's look; setting it draws every toolbar with the matching renderer.</summary>
+    ''' <summary>Holds the program's look.</summary>
     Public Class StyleManager
         Inherits System.ComponentModel.Component
-        Private _managerStyle As eStyle
-
-        Public Property ManagerStyle As eStyle
-            Get
-                Return _managerStyle
-            End Get
-            Set(value As eStyle)
-                _managerStyle = value
-                ToolStripManager.Renderer = New Rendering.Office2007Renderer()
-            End Set
-        End Property
     End Class
 
     ''' <summary>Tabs whose pages are SuperTabControlPanels, each shown by its SuperTabItem.</summary>
@@ -141,11 +126,10 @@ Namespace DevComponents.DotNetBar
         End Property
     End Class
 
-    ''' <summary>The tab of one page; its Text is the page's caption.</summary>
+    ''' <summary>The tab of one page.</summary>
     Public Class SuperTabItem
         Inherits BaseItem
         Private _attachedControl As Control
-        Private _text As String = ""
 
         Public Property AttachedControl As Control
             Get
@@ -155,17 +139,6 @@ Namespace DevComponents.DotNetBar
                 _attachedControl = value
                 Dim panel As SuperTabControlPanel = TryCast(value, SuperTabControlPanel)
                 If panel IsNot Nothing AndAlso panel.TabItem IsNot Me Then panel.TabItem = Me
-                If value IsNot Nothing AndAlso _text.Length > 0 Then value.Text = _text
-            End Set
-        End Property
-
-        Public Property Text As String
-            Get
-                Return _text
-            End Get
-            Set(value As String)
-                _text = If(value, "")
-                If _attachedControl IsNot Nothing Then _attachedControl.Text = _text
             End Set
         End Property
     End Class
@@ -184,13 +157,6 @@ Namespace DevComponents.DotNetBar.Controls
 
         ''' <summary>The DotNetBar look; the bar is drawn by Windows Forms whatever it says.</summary>
         Public Shadows Property Style As eDotNetBarStyle
-    End Class
-End Namespace
-
-Namespace DevComponents.DotNetBar.Rendering
-    ''' <summary>Draws toolbars in the Office 2007 look that StyleManager sets.</summary>
-    Public Class Office2007Renderer
-        Inherits ToolStripProfessionalRenderer
     End Class
 End Namespace
 

@@ -46,10 +46,6 @@ Namespace DevExpress.Utils
     ''' <summary>Which mouse action opens a cell's editor.</summary>
     Public Enum EditorShowMode
         [Default]
-        MouseDown
-        MouseUp
-        Click
-        MouseDownFocused
     End Enum
 
     ''' <summary>How a value is shown: FormatString is a .NET format, bare ("n2") or composite ("{0:n2}").</summary>
@@ -60,9 +56,6 @@ Namespace DevExpress.Utils
 
     Public Enum FormatType
         None
-        Numeric
-        DateTime
-        Custom
     End Enum
 
     Public Enum HorzAlignment
@@ -79,7 +72,5 @@ Namespace DevExpress.Utils
 
     Public Enum WordWrap
         [Default]
-        Wrap
-        NoWrap
     End Enum
 End Namespace

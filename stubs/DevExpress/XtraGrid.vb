@@ -3,7 +3,6 @@
 Imports System.Collections
 Imports System.Collections.Generic
 Imports System.ComponentModel
-Imports System.Data
 Imports DevExpress.Data
 Imports DevExpress.Utils
 Imports DevExpress.XtraEditors.Repository
@@ -166,14 +165,12 @@ Namespace DevExpress.XtraGrid
         Public Function Add(summaryType As SummaryItemType, fieldName As String) As GridGroupSummaryItem
             Dim item As New GridGroupSummaryItem()
             item.SummaryType = summaryType
-            item.FieldName = fieldName
             List.Add(item)
             Return item
         End Function
     End Class
 
     Public Class GridSummaryItem
-        Public Property FieldName As String = ""
         Public Property SummaryType As SummaryItemType
     End Class
 End Namespace
@@ -240,7 +237,6 @@ Namespace DevExpress.XtraGrid.Columns
             End Get
             Set(value As String)
                 _fieldName = If(value, "")
-                _summaryItem.FieldName = _fieldName
                 Changed()
             End Set
         End Property
@@ -346,21 +342,6 @@ Namespace DevExpress.XtraGrid.Columns
 
         Protected Overrides Sub OnInsertComplete(index As Integer, value As Object)
             CType(value, GridColumn).View = _view
-            _view.LayoutColumns()
-        End Sub
-
-        Protected Overrides Sub OnRemoveComplete(index As Integer, value As Object)
-            CType(value, GridColumn).View = Nothing
-            _view.LayoutColumns()
-        End Sub
-
-        Protected Overrides Sub OnClear()
-            For Each column As GridColumn In List
-                column.View = Nothing
-            Next
-        End Sub
-
-        Protected Overrides Sub OnClearComplete()
             _view.LayoutColumns()
         End Sub
     End Class
@@ -474,15 +455,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         ''' <summary>Focuses the grid; False when it cannot take the focus.</summary>
         Public Function Focus() As Boolean
             Return GridControl IsNot Nothing AndAlso GridControl.Focus()
-        End Function
-
-        Public Function GetDataRow(rowHandle As Integer) As DataRow
-            Dim view As DataRowView = TryCast(GetRow(rowHandle), DataRowView)
-            Return If(view Is Nothing, Nothing, view.Row)
-        End Function
-
-        Public Function GetFocusedRow() As Object
-            Return GetRow(FocusedRowHandle)
         End Function
 
         Private Function GetRow(rowHandle As Integer) As Object
@@ -668,8 +640,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
     Public Enum DrawFocusRectStyle
         None
         CellFocus
-        RowFocus
-        RowFullFocus
     End Enum
 
     Public Class GridOptionsBehavior
