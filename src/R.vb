@@ -16,48 +16,45 @@ Friend NotInheritable Class R
         End Get
     End Property
 
-    ''' <summary>The culture the strings are read for; Nothing reads them for the current UI culture.</summary>
-    Friend Shared Property Culture As System.Globalization.CultureInfo
-
     Friend Shared ReadOnly Property DotPng As String
         Get
-            Return ResourceManager.GetString("DotPng", Culture)
+            Return ResourceManager.GetString("DotPng")
         End Get
     End Property
 
     Friend Shared ReadOnly Property FolderBrowser_Select_Path_to_save_Images As String
         Get
-            Return ResourceManager.GetString("FolderBrowser_Select_Path_to_save_Images", Culture)
+            Return ResourceManager.GetString("FolderBrowser_Select_Path_to_save_Images")
         End Get
     End Property
 
     Friend Shared ReadOnly Property page As String
         Get
-            Return ResourceManager.GetString("page", Culture)
+            Return ResourceManager.GetString("page")
         End Get
     End Property
 
     Friend Shared ReadOnly Property Sorry As String
         Get
-            Return ResourceManager.GetString("Sorry", Culture)
+            Return ResourceManager.GetString("Sorry")
         End Get
     End Property
 
     Friend Shared ReadOnly Property title_Choose_File_Name As String
         Get
-            Return ResourceManager.GetString("title_Choose_File_Name", Culture)
+            Return ResourceManager.GetString("title_Choose_File_Name")
         End Get
     End Property
 
     Friend Shared ReadOnly Property too_bad As String
         Get
-            Return ResourceManager.GetString("too_bad", Culture)
+            Return ResourceManager.GetString("too_bad")
         End Get
     End Property
 
     Friend Shared ReadOnly Property you_dont_have_any_reports_to_export As String
         Get
-            Return ResourceManager.GetString("you_dont_have_any_reports_to_export", Culture)
+            Return ResourceManager.GetString("you_dont_have_any_reports_to_export")
         End Get
     End Property
 End Class
