@@ -90,9 +90,13 @@ Friend NotInheritable Class ColumnFactory
         Return New DevExpress.XtraGrid.Columns.GridColumn()
     End Function
 End Class
+''' <summary>
+''' The column's heading as the grid shows it; AddField has already bound the column to its data
+''' field, and the text given here is a display text that the forms use as captions elsewhere.
+''' </summary>
 Friend NotInheritable Class ColumnFieldName
-    Friend Shared Sub Invoke(column As DevExpress.XtraGrid.Columns.GridColumn, fieldName As String)
-        column.FieldName = fieldName
+    Friend Shared Sub Invoke(column As DevExpress.XtraGrid.Columns.GridColumn, caption As String)
+        column.Caption = caption
     End Sub
 End Class
 Friend NotInheritable Class ColumnLookup
@@ -176,6 +180,15 @@ End Class
 Friend NotInheritable Class DateTimeTypeAccess
     Friend Shared Function GetTypeHandle() As RuntimeTypeHandle
         Return GetType(Date).TypeHandle
+    End Function
+End Class
+''' <summary>
+''' The date's month: the position in the twelve-item list of MainForm and the day index that
+''' LoadSettings keeps, each less its offset.
+''' </summary>
+Friend NotInheritable Class DateToInt
+    Friend Shared Function Invoke(value As Date) As Integer
+        Return Month(value)
     End Function
 End Class
 ''' <summary>

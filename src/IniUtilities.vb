@@ -298,7 +298,7 @@ Module IniUtilities
     Public Function GetDayOfWeekIndex() As Byte
         Dim DayValue As Integer
         Dim Today As Date = PrintHelper05.Invoke()
-        DayValue = DateOrdinalCalculator.Invoke(Today)
+        DayValue = DateToInt.Invoke(Today)
         ' CByte raises OverflowException if the difference is negative or above 255.
         Return CByte(DayValue - IntConstantProvider.GetInt(11620))
     End Function

@@ -18,8 +18,8 @@ Partial Public NotInheritable Class MainForm
         ' This is called once, on the same object the columns are added to, before the first
         ' column is created.
         SentinelHolder022.Invoke(ProtectedInstanceHolder105.Invoke(Me.ResultsGridView))
-        ' The first column uses string 10677 for its key, its caption and its field name. Every
-        ' later column takes its field name from a different string than the one passed here.
+        ' The first column uses string 10677 for its field and its heading. Every later column
+        ' takes its heading from a different string than the field name passed here.
         Dim AddColumn As GridColumn = ExportHelper25.Invoke(ProtectedInstanceHolder105.Invoke(Me.ResultsGridView), ResourceStrings.GetString(10677))
         ' The With block supplies nothing. No call inside starts with a dot, and each one passes
         ' AddColumn itself, so reassigning AddColumn after End With is harmless. The same holds

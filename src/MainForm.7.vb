@@ -43,7 +43,7 @@ Partial Public NotInheritable Class MainForm
         x = SelectorHolder129.Selector
         ' The selection is set only after all year items are added, so it points into a filled
         ' list. Its value is the integer from the date helper minus a configured offset.
-        Call SharedHolder044.Invoke(Me.CategoryComboBox, DateOrdinalCalculator.Invoke(SentinelHolder018.Execute()) - IntConstantProvider.GetValue(6468))
+        Call SharedHolder044.Invoke(Me.CategoryComboBox, DateToInt.Invoke(SentinelHolder018.Execute()) - IntConstantProvider.GetValue(6468))
     End Sub
     ''' <summary>
     ''' Restores saved report options from the settings database into the form controls.
