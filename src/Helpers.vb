@@ -815,7 +815,7 @@ Friend NotInheritable Class TextSanitizer
 End Class
 Friend NotInheritable Class TextSlicer
     Friend Shared Function Invoke(text As String, startIndex As Integer, length As Integer) As String
-        Return text.Substring(startIndex, length)
+        Return Mid(text, startIndex + 1, length)
     End Function
 End Class
 Friend NotInheritable Class Ticker

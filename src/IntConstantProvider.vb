@@ -20,9 +20,9 @@ Friend NotInheritable Class IntConstantProvider
     End Function
 
     ''' <summary>
-    ''' Eight bytes: IniUtilities' callers leave the next four bytes unused after each one.
+    ''' Four bytes, a Single as GetSingle reads it, returned as a Double.
     ''' </summary>
     Friend Shared Function GetNumber(offset As Integer) As Double
-        Return BitConverter.ToDouble(ResourceStrings.ResourceBytes, offset)
+        Return GetSingle(offset)
     End Function
 End Class

@@ -156,7 +156,7 @@ Partial Public NotInheritable Class MainForm
         If SharedHolder065.Invoke(ResultsGridView) = IntConstantProvider.GetValue(6980) Then Exit Sub
         Try
             dlg = Wizard.Run()
-            SentinelHolder002.Invoke(ResultsGrid, IntConstantProvider.GetValue(6984) <> 0)
+            SentinelHolder002.Invoke(ctlExportOption, IntConstantProvider.GetValue(6984) <> 0)
             dlgRef = dlg
             ' The suggested file name depends on how the grid's count compares with this constant.
             If SharedHolder065.Invoke(ResultsGridView) < IntConstantProvider.GetValue(6988) Then

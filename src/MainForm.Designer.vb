@@ -41,6 +41,7 @@ Partial Public NotInheritable Class MainForm
     Friend WithEvents txtRoute As System.Windows.Forms.TextBox
     Friend WithEvents txtRouteName As System.Windows.Forms.TextBox
     Friend WithEvents chkShowNote As System.Windows.Forms.CheckBox
+    Friend WithEvents ctlExportOption As System.Windows.Forms.Control
 
     'Creates the controls the code uses: the toolbars with their items, the records tab (the path,
     'search and print options above the grid, the navigator below it), the report tab with the
@@ -99,6 +100,7 @@ Partial Public NotInheritable Class MainForm
         Me.cboArea = New System.Windows.Forms.ComboBox()
         Me.txtRoute = New System.Windows.Forms.TextBox()
         Me.txtRouteName = New System.Windows.Forms.TextBox()
+        Me.ctlExportOption = New System.Windows.Forms.Control()
         CType(Me.ResultsGrid, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.ResultsGridView, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.TabHost.SuspendLayout()
@@ -183,6 +185,7 @@ Partial Public NotInheritable Class MainForm
         Me.txtRoute.Size = New System.Drawing.Size(60, 22)
         Me.txtRouteName.Location = New System.Drawing.Point(892, 64)
         Me.txtRouteName.Size = New System.Drawing.Size(100, 22)
+        Me.ctlExportOption.Visible = False
         Me.ResultsGrid.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ResultsGrid.MainView = Me.ResultsGridView
         Me.ResultsGridView.GridControl = Me.ResultsGrid
@@ -212,6 +215,7 @@ Partial Public NotInheritable Class MainForm
         Me.SearchPanel.Controls.Add(Me.cboArea)
         Me.SearchPanel.Controls.Add(Me.txtRoute)
         Me.SearchPanel.Controls.Add(Me.txtRouteName)
+        Me.SearchPanel.Controls.Add(Me.ctlExportOption)
         Me.SearchPanel.TabItem = Me.ReportTab
         Me.ReportTab.AttachedControl = Me.SearchPanel
         '

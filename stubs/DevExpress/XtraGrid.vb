@@ -1,5 +1,6 @@
 ' Stand-in for DevExpress XtraGrid, which no package registry serves: a grid that shows its data
-' source's rows on Windows Forms, and a view that answers row and cell questions from them.
+' source's rows on Windows Forms with their sums in a footer, and a view that answers row and
+' cell questions from them.
 Imports System.Collections
 Imports System.Collections.Generic
 Imports System.ComponentModel
@@ -17,6 +18,8 @@ Namespace DevExpress.XtraGrid
         ''' <summary>The row handle of no row.</summary>
         Friend Const InvalidRowHandle As Integer = Integer.MinValue
         Private _mainView As BaseView
+        Private ReadOnly _footer As New Label() With {.Dock = DockStyle.Bottom, .AutoSize = True, .Visible = False}
+        Private _sumsStale As Boolean
 
         Public Sub New()
             AutoGenerateColumns = False
@@ -141,6 +144,47 @@ Namespace DevExpress.XtraGrid
             If Not e.Handled Then MyBase.OnKeyDown(e)
         End Sub
 
+        ''' <summary>The rows or their values changed: the footer's sums are worked out again at the next paint.</summary>
+        Friend Sub SumsChanged()
+            _sumsStale = True
+            Invalidate()
+        End Sub
+
+        ''' <summary>
+        ''' The footer stands in the grid's parent, docked under the grid: it comes right after the
+        ''' grid in the parent's order, so it is docked before the grid fills the rest.
+        ''' </summary>
+        Protected Overrides Sub OnParentChanged(e As EventArgs)
+            MyBase.OnParentChanged(e)
+            If Parent Is Nothing Then Return
+            Parent.Controls.Add(_footer)
+            Parent.Controls.SetChildIndex(_footer, Parent.Controls.GetChildIndex(Me) + 1)
+        End Sub
+
+        Protected Overrides Sub OnRowsAdded(e As DataGridViewRowsAddedEventArgs)
+            MyBase.OnRowsAdded(e)
+            SumsChanged()
+        End Sub
+
+        Protected Overrides Sub OnRowsRemoved(e As DataGridViewRowsRemovedEventArgs)
+            MyBase.OnRowsRemoved(e)
+            SumsChanged()
+        End Sub
+
+        Protected Overrides Sub OnCellValueChanged(e As DataGridViewCellEventArgs)
+            MyBase.OnCellValueChanged(e)
+            SumsChanged()
+        End Sub
+
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            If Not _sumsStale Then Return
+            _sumsStale = False
+            Dim view As GridView = TryCast(_mainView, GridView)
+            _footer.Text = If(view Is Nothing, "", view.FooterText())
+            _footer.Visible = _footer.Text <> ""
+        End Sub
+
         Protected Overrides Sub OnCurrentCellChanged(e As EventArgs)
             MyBase.OnCurrentCellChanged(e)
             Dim view As ColumnView = TryCast(_mainView, ColumnView)
@@ -165,12 +209,14 @@ Namespace DevExpress.XtraGrid
         Public Function Add(summaryType As SummaryItemType, fieldName As String) As GridGroupSummaryItem
             Dim item As New GridGroupSummaryItem()
             item.SummaryType = summaryType
+            item.FieldName = fieldName
             List.Add(item)
             Return item
         End Function
     End Class
 
     Public Class GridSummaryItem
+        Public Property FieldName As String = ""
         Public Property SummaryType As SummaryItemType
     End Class
 End Namespace
@@ -715,6 +761,39 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Sub ExpandAllGroups()
         End Sub
 
+        ''' <summary>
+        ''' The footer under the rows: a line of the group sums (all rows are one group, shown
+        ''' expanded), then, with ShowFooter, a line of the column sums in their display formats.
+        ''' </summary>
+        Friend Function FooterText() As String
+            Dim groupSums As New List(Of String)
+            For Each item As GridGroupSummaryItem In _groupSummary
+                If item.SummaryType = SummaryItemType.Sum Then groupSums.Add(item.FieldName & ": " & Sum(item.FieldName).ToString())
+            Next
+            Dim columnSums As New List(Of String)
+            For Each column As GridColumn In ShownColumns()
+                Dim item As GridColumnSummaryItem = column.SummaryItem
+                If _optionsView.ShowFooter AndAlso item.SummaryType = SummaryItemType.Sum Then
+                    Dim total As Decimal = Sum(If(item.FieldName = "", column.FieldName, item.FieldName))
+                    columnSums.Add(If(item.DisplayFormat = "", total.ToString(), String.Format(item.DisplayFormat, total)))
+                End If
+            Next
+            Dim lines As New List(Of String)
+            If groupSums.Count > 0 Then lines.Add(String.Join("    ", groupSums))
+            If columnSums.Count > 0 Then lines.Add(String.Join("    ", columnSums))
+            Return String.Join(Environment.NewLine, lines)
+        End Function
+
+        ''' <summary>The sum of the field's numbers over the rows the grid shows.</summary>
+        Private Function Sum(fieldName As String) As Decimal
+            Dim total As Decimal = 0
+            For handle As Integer = 0 To RowCount - 1
+                Dim cell As Object = GetRowCellValue(handle, fieldName)
+                If Global.DevExpress.XtraGrid.GridControl.IsNumber(cell) Then total += Convert.ToDecimal(cell)
+            Next
+            Return total
+        End Function
+
         Protected Overrides Sub ApplyLook(grid As GridControl)
             grid.ReadOnly = _optionsBehavior.ReadOnly OrElse Not _optionsBehavior.Editable
             grid.AllowUserToAddRows = _optionsBehavior.AllowAddRows = DefaultBoolean.True
@@ -730,6 +809,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If rowFont IsNot Nothing Then grid.DefaultCellStyle.Font = rowFont
             If _appearance.HeaderPanel.Font IsNot Nothing Then grid.ColumnHeadersDefaultCellStyle.Font = _appearance.HeaderPanel.Font
             grid.RowHeadersVisible = _optionsView.ShowIndicator
+            grid.SumsChanged()
             ' Row handles count from 0, so the grid's alternating rows (1, 3, ...) are the odd ones.
             If _optionsView.EnableAppearanceEvenRow AndAlso Not _appearance.EvenRow.BackColor.IsEmpty Then
                 grid.RowsDefaultCellStyle.BackColor = _appearance.EvenRow.BackColor
