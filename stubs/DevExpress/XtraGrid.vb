@@ -771,9 +771,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 If item.SummaryType = SummaryItemType.Sum Then groupSums.Add(item.FieldName & ": " & Sum(item.FieldName).ToString())
             Next
             Dim columnSums As New List(Of String)
-            For Each column As GridColumn In ShownColumns()
+            For Each column As GridColumn In If(_optionsView.ShowFooter, ShownColumns(), New List(Of GridColumn))
                 Dim item As GridColumnSummaryItem = column.SummaryItem
-                If _optionsView.ShowFooter AndAlso item.SummaryType = SummaryItemType.Sum Then
+                If item.SummaryType = SummaryItemType.Sum Then
                     Dim total As Decimal = Sum(If(item.FieldName = "", column.FieldName, item.FieldName))
                     columnSums.Add(If(item.DisplayFormat = "", total.ToString(), String.Format(item.DisplayFormat, total)))
                 End If
