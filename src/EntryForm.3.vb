@@ -95,8 +95,10 @@ Partial Public NotInheritable Class EntryForm
             End If
             condition = PrintHelper04.Run(normalizedName, callResult, IntConstantProvider.GetValue(2488) <> 0)
             If condition Then
-                SqliteDatabase.PendingText = MessageFormatter.Run(ResourceStrings.GetString(3356), Queue.Run(ExportHelper07.Invoke(txtConsumerName)), ResourceStrings.GetString(3516))
-                condition = SqliteDatabase.ScalarBool(SqliteDatabase.PendingText)
+                ' The typed name is bound as @name, joined into the query's quoted text, so a quote
+                ' in it stays part of the name.
+                SqliteDatabase.PendingText = MessageFormatter.Run(ResourceStrings.GetString(3356), "' || @name || '", ResourceStrings.GetString(3516))
+                condition = SqliteDatabase.ScalarBool(SqliteDatabase.PendingText, Queue.Run(ExportHelper07.Invoke(txtConsumerName)))
                 If condition Then
                     MessageBoxes.Run(ResourceStrings.GetString(3519), ResourceStrings.GetString(3322), CType(IntConstantProvider.GetValue(2492), MessageBoxButtons), CType(IntConstantProvider.GetValue(2496), MessageBoxIcon))
                     ExportHelper18.Invoke(txtConsumerName)

@@ -136,6 +136,8 @@ Partial Public NotInheritable Class MainForm
                     ' The command text is kept in PendingText before it runs.
                     SqliteDatabase.PendingText = StringConcat.Run(ResourceStrings.GetString(18244), LongTextConverter.Invoke(p))
                     Dim ok As Boolean = SqliteDatabase.TryExecute(SqliteDatabase.PendingText)
+                    ' A failed delete has shown its error already and keeps the row.
+                    If Not ok Then Exit Sub
                     SharedHolder125.Invoke(My.Forms.SplashForm2)
                     Ticker.Invoke(ResultsGridView, FocusedRowReader.Invoke(ResultsGridView))
                     Exporter.Invoke(RecordCountLabel, MessageFormatter.Run(ResourceStrings.GetString(11101), SharedHolder106.Invoke(SharedHolder065.Invoke(ResultsGridView)), ResourceStrings.GetString(11120)))

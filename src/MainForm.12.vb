@@ -34,11 +34,16 @@ Partial Public NotInheritable Class MainForm
             .RestoreDirectory = True
         End With
 
-        ' Cancelling the dialog writes and opens nothing.
-        If SL.ShowDialog() = DialogResult.OK Then
-            Pdf.Export(Me.ReportViewer.Document, SL.FileName)
-            Process.Start(SL.FileName)
-        End If
+        ' Cancelling the dialog writes and opens nothing. A failure ends as a message box, as in
+        ' the other exports.
+        Try
+            If SL.ShowDialog() = DialogResult.OK Then
+                Pdf.Export(Me.ReportViewer.Document, SL.FileName)
+                Process.Start(SL.FileName)
+            End If
+        Catch Ex As Exception
+            MessageBox.Show(Ex.Message, R.Sorry, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Try
     End Sub
 
     Private Sub ExportToExcel(ByVal sender As Object, ByVal e As EventArgs)
@@ -117,7 +122,7 @@ Partial Public NotInheritable Class MainForm
                         Using g As Graphics = Graphics.FromImage(B)
                             ' A new bitmap starts transparent, so it is painted white first to
                             ' give the PNG an opaque background.
-                            g.FillRectangle(New SolidBrush(Color.White), 0, 0, B.Width, B.Height)
+                            g.FillRectangle(Brushes.White, 0, 0, B.Width, B.Height)
                             Dim rect As New RectangleF(0, 0, pag.Width, pag.Height)
                             pag.Draw(g, rect)
                         End Using

@@ -85,6 +85,8 @@ Partial Public NotInheritable Class MainForm
                         values(IntConstantProvider.GetInt(7552)) = InstanceHolder125.Invoke(nextNumber)
                         values(IntConstantProvider.GetInt(7560)) = ResourceStrings.GetString(18887)
                         Notifier.Invoke(pageBitmap, Global.Reports.Toolbar.Invoke(values), ImageFormatProvider.Run())
+                        pageGraphics.Dispose()
+                        pageBitmap.Dispose()
                         pageNumber += IntConstantProvider.GetInt(7564)
                     Next
                     ' Runs only after every page has been saved, then opens the folder.

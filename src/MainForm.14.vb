@@ -26,6 +26,11 @@ Partial Public NotInheritable Class MainForm
                 Exit Sub
             End If
             Dim fileName As String = save.FileName
+            ' The target can't be the source either: it would be deleted before the copy.
+            If String.Equals(Path.GetFullPath(fileName), Path.GetFullPath(sourceFile), StringComparison.OrdinalIgnoreCase) Then
+                XtraMessageBox.Show(ResourceStrings.GetString(18988), ResourceStrings.GetString(19067), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Exit Sub
+            End If
 
             If Len(Trim(FilterTextBox.Text)) <> 0 Then
                 ' Full paths are compared case-insensitively, so the file the screen has open

@@ -64,7 +64,7 @@ Partial Public NotInheritable Class MainForm
     End Sub
 
     Private Sub OnBrowseClick(sender As Object, e As EventArgs)
-        Dim dialog As OpenFileDialog
+        Dim dialog As OpenFileDialog = Nothing
         Dim flag As Boolean = (If(Channel.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetValue(5644), 1, 0) = IntConstantProvider.GetValue(5648)) Or (If(LikeMatcher.Run(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetValue(5652) <> 0) = IntConstantProvider.GetValue(5656), 1, 0) = IntConstantProvider.GetValue(5660))
         If flag Then SaveSettings()
         ' Errors from the dialog or from any reload step below are shown in a message box. A
@@ -95,6 +95,8 @@ Partial Public NotInheritable Class MainForm
             End If
         Catch ex As Exception
             Dim result As DialogResult = MessageBoxes.Execute(ExceptionMessageReader.Invoke(ex), ResourceStrings.GetString(11304), IntConstantProvider.GetValue(5680), IntConstantProvider.GetValue(5684))
+        Finally
+            If dialog IsNot Nothing Then dialog.Dispose()
         End Try
     End Sub
 

@@ -22,14 +22,14 @@ Partial Public NotInheritable Class MainForm
         Dim _cl3 As DataColumn = _cll.Add(ResourceStrings.GetString(2977), GetType(Decimal))
         Dim _cl4 As DataColumn = _cll.Add(ResourceStrings.GetString(10698), GetType(Decimal))
         Dim _cl5 As DataColumn = _cll.Add(ResourceStrings.GetString(2994), GetType(Decimal))
-        Dim _cl6 As DataColumn = _cll.Add(ResourceStrings.GetString(11497), GetType(Date))
-        Dim _cl7 As DataColumn = _cll.Add(ResourceStrings.GetString(2134), GetType(Date))
+        Dim _cl6 As DataColumn = _cll.Add(ResourceStrings.GetString(11497), GetType(Boolean))
+        Dim _cl7 As DataColumn = _cll.Add(ResourceStrings.GetString(2134), GetType(Boolean))
         Dim _cl8 As DataColumn = _cll.Add(ResourceStrings.GetString(3057), GetType(Decimal))
         'Tạo dữ liệu 
         Dim _r0 As DataRow
         _cll = _dt.Columns
         ' Each array fills the columns by position, so its ten values must keep the column order:
-        ' integer, two texts, four decimals, two dates, decimal. A value the column type cannot
+        ' integer, two texts, four decimals, two flags, decimal. A value the column type cannot
         ' take makes Add throw and stops the rest of the setup.
         _dt.Rows.Add(New Object() {IntConstantProvider.GetValue(5732), ResourceStrings.GetString(11516), ResourceStrings.GetString(11543), CDec(IntConstantProvider.GetValue(5748)), CDec(IntConstantProvider.GetValue(5756)), IntConstantProvider.GetValue(5764), CDec(IntConstantProvider.GetValue(5772)), IntConstantProvider.GetValue(5780) <> 0, IntConstantProvider.GetValue(5788) <> 0, CDec(IntConstantProvider.GetValue(5796))})
         _r0 = _dt.Rows.Add(New Object() {IntConstantProvider.GetValue(5808), ResourceStrings.GetString(11580), ResourceStrings.GetString(11611), CDec(IntConstantProvider.GetValue(5824)), CDec(IntConstantProvider.GetValue(5832)), IntConstantProvider.GetValue(5840), CDec(IntConstantProvider.GetValue(5848)), IntConstantProvider.GetValue(5856) <> 0, IntConstantProvider.GetValue(5864) <> 0, CDec(IntConstantProvider.GetValue(5872))})

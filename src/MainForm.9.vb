@@ -72,12 +72,11 @@ Partial Public NotInheritable Class MainForm
     End Sub
 
     Public Function BuildTimestampedName(ByVal name As Integer) As String
-        Dim index As Integer
         Dim head As String = Strings.Left(Format(Now, ResourceStrings.GetString(18054)), IntConstantProvider.GetValue(6720))
         head = Strings.Right(ResourceStrings.GetString(18071) & head, IntConstantProvider.GetValue(6724))
         Dim tail As String = Strings.Right(Format(Now, ResourceStrings.GetString(18054)), IntConstantProvider.GetValue(6728))
         tail = Strings.Right(ResourceStrings.GetString(18071) & tail, IntConstantProvider.GetValue(6732))
-        Return tail & head & Strings.Right(ResourceStrings.GetString(18076) & CStr(index), IntConstantProvider.GetValue(6736))
+        Return tail & head & Strings.Right(ResourceStrings.GetString(18076) & CStr(name), IntConstantProvider.GetValue(6736))
     End Function
 
     ''' <summary>

@@ -131,7 +131,7 @@ Module SqliteDatabase
                             SettingsModule.Current.HeaderText2 = ResourceStrings.GetString(17702)
                             SettingsModule.Current.HeaderText3 = ResourceStrings.GetString(17804)
                             SettingsModule.Current.LogoFileName = ResourceStrings.GetString(17878)
-                            SettingsModule.Current.DefaultRate = CDbl(ResourceStrings.GetString(2792))
+                            SettingsModule.Current.DefaultRate = CDbl(Format(SettingsModule.Current.DefaultRate, ResourceStrings.GetString(2792)))
                             SettingsModule.Current.Flag1 = True
                             SettingsModule.Current.Flag2 = True
                             SettingsModule.Current.Flag3 = True
@@ -226,10 +226,11 @@ Module SqliteDatabase
     End Function
 
     'الإستعلام عن وجود سجل داخل قاعده البيانات
-    Public Function ScalarBool(ByVal _SQLString As String) As Boolean
+    Public Function ScalarBool(ByVal _SQLString As String, Optional ByVal nameValue As Object = Nothing) As Boolean
         Try
             Using conn As SQLite.SQLiteConnection = OpenConnection(DatabasePath)
                 Using cmd As New SQLite.SQLiteCommand(_SQLString, conn)
+                    If nameValue IsNot Nothing Then cmd.Parameters.AddWithValue("@name", nameValue)
                     Dim obj As Object = cmd.ExecuteScalar()
                     If obj IsNot Nothing = True Then
                         ' A count above zero gives True. Zero or no row gives False.
