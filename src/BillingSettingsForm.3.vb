@@ -24,27 +24,29 @@ Partial Public NotInheritable Class BillingSettingsForm
                 Dim msgInvalid As DialogResult = MessageBox.Show("The selected file is not a valid image.", "Invalid File", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
-            _cachedTextTwo = Openfiles.FileName
-            fileInfo = New FileInfo(_cachedTextTwo)
+            fileInfo = New FileInfo(Openfiles.FileName)
             ' Division is floating-point, so 204,800 bytes (200.0 KB) passes, but 204,801 bytes
             ' (about 200.001 KB) is rejected.
             If fileInfo.Length / 1024 > 200 Then
                 Dim msg As DialogResult = MessageBox.Show("The file is over " & Format(fileInfo.Length / 1024, "#,##0") & " KB!", "Notifications", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
-            myImage = Image.FromFile(_cachedTextTwo)
-            ' The image is rejected only when both sides are too large, so 1600 x 600 passes.
-            If myImage.Width > 1024 And myImage.Height > 768 Then
+            myImage = Image.FromFile(Openfiles.FileName)
+            ' The image is rejected when either side is too large, so 1600 x 600 is rejected too.
+            If myImage.Width > 1024 Or myImage.Height > 768 Then
                 sizeParts = New String(4) {}
                 sizeParts(0) = "The image is "
                 sizeParts(1) = Format(myImage.Width, "#,##0")
                 sizeParts(2) = " x "
                 sizeParts(3) = Format(myImage.Height, "#,##0")
                 sizeParts(4) = " pixels. Please choose a smaller image."
+                myImage.Dispose()
                 Dim msgSize As DialogResult = MessageBox.Show(String.Concat(sizeParts), "Notifications", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
+            myImage.Dispose()
             ' The path is kept only after all checks pass.
+            _cachedTextTwo = Openfiles.FileName
             _cachedTextThree = _cachedTextTwo
             pctSide.Image = Image.FromFile(_cachedTextTwo)
         End If
@@ -75,7 +77,10 @@ Partial Public NotInheritable Class BillingSettingsForm
             _cachedTextThree = ""
             _cachedTextTwo = ""
         End If
-        ' Every branch above opens _imageStream, so it is always set before this Close.
+        ' Every branch above opens _imageStream and loads myImage. The picture keeps a copy that
+        ' doesn't need the stream, so the stream can be closed.
+        pctSide.Image = New Bitmap(myImage)
+        myImage.Dispose()
         _imageStream.Close()
     End Sub
 
@@ -108,8 +113,9 @@ Partial Public NotInheritable Class BillingSettingsForm
             _cachedTextTwo = vbNullString
         Catch ex As Exception
             Dim msg As DialogResult = MessageBox.Show(ex.Message)
+            AGetFileName = ""
         End Try
-        ' The name is returned even when the copy fails or is skipped.
+        ' The name is returned when the copy is skipped, and "" when it fails.
         Return AGetFileName
     End Function
 
@@ -128,9 +134,9 @@ Partial Public NotInheritable Class BillingSettingsForm
     End Sub
 
     Private Sub FormatSizeOnLeave(ByVal sender As Object, ByVal e As EventArgs)
-        ' CDbl throws on non-numeric text. 3.456 becomes "3.46", and 1234.5 becomes "1234.50" with
-        ' no thousands separator.
-        Dim sizeValue As Double = CDbl(txtField10.Text)
+        ' Non-numeric text becomes "0.00", as an empty box does. 3.456 becomes "3.46", and 1234.5
+        ' becomes "1234.50" with no thousands separator.
+        Dim sizeValue As Double = If(IsNumeric(txtField10.Text), CDbl(txtField10.Text), 0)
         txtField10.Text = Format(sizeValue, "0.00")
     End Sub
 End Class

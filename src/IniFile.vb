@@ -37,56 +37,58 @@ Public NotInheritable Class IniFile
         ' skip the entry branch.
         currentSection = Nothing
         reader = InstanceHolder010.Call(path)
-        commentPattern = PrintHelper37.Call(ResourceStrings.GetString(182), CType(IntConstantProvider.GetValue(212), RegexOptions))
-        sectionPattern = PrintHelper37.Call(ResourceStrings.GetString(205), CType(IntConstantProvider.GetValue(216), RegexOptions))
-        entryPattern = PrintHelper37.Call(ResourceStrings.GetString(294), CType(IntConstantProvider.GetValue(220), RegexOptions))
-        Do While If(StreamEnd.Invoke(reader), 1, 0) = IntConstantProvider.GetValue(276)
-            line = LineReader.Invoke(reader)
-            j = (If(LikeMatcher.Run(line, String.Empty, IntConstantProvider.GetValue(224) <> 0) = IntConstantProvider.GetValue(228), 1, 0) = IntConstantProvider.GetValue(232))
-            If j Then
-                found = MatchHolder.Resource
-                j = MatchSuccess.Invoke(RegexMatcher.Invoke(commentPattern, line))
+        Try
+            commentPattern = PrintHelper37.Call(ResourceStrings.GetString(182), CType(IntConstantProvider.GetValue(212), RegexOptions))
+            sectionPattern = PrintHelper37.Call(ResourceStrings.GetString(205), CType(IntConstantProvider.GetValue(216), RegexOptions))
+            entryPattern = PrintHelper37.Call(ResourceStrings.GetString(294), CType(IntConstantProvider.GetValue(220), RegexOptions))
+            Do While If(StreamEnd.Invoke(reader), 1, 0) = IntConstantProvider.GetValue(276)
+                line = LineReader.Invoke(reader)
+                j = (If(LikeMatcher.Run(line, String.Empty, IntConstantProvider.GetValue(224) <> 0) = IntConstantProvider.GetValue(228), 1, 0) = IntConstantProvider.GetValue(232))
                 If j Then
-                    found = RegexMatcher.Invoke(commentPattern, line)
-                    PrintHelper24.Call(PrintHelper27.Call(ResourceStrings.GetString(345), GroupValue.Invoke(SentinelHolder055.Invoke(MatchGroups.Invoke(found), IntConstantProvider.GetValue(236)))))
-                Else
-                    j = MatchSuccess.Invoke(RegexMatcher.Invoke(sectionPattern, line))
+                    found = MatchHolder.Resource
+                    j = MatchSuccess.Invoke(RegexMatcher.Invoke(commentPattern, line))
                     If j Then
-                        found = RegexMatcher.Invoke(sectionPattern, line)
-                        PrintHelper24.Call(PrintHelper27.Call(ResourceStrings.GetString(388), GroupValue.Invoke(SentinelHolder055.Invoke(MatchGroups.Invoke(found), IntConstantProvider.GetValue(240)))))
-                        ' EnsureSection returns the existing section when the name is already
-                        ' known, so the following lines add to it.
-                        currentSection = Me.EnsureSection(GroupValue.Invoke(SentinelHolder055.Invoke(MatchGroups.Invoke(found), IntConstantProvider.GetValue(244))))
+                        found = RegexMatcher.Invoke(commentPattern, line)
+                        PrintHelper24.Call(PrintHelper27.Call(ResourceStrings.GetString(345), GroupValue.Invoke(SentinelHolder055.Invoke(MatchGroups.Invoke(found), IntConstantProvider.GetValue(236)))))
                     Else
-                        j = (If(Not (Not MatchSuccess.Invoke(RegexMatcher.Invoke(entryPattern, line)) OrElse currentSection Is Nothing), IntConstantProvider.GetValue(252), IntConstantProvider.GetValue(248)) And &HFF) <> 0
+                        j = MatchSuccess.Invoke(RegexMatcher.Invoke(sectionPattern, line))
                         If j Then
-                            found = RegexMatcher.Invoke(entryPattern, line)
-                            PrintHelper24.Call(Converter.Call(ResourceStrings.GetString(429),
-                                                              GroupValue.Invoke(SentinelHolder055.Invoke(MatchGroups.Invoke(found), IntConstantProvider.GetValue(256))),
-                                                              GroupValue.Invoke(SentinelHolder055.Invoke(MatchGroups.Invoke(found), IntConstantProvider.GetValue(260)))))
-                            ' EnsureEntry creates the key if needed. Assigning Value
-                            ' afterwards makes a later duplicate key replace the earlier
-                            ' value.
-                            currentSection.EnsureEntry(GroupValue.Invoke(SentinelHolder055.Invoke(MatchGroups.Invoke(found), IntConstantProvider.GetValue(264)))).Value = GroupValue.Invoke(SentinelHolder055.Invoke(MatchGroups.Invoke(found), IntConstantProvider.GetValue(268)))
+                            found = RegexMatcher.Invoke(sectionPattern, line)
+                            PrintHelper24.Call(PrintHelper27.Call(ResourceStrings.GetString(388), GroupValue.Invoke(SentinelHolder055.Invoke(MatchGroups.Invoke(found), IntConstantProvider.GetValue(240)))))
+                            ' EnsureSection returns the existing section when the name is already
+                            ' known, so the following lines add to it.
+                            currentSection = Me.EnsureSection(GroupValue.Invoke(SentinelHolder055.Invoke(MatchGroups.Invoke(found), IntConstantProvider.GetValue(244))))
                         Else
-                            ' A line that matches no pattern is either kept as a key named by
-                            ' the whole line, with no value, or only logged.
-                            j = (If(currentSection Is Nothing, 1, 0) = IntConstantProvider.GetValue(272))
+                            j = (If(Not (Not MatchSuccess.Invoke(RegexMatcher.Invoke(entryPattern, line)) OrElse currentSection Is Nothing), IntConstantProvider.GetValue(252), IntConstantProvider.GetValue(248)) And &HFF) <> 0
                             If j Then
-                                PrintHelper24.Call(PrintHelper27.Call(ResourceStrings.GetString(474), line))
-                                ' The returned entry is not used. The call only registers the
-                                ' line as a key.
-                                Dim addedEntry As Section.Entry = currentSection.EnsureEntry(line)
+                                found = RegexMatcher.Invoke(entryPattern, line)
+                                PrintHelper24.Call(Converter.Call(ResourceStrings.GetString(429),
+                                                                  GroupValue.Invoke(SentinelHolder055.Invoke(MatchGroups.Invoke(found), IntConstantProvider.GetValue(256))),
+                                                                  GroupValue.Invoke(SentinelHolder055.Invoke(MatchGroups.Invoke(found), IntConstantProvider.GetValue(260)))))
+                                ' EnsureEntry creates the key if needed. Assigning Value
+                                ' afterwards makes a later duplicate key replace the earlier
+                                ' value.
+                                currentSection.EnsureEntry(GroupValue.Invoke(SentinelHolder055.Invoke(MatchGroups.Invoke(found), IntConstantProvider.GetValue(264)))).Value = GroupValue.Invoke(SentinelHolder055.Invoke(MatchGroups.Invoke(found), IntConstantProvider.GetValue(268)))
                             Else
-                                PrintHelper24.Call(PrintHelper27.Call(ResourceStrings.GetString(507), line))
+                                ' A line that matches no pattern is either kept as a key named by
+                                ' the whole line, with no value, or only logged.
+                                j = (If(currentSection Is Nothing, 1, 0) = IntConstantProvider.GetValue(272))
+                                If j Then
+                                    PrintHelper24.Call(PrintHelper27.Call(ResourceStrings.GetString(474), line))
+                                    ' The returned entry is not used. The call only registers the
+                                    ' line as a key.
+                                    Dim addedEntry As Section.Entry = currentSection.EnsureEntry(line)
+                                Else
+                                    PrintHelper24.Call(PrintHelper27.Call(ResourceStrings.GetString(507), line))
+                                End If
                             End If
                         End If
                     End If
                 End If
-            End If
-        Loop
-
-        ReaderCloser.Invoke(reader)
+            Loop
+        Finally
+            ReaderCloser.Invoke(reader)
+        End Try
     End Sub
 
     ''' <summary>
@@ -130,9 +132,9 @@ Public NotInheritable Class IniFile
         Finally
             g = (If(DisposableCast.Resolve(sectionEnumerator) Is DisposableHolder.Resource, 1, 0) = IntConstantProvider.GetValue(300))
             If g Then ComponentDisposer.Invoke(DisposableCast.Resolve(sectionEnumerator))
+            ' The writer is closed even when writing throws, so what was written is flushed.
+            SharedHolder117.Invoke(writer)
         End Try
-
-        SharedHolder117.Invoke(writer)
     End Sub
 
     Public ReadOnly Property Sections() As ICollection

@@ -231,6 +231,7 @@ Module IniUtilities
     Public Function IsValidImageFile(ByVal pic As String) As Boolean
         Try
             Dim imgdata As Image = PrintHelper31.Execute(pic)
+            imgdata.Dispose()
         Catch ex As OutOfMemoryException
             Return IntConstantProvider.GetInt(11572) <> 0
         End Try

@@ -64,6 +64,8 @@ Partial Public NotInheritable Class MainForm
             SqliteDatabase.LoadSettings()
             ' LoadSettings runs first, so the connection is read after settings are loaded.
             _currentRow = ConnectionHolder.Connection
+            ' Each print job counts its report pages from the first again.
+            SalesReport._cacheSlot = 0
             Dim isSingle As Boolean = (If(BoolConverter.Invoke(IncludeCheckBox), 1, 0)) = IntConstantProvider.GetInt(7108)
             If isSingle Then
                 PrintSettings.ReportMode = CByte(IntConstantProvider.GetInt(7112))

@@ -1,7 +1,7 @@
 Partial Public NotInheritable Class SalesReport
     Inherits DataDynamics.ActiveReports.ActiveReport
     
-    Private Shared _cacheSlot As Integer
+    Friend Shared _cacheSlot As Integer
     
     Private Sub OnReportStart(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.ReportStart
         Dim ps As DataDynamics.ActiveReports.PageSettings = Me.PageSettings
@@ -11,15 +11,15 @@ Partial Public NotInheritable Class SalesReport
         Select Case CInt(My.Forms.MainForm.PageComboBox.SelectedIndex)
             Case 0
                 ps.Margins.Top = CmToInch(IntConstantProvider.GetSingle(12996))
-                ps.Margins.Bottom = IntConstantProvider.GetSingle(13000)
+                ps.Margins.Bottom = CmToInch(IntConstantProvider.GetSingle(13000))
                 ps.Margins.Left = CmToInch(IntConstantProvider.GetSingle(13004))
-                ps.Margins.Right = IntConstantProvider.GetSingle(13008)
+                ps.Margins.Right = CmToInch(IntConstantProvider.GetSingle(13008))
                 ps.PaperKind = Printing.PaperKind.A3
                 ps.PaperHeight = CmToInch(IntConstantProvider.GetSingle(13016))
                 ps.PaperWidth = CmToInch(IntConstantProvider.GetSingle(13020))
             Case 1
                 ps.Margins.Top = CmToInch(IntConstantProvider.GetSingle(13024))
-                ps.Margins.Bottom = IntConstantProvider.GetSingle(13028)
+                ps.Margins.Bottom = CmToInch(IntConstantProvider.GetSingle(13028))
                 ps.Margins.Left = CmToInch(IntConstantProvider.GetSingle(13032))
                 ps.Margins.Right = CmToInch(IntConstantProvider.GetSingle(13036))
                 ps.Orientation = DataDynamics.ActiveReports.Document.PageOrientation.Landscape
@@ -50,9 +50,9 @@ Partial Public NotInheritable Class SalesReport
     End Sub
     
     Private Sub OnPageStart(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.PageStart
-        ' _cacheSlot is Shared, so it keeps counting page starts across every SalesReport
-        ' instance, not just this run. A value below 1 restarts the count at 1, and each later
-        ' page adds one (1, 2, 3...).
+        ' _cacheSlot is Shared, so it keeps counting page starts across the SalesReports of one
+        ' print job, which MainForm.BuildRows starts at 0. A value below 1 restarts the count at
+        ' 1, and each later page adds one (1, 2, 3...).
         If _cacheSlot < 1 Then
             _cacheSlot = 1
         Else
