@@ -58,7 +58,7 @@ Partial Public NotInheritable Class BillingSettingsForm
             If File.Exists(SqliteDatabase.ConnectionTag & Trim(vImagePath)) Then
                 _imageStream = File.OpenRead(SqliteDatabase.ConnectionTag & Trim(vImagePath))
                 myImage = Image.FromStream(_imageStream)
-                pctSide.Image = myImage
+                pctSide.Image = New Bitmap(myImage)
                 _cachedTextThree = SqliteDatabase.ConnectionTag & Trim(vImagePath)
                 _cachedTextTwo = _cachedTextThree
             Else
@@ -66,20 +66,19 @@ Partial Public NotInheritable Class BillingSettingsForm
                 ' as a blank path.
                 _imageStream = File.OpenRead(SqliteDatabase.ConnectionTag & "\Images\NoImage.png")
                 myImage = Image.FromStream(_imageStream)
-                pctSide.Image = myImage
+                pctSide.Image = New Bitmap(myImage)
                 _cachedTextThree = ""
                 _cachedTextTwo = ""
             End If
         Else
             _imageStream = File.OpenRead(SqliteDatabase.ConnectionTag & "\Images\NoImage.png")
             myImage = Image.FromStream(_imageStream)
-            pctSide.Image = myImage
+            pctSide.Image = New Bitmap(myImage)
             _cachedTextThree = ""
             _cachedTextTwo = ""
         End If
-        ' Every branch above opens _imageStream and loads myImage. The picture keeps a copy that
-        ' doesn't need the stream, so the stream can be closed.
-        pctSide.Image = New Bitmap(myImage)
+        ' Every branch above opens _imageStream and loads myImage. The picture shows a copy that
+        ' doesn't need the stream, so the image and the stream can be closed.
         myImage.Dispose()
         _imageStream.Close()
     End Sub
