@@ -159,7 +159,7 @@ Friend NotInheritable Class Converter
     End Function
 End Class
 ''' <summary>
-''' White: the fill under an exported page (MainForm.12 paints the same fill white), the back of
+''' White: the fill under an exported page (MainForm.Exports paints the same fill white), the back of
 ''' the editable amount box and the text of the settings form's top buttons.
 ''' </summary>
 Friend NotInheritable Class DarkTextColorProvider
