@@ -46,7 +46,7 @@ Partial Public NotInheritable Class BillingSettingsForm
                     cmd.ExecuteNonQuery()
                     ' The main form is refreshed only after the write succeeds, while the
                     ' connection is still open.
-                    SharedHolder125.Run(My.Forms.MainForm)
+                    FormRefresher.Invoke(My.Forms.MainForm)
                 End Using
             End Using
             ' Settings are reloaded after the connection is disposed, so they come from the saved

@@ -70,7 +70,7 @@ Partial Public NotInheritable Class DesignedReport
         ' Strict greater-than: a count exactly equal to the current page's item count minus the
         ' resource offset is kept. Only a larger one is replaced. This check runs after the
         ' print-mode step, so it also limits a value set there.
-        If _loadCount > NumericConverter.ToInteger(My.Forms.MainForm.ResultsGridView.RowCount) - IntConstantProvider.GetInt(16132) Then
+        If _loadCount > My.Forms.MainForm.ResultsGridView.RowCount - IntConstantProvider.GetInt(16132) Then
             _loadCount = IntConstantProvider.GetInt(16136)
         End If
         ' This runs last, so when the reset setting is on, its value replaces whatever the two

@@ -382,6 +382,11 @@ End Class
 ''' <summary>
 ''' Visual Basic's Format.
 ''' </summary>
+Friend NotInheritable Class FormRefresher
+    Friend Shared Sub Invoke(form As Form)
+        form.Refresh()
+    End Sub
+End Class
 Friend NotInheritable Class FormatHelper
     Friend Shared Function Invoke(value As Object, style As String) As String
         Return Format(value, style)

@@ -31,7 +31,6 @@ Partial Public NotInheritable Class InventoryReport
                 SharedHolder038.Invoke(c, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(14660)))
                 Checker.Invoke(c, NumberFormatter.Evaluate(IntConstantProvider.GetNumber(14664)))
         End Select
-        c = SharedHolder073.ReportPageSettings
         ' These are the same labels that FillHeaderFields and FillSummaryFields write to. If this
         ' handler ran after them, it would wipe their values.
         ExportHelper81.Invoke(txt_customer_name, "")
@@ -62,7 +61,6 @@ Partial Public NotInheritable Class InventoryReport
         ExportHelper81.Invoke(txt_route_name, Directory.Invoke(c.TaxCode))
         ExportHelper81.Invoke(txt_grand_total_amount, TextSanitizer.Invoke(c.EmailAddress))
         Dim flag As Boolean
-        c = SettingsHolder.Selection
         ' Each report mode gives txt_cr_no its own text: blank for the first mode and a resource
         ' string for each of the next two. Any other mode leaves the label's current text as it
         ' is.

@@ -126,7 +126,7 @@ Partial Public NotInheritable Class MainForm
                 p = PrintHelper06.Run(ObjectTextConverter.Invoke(ExportHelper22.Invoke(ResultsGridView, FocusedRowReader.Invoke(ResultsGridView), ColumnLookup.Invoke(ProtectedInstanceHolder105.Invoke(ResultsGridView), ResourceStrings.GetString(10677)))))
                 result = ObjectTextConverter.Invoke(ExportHelper22.Invoke(ResultsGridView, FocusedRowReader.Invoke(ResultsGridView), ColumnLookup.Invoke(ProtectedInstanceHolder105.Invoke(ResultsGridView), ResourceStrings.GetString(2899))))
                 If p = IntConstantProvider.GetValue(6960) Then Exit Sub
-                Dim bThanhToanHet As Boolean = ExportHelper18.Invoke(ResultsGrid)
+                ExportHelper18.Invoke(ResultsGrid)
                 ' The prompt includes the customer text, and the answer is narrowed to a byte for
                 ' the comparison below.
                 b = CByte(CInt(Mapper.Run(StringConcat.Run(ResourceStrings.GetString(18114), result), ResourceStrings.GetString(18209), CType(IntConstantProvider.GetValue(6964), MessageBoxButtons), CType(IntConstantProvider.GetValue(6968), MessageBoxIcon), CType(IntConstantProvider.GetValue(6972), MessageBoxDefaultButton))))

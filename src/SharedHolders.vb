@@ -148,9 +148,6 @@ Friend NotInheritable Class SharedHolder068
         Return New Exception(message)
     End Function
 End Class
-Friend NotInheritable Class SharedHolder073
-    Friend Shared ReportPageSettings As DataDynamics.ActiveReports.PageSettings
-End Class
 Friend NotInheritable Class SharedHolder076
     Friend Shared Function Create() As Cursor
         Return Cursors.Hand
@@ -276,10 +273,6 @@ Friend NotInheritable Class SharedHolder125
     Friend Shared Function Invoke(form As Form) As DialogResult
         Return form.ShowDialog()
     End Function
-
-    Friend Shared Sub Run(form As Form)
-        form.Refresh()
-    End Sub
 End Class
 Friend NotInheritable Class SharedHolder126
     Friend Shared Sub Invoke(settings As DataDynamics.ActiveReports.PageSettings, value As Integer)
