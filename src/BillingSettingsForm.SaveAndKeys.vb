@@ -12,7 +12,7 @@ Partial Public NotInheritable Class BillingSettingsForm
 
         ' Or does not short-circuit, so all three checks always run on the text, even when an
         ' earlier one is already true.
-        If LikeMatcher.Run(Me.txtField1.Text, "", IntConstantProvider.GetValue(10032) <> 0) = IntConstantProvider.GetValue(10036) Or InstanceHolder131.Run(Me.txtField1.Text) Or Channel.Invoke(Me.txtField1.Text) = IntConstantProvider.GetValue(10040) Then
+        If TextComparer.Invoke(Me.txtField1.Text, "", IntConstantProvider.GetValue(10032) <> 0) = IntConstantProvider.GetValue(10036) Or InstanceHolder131.Run(Me.txtField1.Text) Or TextLengthReader.Invoke(Me.txtField1.Text) = IntConstantProvider.GetValue(10040) Then
             MessageBox.Show(ResourceStrings.GetString(21424), ResourceStrings.GetString(3322), CType(IntConstantProvider.GetValue(10044), System.Windows.Forms.MessageBoxButtons), CType(IntConstantProvider.GetValue(10048), System.Windows.Forms.MessageBoxIcon))
             ' Focus goes back to the rejected field so the user can correct it without closing the
             ' form.

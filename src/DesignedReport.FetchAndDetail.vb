@@ -79,11 +79,11 @@ Partial Public NotInheritable Class DesignedReport
         Dim form As MainForm = My.Forms.MainForm
         ' Every field is read at an offset from the same _loadCount, so changing it moves all of
         ' them together.
-        oldReading = CInt(SharedHolder051.ReadField(form.ResultsGridView, _loadCount - IntConstantProvider.GetInt32(16332), ResourceStrings.GetString(2958)))
-        newReading = CInt(SharedHolder051.ReadField(form.ResultsGridView, _loadCount - IntConstantProvider.GetInt32(16336), ResourceStrings.GetString(2977)))
-        quantity = CInt(SharedHolder051.ReadField(form.ResultsGridView, _loadCount - IntConstantProvider.GetInt32(16340), ResourceStrings.GetString(10698)))
-        unitPrice = CDbl(SharedHolder051.ReadField(form.ResultsGridView, _loadCount - IntConstantProvider.GetInt32(16344), ResourceStrings.GetString(2994)))
-        amount = CDbl(SharedHolder051.ReadField(form.ResultsGridView, _loadCount - IntConstantProvider.GetInt32(16348), ResourceStrings.GetString(3057)))
+        oldReading = CInt(RowCellValueReader.Invoke(form.ResultsGridView, _loadCount - IntConstantProvider.GetInt32(16332), ResourceStrings.GetString(2958)))
+        newReading = CInt(RowCellValueReader.Invoke(form.ResultsGridView, _loadCount - IntConstantProvider.GetInt32(16336), ResourceStrings.GetString(2977)))
+        quantity = CInt(RowCellValueReader.Invoke(form.ResultsGridView, _loadCount - IntConstantProvider.GetInt32(16340), ResourceStrings.GetString(10698)))
+        unitPrice = CDbl(RowCellValueReader.Invoke(form.ResultsGridView, _loadCount - IntConstantProvider.GetInt32(16344), ResourceStrings.GetString(2994)))
+        amount = CDbl(RowCellValueReader.Invoke(form.ResultsGridView, _loadCount - IntConstantProvider.GetInt32(16348), ResourceStrings.GetString(3057)))
         If CBool(form.ActiveCheckBox.Checked) Then
             DiaChi.Text = SettingsModule.Current.ItemName & ResourceStrings.GetString(31180) & Format(oldReading, ResourceStrings.GetString(11139)) & ResourceStrings.GetString(31185) & Format(newReading, ResourceStrings.GetString(11139)) & ResourceStrings.GetString(31192)
         Else

@@ -25,7 +25,7 @@ Partial Public Class EntryForm
     End Sub
 
     Private Sub OnFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        PrintHelper22.Run(Merger.Run(ResourceStrings.GetString(821), IntConstantProvider.GetSingle(2272), IntConstantProvider.GetInt(2276), IntConstantProvider.GetInt(2280), IntConstantProvider.GetInt(2284)))
+        PrintHelper22.Run(FontFactory.Create(ResourceStrings.GetString(821), IntConstantProvider.GetSingle(2272), IntConstantProvider.GetInt(2276), IntConstantProvider.GetInt(2280), IntConstantProvider.GetInt(2284)))
         ' Settings must be loaded before the title is built and before ResetFields reads the
         ' default rate.
         SqliteDatabase.LoadSettings()
@@ -39,7 +39,7 @@ Partial Public Class EntryForm
             Dim cHead As MainForm = My.Forms.MainForm
             ' The meter number must be set before LoadRecords runs, because it is the only query
             ' parameter.
-            _meterNumber = PrintHelper06.Run(ObjectTextConverter.Invoke(ExportHelper22.Invoke(cHead.ResultsGridView, FocusedRowReader.Invoke(cHead.ResultsGridView), LengthAdjuster.Invoke(ProtectedInstanceHolder105.Invoke(cHead.ResultsGridView), IntConstantProvider.GetInt(2288)))))
+            _meterNumber = LongConverter.Run(ObjectTextConverter.Invoke(RowCellValueReader.Invoke(cHead.ResultsGridView, FocusedRowReader.Invoke(cHead.ResultsGridView), ColumnLookup.Invoke(ViewColumnsAccessor.Invoke(cHead.ResultsGridView), IntConstantProvider.GetInt(2288)))))
             cHead = Nothing
             Call LoadRecords()
         End If
@@ -62,12 +62,12 @@ Partial Public Class EntryForm
         ProtectedInstanceHolder079.Invoke(txtUsage, ResourceStrings.GetString(2792))
         ProtectedInstanceHolder079.Invoke(txtUnitPrice, FormatHelper.Run(SettingsModule.Current.DefaultRate, ResourceStrings.GetString(2792)))
         ProtectedInstanceHolder079.Invoke(txtAmount, ResourceStrings.GetString(2792))
-        DateValueSetter.Invoke(dtpBillDate, SentinelHolder018.Execute())
+        DateValueSetter.Invoke(dtpBillDate, NowReader.Invoke())
         ' The editability and colours of the amount box depend on the fixed-charge box. Keep these
         ' two branches matching the ones in LoadRecords.
-        If BoolConverter.Invoke(chkFixedCharge) Then
+        If CheckedReader.Invoke(chkFixedCharge) Then
             Tuner.Invoke(txtAmount, IntConstantProvider.GetInt(2296) <> 0)
-            ProtectedInstanceHolder109.Invoke(txtAmount, DarkTextColorProvider.Run())
+            ProtectedInstanceHolder109.Invoke(txtAmount, WhiteColorProvider.Run())
             ProtectedInstanceHolder066.Invoke(txtAmount, SentinelHolder069.Run())
         Else
             Tuner.Invoke(txtAmount, IntConstantProvider.GetInt(2300) <> 0)
@@ -82,7 +82,7 @@ Partial Public Class EntryForm
         Dim S As String = ResourceStrings.GetString(2801)
         Try
             Using cn As SQLite.SQLiteConnection = ConnectionFactory.Run(SqliteDatabase.OpenConnection(SqliteDatabase.DatabasePath))
-                Using cmd As SQLite.SQLiteCommand = Wrapper.Run(S, cn)
+                Using cmd As SQLite.SQLiteCommand = CommandFactory.Run(S, cn)
                     ParameterAdder.Invoke(ProtectedInstanceHolder099.Invoke(cmd), ResourceStrings.GetString(2892), _meterNumber)
                     Using da As SQLite.SQLiteDataAdapter = PrintHelper12.Run(cmd)
                         Dim ds As DataSet = SharedHolder024.Run()
@@ -105,16 +105,16 @@ Partial Public Class EntryForm
                             ProtectedInstanceHolder079.Invoke(txtUsage, FormatHelper.Run(DbNullConverter.Run(ExportHelper07.Invoke(txtNewReading)) - DbNullConverter.Run(ExportHelper07.Invoke(txtOldReading)), ResourceStrings.GetString(2792)))
 
                             ProtectedInstanceHolder079.Invoke(txtUnitPrice, FormatHelper.Run(DbNullConverter.Run(ObjectTextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(2994)))), ResourceStrings.GetString(2792)))
-                            Decoder.Invoke(chkFixedCharge, IniUtilities.IsEmptyText(ObjectTextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(3013)))))
-                            Decoder.Invoke(chkArrears, IniUtilities.IsEmptyText(ObjectTextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(3036)))))
+                            CheckedWriter.Invoke(chkFixedCharge, IniUtilities.IsEmptyText(ObjectTextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(3013)))))
+                            CheckedWriter.Invoke(chkArrears, IniUtilities.IsEmptyText(ObjectTextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(3036)))))
                             ProtectedInstanceHolder079.Invoke(txtAmount, FormatHelper.Run(DbNullConverter.Run(ObjectTextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(3057)))), ResourceStrings.GetString(2792)))
 
                             ' This must run after the fixed-charge box is set from the row,
                             ' because the amount box styling is chosen from that box.
-                            If BoolConverter.Invoke(chkFixedCharge) Then
+                            If CheckedReader.Invoke(chkFixedCharge) Then
                                 SharedHolder083.Invoke(txtAmount, IntConstantProvider.GetInt(2320) <> 0)
                                 Tuner.Invoke(txtAmount, IntConstantProvider.GetInt(2324) <> 0)
-                                ProtectedInstanceHolder109.Invoke(txtAmount, DarkTextColorProvider.Run())
+                                ProtectedInstanceHolder109.Invoke(txtAmount, WhiteColorProvider.Run())
                                 ProtectedInstanceHolder066.Invoke(txtAmount, SentinelHolder069.Run())
                             Else
                                 SharedHolder083.Invoke(txtAmount, IntConstantProvider.GetInt(2328) <> 0)
@@ -122,9 +122,9 @@ Partial Public Class EntryForm
                                 ProtectedInstanceHolder109.Invoke(txtAmount, PrintHelper03.Run())
                                 ProtectedInstanceHolder066.Invoke(txtAmount, ReadOnlyForeColorProvider.Run())
                             End If
-                            DateValueSetter.Invoke(dtpBillDate, InstanceHolder128.Run(IniUtilities.ParseDateText(ObjectTextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(3074))))))
+                            DateValueSetter.Invoke(dtpBillDate, DatePartReader.Run(IniUtilities.ParseDateText(ObjectTextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(3074))))))
                             ProtectedInstanceHolder079.Invoke(txtRemarks, ObjectTextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(3097))))
-                            Decoder.Invoke(chkPaid, IniUtilities.IsEmptyText(ObjectTextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(3114)))))
+                            CheckedWriter.Invoke(chkPaid, IniUtilities.IsEmptyText(ObjectTextConverter.Invoke(ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(3114)))))
                             row = Nothing
                         Else
                             ' When no record is found, only a message is shown. The fields keep

@@ -33,10 +33,10 @@ Partial Public NotInheritable Class EntryForm
     End Sub
 
     Private Sub UpdateControlStates(sender As Object, e As EventArgs)
-        If BoolConverter.Invoke(chkFixedCharge) Then
+        If CheckedReader.Invoke(chkFixedCharge) Then
             SharedHolder083.Invoke(txtAmount, IntConstantProvider.GetValue(2396) <> 0)
             ReadOnlySetter.Invoke(txtAmount, IntConstantProvider.GetValue(2400) <> 0)
-            ProtectedInstanceHolder109.Invoke(txtAmount, DarkTextColorProvider.Run())
+            ProtectedInstanceHolder109.Invoke(txtAmount, WhiteColorProvider.Run())
             ProtectedInstanceHolder066.Invoke(txtAmount, SentinelHolder069.Run())
             Tuner.Invoke(txtAmount, IntConstantProvider.GetValue(2404) <> 0)
             ExportHelper18.Invoke(txtAmount)
@@ -62,7 +62,7 @@ Partial Public NotInheritable Class EntryForm
         If isMatch Then
             SentinelHolder062.Invoke(e, IntConstantProvider.GetValue(2432) <> 0)
             SharedHolder085.Run(ResourceStrings.GetString(3230))
-            isMatch = If(BoolConverter.Invoke(chkFixedCharge), 1, 0) = IntConstantProvider.GetValue(2436)
+            isMatch = If(CheckedReader.Invoke(chkFixedCharge), 1, 0) = IntConstantProvider.GetValue(2436)
             If isMatch Then
                 CalculateCharge()
             End If
@@ -75,12 +75,12 @@ Partial Public NotInheritable Class EntryForm
         Dim nameBox As TextBox
         Dim args As Object()
         Dim copyBack As Boolean()
-        Dim condition As Boolean = LikeMatcher.Run(ExportHelper07.Invoke(txtMeterCode), "", IntConstantProvider.GetValue(2440) <> 0) = IntConstantProvider.GetValue(2444) Or InstanceHolder131.Run(ExportHelper07.Invoke(txtMeterCode)) Or Channel.Invoke(ExportHelper07.Invoke(txtMeterCode)) = IntConstantProvider.GetValue(2448)
+        Dim condition As Boolean = TextComparer.Invoke(ExportHelper07.Invoke(txtMeterCode), "", IntConstantProvider.GetValue(2440) <> 0) = IntConstantProvider.GetValue(2444) Or InstanceHolder131.Run(ExportHelper07.Invoke(txtMeterCode)) Or TextLengthReader.Invoke(ExportHelper07.Invoke(txtMeterCode)) = IntConstantProvider.GetValue(2448)
         If condition Then
             MessageBoxes.Run(ResourceStrings.GetString(3241), ResourceStrings.GetString(3322), CType(IntConstantProvider.GetValue(2452), MessageBoxButtons), CType(IntConstantProvider.GetValue(2456), MessageBoxIcon))
             ExportHelper18.Invoke(txtMeterCode)
         Else
-            Dim normalizedName As String = NormalizedTextReader.Invoke(ExportHelper07.Invoke(txtConsumerName))
+            Dim normalizedName As String = UpperCaseConverter.Invoke(ExportHelper07.Invoke(txtConsumerName))
             Dim stringsType As Type = InstanceHolder030.Invoke(VisualBasicStringsTypeAccess.GetHandle())
             Dim memberName As String = ResourceStrings.GetString(3345)
             args = ObjectArrayFactory.Create(IntConstantProvider.GetValue(2460))
@@ -97,8 +97,8 @@ Partial Public NotInheritable Class EntryForm
             If condition Then
                 ' The typed name is bound as @name, joined into the query's quoted text, so a quote
                 ' in it stays part of the name.
-                SqliteDatabase.PendingText = MessageFormatter.Run(ResourceStrings.GetString(3356), "' || @name || '", ResourceStrings.GetString(3516))
-                condition = SqliteDatabase.ScalarBool(SqliteDatabase.PendingText, Queue.Run(ExportHelper07.Invoke(txtConsumerName)))
+                SqliteDatabase.PendingText = StringConcat.Invoke(ResourceStrings.GetString(3356), "' || @name || '", ResourceStrings.GetString(3516))
+                condition = SqliteDatabase.ScalarBool(SqliteDatabase.PendingText, LeftTrimmer.Run(ExportHelper07.Invoke(txtConsumerName)))
                 If condition Then
                     MessageBoxes.Run(ResourceStrings.GetString(3519), ResourceStrings.GetString(3322), CType(IntConstantProvider.GetValue(2492), MessageBoxButtons), CType(IntConstantProvider.GetValue(2496), MessageBoxIcon))
                     ExportHelper18.Invoke(txtConsumerName)
@@ -123,7 +123,7 @@ Partial Public NotInheritable Class EntryForm
         End If
         connection = ConnectionFactory.Run(SqliteDatabase.OpenConnection(SqliteDatabase.DatabasePath))
         Try
-            command = Wrapper.Run(commandText, connection)
+            command = CommandFactory.Run(commandText, connection)
             Try
                 parameters = ProtectedInstanceHolder099.Invoke(command)
                 ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5249), _meterNumber)
@@ -134,12 +134,12 @@ Partial Public NotInheritable Class EntryForm
                 ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5358), DbNullConverter.Run(ExportHelper07.Invoke(txtNewReading)))
                 ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5377), DbNullConverter.Run(ExportHelper07.Invoke(txtUsage)))
                 ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5398), DbNullConverter.Run(ExportHelper07.Invoke(txtUnitPrice)))
-                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5419), If(BoolConverter.Invoke(chkFixedCharge), IntConstantProvider.GetValue(2504), IntConstantProvider.GetValue(2500)))
-                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5444), IniUtilities.BoolToByte(BoolConverter.Invoke(chkArrears)))
+                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5419), If(CheckedReader.Invoke(chkFixedCharge), IntConstantProvider.GetValue(2504), IntConstantProvider.GetValue(2500)))
+                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5444), IniUtilities.BoolToByte(CheckedReader.Invoke(chkArrears)))
                 ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5467), DbNullConverter.Run(ExportHelper07.Invoke(txtAmount)))
-                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5486), IniUtilities.FormatDateText(IdentifierReader.Invoke(dtpBillDate)))
+                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5486), IniUtilities.FormatDateText(DateValueReader.Invoke(dtpBillDate)))
                 ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5511), Parser.Invoke(ExportHelper07.Invoke(txtRemarks)))
-                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5530), IniUtilities.BoolToByte(BoolConverter.Invoke(chkPaid)))
+                ParameterAdder.Invoke(parameters, ResourceStrings.GetString(5530), IniUtilities.BoolToByte(CheckedReader.Invoke(chkPaid)))
                 parameters = SharedHolder003.Parameters
                 ExportHelper31.Invoke(command)
             Finally
@@ -150,7 +150,7 @@ Partial Public NotInheritable Class EntryForm
             flag = If(connection Is SQLiteConnectionHolder.SqlConnection, 1, 0) = IntConstantProvider.GetValue(2512)
             If flag Then ComponentDisposer.Invoke(connection)
         End Try
-        SharedHolder125.Invoke(My.Forms.SplashForm2)
+        DialogShower.Invoke(My.Forms.SplashForm2)
         SentinelHolder056.Invoke(Me)
     End Sub
 

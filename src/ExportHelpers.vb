@@ -31,23 +31,7 @@ Friend NotInheritable Class ExportHelper12
     End Function
 End Class
 
-Friend NotInheritable Class ExportHelper13
-    Friend Shared Sub Invoke(options As DevExpress.Utils.TextOptions, value As DevExpress.Utils.WordWrap)
-        options.WordWrap = value
-    End Sub
-End Class
 
-Friend NotInheritable Class ExportHelper16
-    Friend Shared Sub Invoke(target As DataDynamics.ActiveReports.Label, value As String)
-        target.Text = value
-    End Sub
-    Friend Shared Sub Execute(target As DataDynamics.ActiveReports.Label, value As String)
-        target.Text = value
-    End Sub
-    Friend Shared Sub Apply(target As DataDynamics.ActiveReports.Label, value As String)
-        target.Text = value
-    End Sub
-End Class
 
 Friend NotInheritable Class ExportHelper18
     Friend Shared Function Invoke(target As Control) As Boolean
@@ -61,17 +45,7 @@ Friend NotInheritable Class ExportHelper21
     End Function
 End Class
 
-Friend NotInheritable Class ExportHelper22
-    Friend Shared Function Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView, rowHandle As Integer, column As DevExpress.XtraGrid.Columns.GridColumn) As Object
-        Return view.GetRowCellValue(rowHandle, column)
-    End Function
-End Class
 
-Friend NotInheritable Class ExportHelper25
-    Friend Shared Function Invoke(columns As DevExpress.XtraGrid.Columns.GridColumnCollection, fieldName As String) As DevExpress.XtraGrid.Columns.GridColumn
-        Return columns.AddField(fieldName)
-    End Function
-End Class
 
 Friend NotInheritable Class ExportHelper27
     Friend Shared Sub Invoke(options As DevExpress.XtraGrid.Views.Grid.GridOptionsSelection, value As DevExpress.XtraGrid.Views.Grid.GridMultiSelectMode)
@@ -79,11 +53,6 @@ Friend NotInheritable Class ExportHelper27
     End Sub
 End Class
 
-Friend NotInheritable Class ExportHelper28
-    Friend Shared Sub Invoke(options As DevExpress.XtraGrid.Views.Grid.GridOptionsView, value As DevExpress.XtraGrid.Views.Grid.GroupFooterShowMode)
-        options.GroupFooterShowMode = value
-    End Sub
-End Class
 
 Friend NotInheritable Class ExportHelper31
     Friend Shared Function Invoke(command As System.Data.SQLite.SQLiteCommand) As Integer
@@ -115,11 +84,6 @@ Friend NotInheritable Class ExportHelper41
     End Sub
 End Class
 
-Friend NotInheritable Class ExportHelper43
-    Friend Shared Sub Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView, value As Integer)
-        view.RowHeight = value
-    End Sub
-End Class
 
 Friend NotInheritable Class ExportHelper46
     Friend Shared Function Invoke(appearances As DevExpress.XtraGrid.Views.Grid.GridViewAppearances) As DevExpress.Utils.AppearanceObject
@@ -127,11 +91,6 @@ Friend NotInheritable Class ExportHelper46
     End Function
 End Class
 
-Friend NotInheritable Class ExportHelper47
-    Friend Shared Sub Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView, rowHandle As Integer)
-        view.SelectRow(rowHandle)
-    End Sub
-End Class
 
 Friend NotInheritable Class ExportHelper48
     Friend Shared Function Invoke(rows As System.Data.DataRowCollection, index As Integer) As System.Data.DataRow
@@ -139,17 +98,7 @@ Friend NotInheritable Class ExportHelper48
     End Function
 End Class
 
-Friend NotInheritable Class ExportHelper49
-    Friend Shared Function Invoke(appearances As DevExpress.XtraGrid.Views.Grid.GridViewAppearances) As DevExpress.Utils.AppearanceObject
-        Return appearances.EvenRow
-    End Function
-End Class
 
-Friend NotInheritable Class ExportHelper51
-    Friend Shared Function Invoke(column As DevExpress.XtraGrid.Columns.GridColumn) As String
-        Return column.FieldName
-    End Function
-End Class
 
 Friend NotInheritable Class ExportHelper53
     Friend Shared Sub Invoke(dialog As FileDialog, value As String)
@@ -157,11 +106,6 @@ Friend NotInheritable Class ExportHelper53
     End Sub
 End Class
 
-Friend NotInheritable Class ExportHelper56
-    Friend Shared Sub Invoke(grid As DevExpress.XtraGrid.GridControl, value As Object)
-        grid.DataSource = value
-    End Sub
-End Class
 
 Friend NotInheritable Class ExportHelper58
     Friend Shared Sub Invoke(form As Form, value As FormWindowState)
@@ -175,11 +119,6 @@ Friend NotInheritable Class ExportHelper66
     End Sub
 End Class
 
-Friend NotInheritable Class ExportHelper68
-    Friend Shared Function Invoke(toolbar As DataDynamics.ActiveReports.Viewer.Viewer.ViewerToolbar) As ToolStrip
-        Return toolbar.ToolStrip
-    End Function
-End Class
 
 Friend NotInheritable Class ExportHelper74
     Friend Shared Function Invoke(image As Image) As Integer

@@ -6,28 +6,35 @@ Friend NotInheritable Class AdapterFiller
         Return adapter.Fill(table)
     End Function
 End Class
-''' <summary>
-''' The back colour of the grid's even rows.
-''' </summary>
-Friend NotInheritable Class AppearanceValueFactory
-    Friend Shared Function Create() As Color
-        Return Color.WhiteSmoke
-    End Function
+Friend NotInheritable Class AllowAddRowsSetter
+    Friend Shared Sub Invoke(options As DevExpress.XtraGrid.Views.Grid.GridOptionsBehavior, value As Integer)
+        options.AllowAddRows = CType(value, DevExpress.Utils.DefaultBoolean)
+    End Sub
 End Class
-Friend NotInheritable Class AppearanceValueSetter
+Friend NotInheritable Class AppearanceBackColorSetter
     Friend Shared Sub Invoke(appearance As DevExpress.Utils.AppearanceObject, value As Color)
         appearance.BackColor = value
     End Sub
 End Class
-Friend NotInheritable Class Archive
-    Friend Shared Function Run() As String
-        Return Application.ProductName
+Friend NotInheritable Class AppearanceFontReader
+    Friend Shared Function Invoke(appearance As DevExpress.Utils.AppearanceObject) As Font
+        Return appearance.Font
     End Function
+End Class
+Friend NotInheritable Class AppearanceFontSetter
+    Friend Shared Sub Invoke(appearance As DevExpress.Utils.AppearanceObject, value As Font)
+        appearance.Font = value
+    End Sub
 End Class
 Friend NotInheritable Class ArrayLengthReader
     Friend Shared Function GetLength(values As Array) As Integer
         Return values.Length
     End Function
+End Class
+Friend NotInheritable Class BehaviorReadOnlySetter
+    Friend Shared Sub Invoke(options As DevExpress.XtraGrid.Views.Grid.GridOptionsBehavior, value As Boolean)
+        options.ReadOnly = value
+    End Sub
 End Class
 Friend NotInheritable Class BitmapHeight
     Friend Shared Function Invoke(image As Image) As Integer
@@ -42,10 +49,23 @@ Friend NotInheritable Class BoolArrayFactory
         Return New Boolean(length - 1) {}
     End Function
 End Class
-Friend NotInheritable Class BoolConverter
-    Friend Shared Function Invoke(box As CheckBox) As Boolean
-        Return box.Checked
+Friend NotInheritable Class BooleanConverter
+    Friend Shared Function Execute(value As Object) As Boolean
+        Return CBool(value)
     End Function
+End Class
+''' <summary>
+''' The type of the record table's two flag columns, which BuildRecordTable fills with Booleans.
+''' </summary>
+Friend NotInheritable Class BooleanTypeAccess
+    Friend Shared Function GetTypeHandle() As RuntimeTypeHandle
+        Return GetType(Boolean).TypeHandle
+    End Function
+End Class
+Friend NotInheritable Class BottomMarginSetter
+    Friend Shared Sub Invoke(margins As DataDynamics.ActiveReports.Margins, value As Single)
+        margins.Bottom = value
+    End Sub
 End Class
 Friend NotInheritable Class ButtonStateSetter
     Friend Shared Sub Invoke(item As ToolStripItem, value As Boolean)
@@ -56,11 +76,6 @@ Friend NotInheritable Class CancelSetter
     Friend Shared Sub Invoke(e As System.ComponentModel.CancelEventArgs, value As Boolean)
         e.Cancel = value
     End Sub
-End Class
-Friend NotInheritable Class Channel
-    Friend Shared Function Invoke(text As String) As Integer
-        Return text.Length
-    End Function
 End Class
 ''' <summary>
 ''' An array of the given length.
@@ -75,10 +90,23 @@ Friend NotInheritable Class CharCodeConverter
         Return AscW(value)
     End Function
 End Class
-Friend NotInheritable Class Checker
-    Friend Shared Sub Invoke(settings As DataDynamics.ActiveReports.PageSettings, value As Single)
-        settings.PaperWidth = value
+Friend NotInheritable Class CheckedReader
+    Friend Shared Function Invoke(box As CheckBox) As Boolean
+        Return box.Checked
+    End Function
+End Class
+Friend NotInheritable Class CheckedWriter
+    Friend Shared Sub Invoke(box As CheckBox, value As Boolean)
+        box.Checked = value
     End Sub
+End Class
+''' <summary>
+''' Centimetres to inches, the unit of report positions and margins.
+''' </summary>
+Friend NotInheritable Class CmToInchConverter
+    Friend Shared Function Invoke(centimeters As Single) As Single
+        Return DataDynamics.ActiveReports.ActiveReport.CmToInch(centimeters)
+    End Function
 End Class
 Friend NotInheritable Class ColumnCaption
     Friend Shared Sub Invoke(column As DevExpress.XtraGrid.Columns.GridColumn, caption As String)
@@ -112,6 +140,16 @@ Friend NotInheritable Class ColumnOptionFlagSetter
         options.AllowEdit = value
     End Sub
 End Class
+Friend NotInheritable Class ColumnPanelRowHeightSetter
+    Friend Shared Sub Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView, value As Integer)
+        view.ColumnPanelRowHeight = value
+    End Sub
+End Class
+Friend NotInheritable Class ColumnsClearer
+    Friend Shared Sub Invoke(items As CollectionBase)
+        items.Clear()
+    End Sub
+End Class
 Friend NotInheritable Class ColumnsHelper
     Friend Shared Function Execute(table As DataTable) As DataColumnCollection
         Return table.Columns
@@ -123,6 +161,11 @@ End Class
 Friend NotInheritable Class ColumnValueFactory
     Friend Shared Function Create() As DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit
         Return New DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit()
+    End Function
+End Class
+Friend NotInheritable Class CommandFactory
+    Friend Shared Function Run(commandText As String, connection As System.Data.SQLite.SQLiteConnection) As System.Data.SQLite.SQLiteCommand
+        Return New System.Data.SQLite.SQLiteCommand(commandText, connection)
     End Function
 End Class
 Friend NotInheritable Class ComponentDisposer
@@ -142,29 +185,14 @@ Friend NotInheritable Class ConnectionFactory
         Return connection
     End Function
 End Class
-Friend NotInheritable Class ConnectionHolder
-    ''' <summary>
-    ''' Nothing: MainForm's current report compares with it and is reset to it.
-    ''' </summary>
-    Friend Shared Connection As DesignedReport
-End Class
-Friend NotInheritable Class ControlTextReader
-    Friend Shared Function Apply(box As DataDynamics.ActiveReports.TextBox) As String
-        Return box.Text
-    End Function
+Friend NotInheritable Class ControlTextSetter
+    Friend Shared Sub Invoke(target As Control, text As String)
+        target.Text = text
+    End Sub
 End Class
 Friend NotInheritable Class Converter
     Friend Shared Function [Call](format As String, arg0 As Object, arg1 As Object) As String
         Return String.Format(format, arg0, arg1)
-    End Function
-End Class
-''' <summary>
-''' White: the fill under an exported page (MainForm.Exports paints the same fill white), the back of
-''' the editable amount box and the text of the settings form's top buttons.
-''' </summary>
-Friend NotInheritable Class DarkTextColorProvider
-    Friend Shared Function Run() As Color
-        Return Color.White
     End Function
 End Class
 Friend NotInheritable Class DataSourceReader
@@ -172,9 +200,22 @@ Friend NotInheritable Class DataSourceReader
         Return grid.DataSource
     End Function
 End Class
-Friend NotInheritable Class DateOrdinalCalculator
-    Friend Shared Function Invoke(value As Date) As Integer
-        Return Year(value)
+Friend NotInheritable Class DataSourceWriter
+    Friend Shared Sub Invoke(grid As DevExpress.XtraGrid.GridControl, value As Object)
+        grid.DataSource = value
+    End Sub
+End Class
+Friend NotInheritable Class DateConverter
+    Friend Shared Function Invoke(value As Object) As Date
+        Return CDate(value)
+    End Function
+End Class
+Friend NotInheritable Class DatePartReader
+    ''' <summary>
+    ''' The date part alone, its time set to midnight.
+    ''' </summary>
+    Friend Shared Function Run(value As Date) As Date
+        Return value.Date
     End Function
 End Class
 Friend NotInheritable Class DateTimeTypeAccess
@@ -182,21 +223,9 @@ Friend NotInheritable Class DateTimeTypeAccess
         Return GetType(Date).TypeHandle
     End Function
 End Class
-''' <summary>
-''' The date's month: the position in the twelve-item list of MainForm and the day index that
-''' LoadSettings keeps, each less its offset.
-''' </summary>
-Friend NotInheritable Class DateToInt
-    Friend Shared Function Invoke(value As Date) As Integer
-        Return Month(value)
-    End Function
-End Class
-''' <summary>
-''' The type of the record table's two flag columns, which BuildRecordTable fills with Booleans.
-''' </summary>
-Friend NotInheritable Class DateTypeProvider
-    Friend Shared Function GetTypeHandle() As RuntimeTypeHandle
-        Return GetType(Boolean).TypeHandle
+Friend NotInheritable Class DateValueReader
+    Friend Shared Function Invoke(picker As DateTimePicker) As Date
+        Return picker.Value
     End Function
 End Class
 Friend NotInheritable Class DateValueSetter
@@ -220,19 +249,6 @@ Friend NotInheritable Class DecimalTypeAccess
         Return GetType(Decimal).TypeHandle
     End Function
 End Class
-Friend NotInheritable Class Decoder
-    Friend Shared Sub Invoke(box As CheckBox, value As Boolean)
-        box.Checked = value
-    End Sub
-    Friend Shared Sub Execute(box As CheckBox, value As Boolean)
-        Invoke(box, value)
-    End Sub
-End Class
-Friend NotInheritable Class DefaultBooleanSetter
-    Friend Shared Sub Invoke(options As DevExpress.XtraGrid.Views.Grid.GridOptionsBehavior, value As Integer)
-        options.AllowAddRows = CType(value, DevExpress.Utils.DefaultBoolean)
-    End Sub
-End Class
 ''' <summary>
 ''' Visual Basic's Len.
 ''' </summary>
@@ -241,16 +257,16 @@ Friend NotInheritable Class DefaultValueHolder
         Return Len(text)
     End Function
 End Class
-Friend NotInheritable Class DefaultValueSetter
-    Friend Shared Sub Invoke(control As DataDynamics.ActiveReports.ARControl, value As Boolean)
-        control.Visible = value
-    End Sub
-    Friend Shared Sub Execute(control As DataDynamics.ActiveReports.ARControl, value As Boolean)
-        Invoke(control, value)
-    End Sub
-    Friend Shared Sub Apply(control As DataDynamics.ActiveReports.ARControl, value As Boolean)
-        Invoke(control, value)
-    End Sub
+Friend NotInheritable Class DelimitedTextSplitter
+    Friend Shared Function Invoke(text As String, delimiter As String, limit As Integer, compare As CompareMethod) As String()
+        Return Split(text, delimiter, limit, compare)
+    End Function
+End Class
+Friend NotInheritable Class DesignedReportHolder
+    ''' <summary>
+    ''' Nothing: MainForm's current report compares with it and is reset to it.
+    ''' </summary>
+    Friend Shared Report As DesignedReport
 End Class
 Friend NotInheritable Class DialogFileNameReader
     Friend Shared Function Invoke(dialog As FileDialog) As String
@@ -275,26 +291,15 @@ End Class
 Friend NotInheritable Class DialogSentinel
     Friend Shared Value As SaveFileDialog
 End Class
+Friend NotInheritable Class DialogShower
+    Friend Shared Function Invoke(form As Form) As DialogResult
+        Return form.ShowDialog()
+    End Function
+End Class
 Friend NotInheritable Class DialogTitleSetter
     Friend Shared Sub Invoke(dialog As FileDialog, title As String)
         dialog.Title = title
     End Sub
-End Class
-''' <summary>
-''' Visual Basic's Trim.
-''' </summary>
-Friend NotInheritable Class Directory
-    Friend Shared Function Invoke(text As String) As String
-        Return Trim(text)
-    End Function
-End Class
-''' <summary>
-''' A font of the given family, size and style.
-''' </summary>
-Friend NotInheritable Class Dispatcher
-    Friend Shared Function Create(familyName As String, emSize As Single, style As Integer) As Font
-        Return New Font(familyName, emSize, CType(style, FontStyle))
-    End Function
 End Class
 ''' <summary>
 ''' Nothing when the value is not IDisposable.
@@ -313,19 +318,24 @@ Friend NotInheritable Class DocumentHolder
     ''' </summary>
     Friend Shared Document As DataDynamics.ActiveReports.Document.Document
 End Class
-Friend NotInheritable Class DoubleToInt
-    Friend Shared Function Run(value As Double) As Double
-        Return Math.Floor(value)
+Friend NotInheritable Class DoubleConverter
+    Friend Shared Function Invoke(value As Object) As Double
+        Return CDbl(value)
     End Function
 End Class
-Friend NotInheritable Class Dumper
-    Friend Shared Function Invoke(text As String, delimiter As String, limit As Integer, compare As CompareMethod) As String()
-        Return Split(text, delimiter, limit, compare)
-    End Function
+Friend NotInheritable Class EditorShowModeSetter
+    Friend Shared Sub Invoke(options As DevExpress.XtraGrid.Views.Grid.GridOptionsBehavior, value As Integer)
+        options.EditorShowMode = CType(value, DevExpress.Utils.EditorShowMode)
+    End Sub
 End Class
 Friend NotInheritable Class EnumeratorCurrent
     Friend Shared Function Invoke(enumerator As IEnumerator) As Object
         Return enumerator.Current
+    End Function
+End Class
+Friend NotInheritable Class EvenRowAppearanceAccessor
+    Friend Shared Function Invoke(appearances As DevExpress.XtraGrid.Views.Grid.GridViewAppearances) As DevExpress.Utils.AppearanceObject
+        Return appearances.EvenRow
     End Function
 End Class
 Friend NotInheritable Class ExceptionMessageReader
@@ -338,25 +348,19 @@ Friend NotInheritable Class ExitHelper
         End
     End Sub
 End Class
-Friend NotInheritable Class Exporter
-    Friend Shared Sub Invoke(target As Control, text As String)
-        target.Text = text
-    End Sub
-End Class
-Friend NotInheritable Class ExtraAppearanceAccessor
-    Friend Shared Function Invoke(appearances As DevExpress.XtraGrid.Views.Grid.GridViewAppearances) As DevExpress.Utils.AppearanceObject
-        Return appearances.GroupRow
+Friend NotInheritable Class FieldColumnAdder
+    Friend Shared Function Invoke(columns As DevExpress.XtraGrid.Columns.GridColumnCollection, fieldName As String) As DevExpress.XtraGrid.Columns.GridColumn
+        Return columns.AddField(fieldName)
     End Function
 End Class
-''' <summary>
-''' Visual Basic's Right.
-''' </summary>
-Friend NotInheritable Class Factory
-    Friend Shared Function Invoke(text As String, length As Integer) As String
-        Return Right(text, length)
+Friend NotInheritable Class FieldNameReader
+    Friend Shared Function Invoke(column As DevExpress.XtraGrid.Columns.GridColumn) As String
+        Return column.FieldName
     End Function
-    Friend Shared Function Run(text As String, length As Integer) As String
-        Return Invoke(text, length)
+End Class
+Friend NotInheritable Class FloorCalculator
+    Friend Shared Function Run(value As Double) As Double
+        Return Math.Floor(value)
     End Function
 End Class
 Friend NotInheritable Class FocusedRowReader
@@ -380,12 +384,18 @@ Friend NotInheritable Class FolderPathSetter
     End Sub
 End Class
 ''' <summary>
-''' Visual Basic's Format.
+''' A font of the given family, size and style.
 ''' </summary>
-Friend NotInheritable Class FormRefresher
-    Friend Shared Sub Invoke(form As Form)
-        form.Refresh()
-    End Sub
+Friend NotInheritable Class FontFactory
+    Friend Shared Function Create(familyName As String, emSize As Single, style As Integer) As Font
+        Return New Font(familyName, emSize, CType(style, FontStyle))
+    End Function
+    Friend Shared Function Create(familyName As String, emSize As Single) As Font
+        Return New Font(familyName, emSize)
+    End Function
+    Friend Shared Function Create(familyName As String, emSize As Single, style As FontStyle, unit As GraphicsUnit, gdiCharSet As Byte) As Font
+        Return New Font(familyName, emSize, style, unit, gdiCharSet)
+    End Function
 End Class
 Friend NotInheritable Class FormatHelper
     Friend Shared Function Invoke(value As Object, style As String) As String
@@ -405,6 +415,14 @@ Friend NotInheritable Class FormatTypeSetter
         format.FormatType = CType(value, DevExpress.Utils.FormatType)
     End Sub
 End Class
+''' <summary>
+''' Visual Basic's Format.
+''' </summary>
+Friend NotInheritable Class FormRefresher
+    Friend Shared Sub Invoke(form As Form)
+        form.Refresh()
+    End Sub
+End Class
 Friend NotInheritable Class GraphicsFactory
     Friend Shared Function Run(image As Image) As Graphics
         Return Graphics.FromImage(image)
@@ -413,6 +431,31 @@ End Class
 Friend NotInheritable Class GridViewCaster
     Friend Shared Function ToGridView(view As Object) As DevExpress.XtraGrid.Views.Grid.GridView
         Return CType(view, DevExpress.XtraGrid.Views.Grid.GridView)
+    End Function
+End Class
+Friend NotInheritable Class GroupFooterAppearanceAccessor
+    Friend Shared Function Invoke(appearances As DevExpress.XtraGrid.Views.Grid.GridViewAppearances) As DevExpress.Utils.AppearanceObject
+        Return appearances.GroupFooter
+    End Function
+End Class
+Friend NotInheritable Class GroupFooterShowModeSetter
+    Friend Shared Sub Invoke(options As DevExpress.XtraGrid.Views.Grid.GridOptionsView, value As DevExpress.XtraGrid.Views.Grid.GroupFooterShowMode)
+        options.GroupFooterShowMode = value
+    End Sub
+End Class
+Friend NotInheritable Class GroupRowAppearanceAccessor
+    Friend Shared Function Invoke(appearances As DevExpress.XtraGrid.Views.Grid.GridViewAppearances) As DevExpress.Utils.AppearanceObject
+        Return appearances.GroupRow
+    End Function
+End Class
+Friend NotInheritable Class GroupsExpander
+    Friend Shared Sub Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView)
+        view.ExpandAllGroups()
+    End Sub
+End Class
+Friend NotInheritable Class GroupSummaryAccessor
+    Friend Shared Function Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView) As DevExpress.XtraGrid.GridGroupSummaryItemCollection
+        Return view.GroupSummary
     End Function
 End Class
 Friend NotInheritable Class GroupSummaryAdder
@@ -439,20 +482,20 @@ Friend NotInheritable Class HandlerOwnerResolver
         Return Invoke(value)
     End Function
 End Class
-Friend NotInheritable Class IdentifierReader
-    Friend Shared Function Invoke(picker As DateTimePicker) As Date
-        Return picker.Value
-    End Function
-End Class
-Friend NotInheritable Class ImageFormatProvider
-    Friend Shared Function Run() As System.Drawing.Imaging.ImageFormat
-        Return System.Drawing.Imaging.ImageFormat.Png
-    End Function
+Friend NotInheritable Class ImageSaver
+    Friend Shared Sub Invoke(image As Image, fileName As String, format As System.Drawing.Imaging.ImageFormat)
+        image.Save(fileName, format)
+    End Sub
 End Class
 Friend NotInheritable Class Index
     Friend Shared Sub Invoke(items As ComboBox.ObjectCollection)
         items.Clear()
     End Sub
+End Class
+Friend NotInheritable Class IntegerConverter
+    Friend Shared Function Invoke(value As Object) As Integer
+        Return CInt(value)
+    End Function
 End Class
 Friend NotInheritable Class IntTypeAccess
     Friend Shared Function GetTypeHandle() As RuntimeTypeHandle
@@ -470,11 +513,6 @@ End Class
 Friend NotInheritable Class ItemList
     Friend Shared Sub Invoke(report As DataDynamics.ActiveReports.ActiveReport)
         report.Run()
-    End Sub
-End Class
-Friend NotInheritable Class Journal
-    Friend Shared Sub Invoke(grid As DevExpress.XtraGrid.GridControl, filePath As String)
-        grid.ExportToXls(filePath)
     End Sub
 End Class
 Friend NotInheritable Class KeyCharReader
@@ -495,28 +533,27 @@ Friend NotInheritable Class Ledger
         options.Editable = value
     End Sub
 End Class
-Friend NotInheritable Class LengthAdjuster
-    Friend Shared Function Invoke(columns As DevExpress.XtraGrid.Columns.GridColumnCollection, index As Integer) As DevExpress.XtraGrid.Columns.GridColumn
-        Return columns(index)
-    End Function
+Friend NotInheritable Class LeftMarginSetter
+    Friend Shared Sub Invoke(margins As DataDynamics.ActiveReports.Margins, value As Single)
+        margins.Left = value
+    End Sub
 End Class
 ''' <summary>
-''' Visual Basic's string comparison: 0 when equal, -1 or 1 otherwise.
+''' Visual Basic's LTrim.
 ''' </summary>
-Friend NotInheritable Class LikeMatcher
-    Friend Shared Function Run(left As String, right As String, textCompare As Boolean) As Integer
-        Return Microsoft.VisualBasic.CompilerServices.Operators.CompareString(left, right, textCompare)
-    End Function
-    Friend Shared Function Invoke(left As String, right As String, textCompare As Boolean) As Integer
-        Return Run(left, right, textCompare)
-    End Function
-    Friend Shared Function Evaluate(left As String, right As String, textCompare As Boolean) As Integer
-        Return Run(left, right, textCompare)
+Friend NotInheritable Class LeftTrimmer
+    Friend Shared Function Run(text As String) As String
+        Return LTrim(text)
     End Function
 End Class
 Friend NotInheritable Class LineReader
     Friend Shared Function Invoke(reader As System.IO.StreamReader) As String
         Return reader.ReadLine()
+    End Function
+End Class
+Friend NotInheritable Class LongConverter
+    Friend Shared Function Run(value As String) As Long
+        Return CLng(value)
     End Function
 End Class
 Friend NotInheritable Class LongTextConverter
@@ -542,11 +579,6 @@ Friend NotInheritable Class MatchSuccess
         Return match.Success
     End Function
 End Class
-Friend NotInheritable Class Merger
-    Friend Shared Function Run(familyName As String, emSize As Single, style As FontStyle, unit As GraphicsUnit, gdiCharSet As Byte) As Font
-        Return New Font(familyName, emSize, style, unit, gdiCharSet)
-    End Function
-End Class
 Friend NotInheritable Class MessageBoxes
     Friend Shared Function Run(text As String, caption As String, buttons As MessageBoxButtons, icon As MessageBoxIcon) As DialogResult
         Return MessageBox.Show(text, caption, buttons, icon)
@@ -561,14 +593,12 @@ Friend NotInheritable Class MessageBoxPresenter
     End Function
 End Class
 ''' <summary>
-''' Joins three strings in order.
+''' The date's month: the position in the twelve-item list of MainForm and the day index that
+''' LoadSettings keeps, each less its offset.
 ''' </summary>
-Friend NotInheritable Class MessageFormatter
-    Friend Shared Function Invoke(first As String, second As String, third As String) As String
-        Return String.Concat(first, second, third)
-    End Function
-    Friend Shared Function Run(first As String, second As String, third As String) As String
-        Return Invoke(first, second, third)
+Friend NotInheritable Class MonthReader
+    Friend Shared Function Invoke(value As Date) As Integer
+        Return Month(value)
     End Function
 End Class
 Friend NotInheritable Class NewRowFactory
@@ -576,25 +606,9 @@ Friend NotInheritable Class NewRowFactory
         Return table.NewRow()
     End Function
 End Class
-Friend NotInheritable Class NormalizedTextReader
-    Friend Shared Function Invoke(text As String) As String
-        Return UCase(text)
-    End Function
-End Class
-Friend NotInheritable Class Notifier
-    Friend Shared Sub Invoke(image As Image, fileName As String, format As System.Drawing.Imaging.ImageFormat)
-        image.Save(fileName, format)
-    End Sub
-End Class
-''' <summary>
-''' Centimetres to inches, the unit of report positions and margins.
-''' </summary>
-Friend NotInheritable Class NumberFormatter
-    Friend Shared Function Evaluate(centimeters As Single) As Single
-        Return DataDynamics.ActiveReports.ActiveReport.CmToInch(centimeters)
-    End Function
-    Friend Shared Function Invoke(centimeters As Single) As Single
-        Return Evaluate(centimeters)
+Friend NotInheritable Class NowReader
+    Friend Shared Function Invoke() As Date
+        Return Date.Now
     End Function
 End Class
 ''' <summary>
@@ -613,14 +627,14 @@ Friend NotInheritable Class ObjectTextConverter
         Return Invoke(value)
     End Function
 End Class
+Friend NotInheritable Class OddRowAppearanceAccessor
+    Friend Shared Function Invoke(appearance As DevExpress.XtraGrid.Views.Grid.GridViewAppearances) As DevExpress.Utils.AppearanceObject
+        Return appearance.OddRow
+    End Function
+End Class
 Friend NotInheritable Class OperationCompletedArrayFactory
     Friend Shared Function Create(length As Integer) As DevExpress.Data.OperationCompleted()
         Return New DevExpress.Data.OperationCompleted(length - 1) {}
-    End Function
-End Class
-Friend NotInheritable Class OtherAppearanceAccessor
-    Friend Shared Function Invoke(appearances As DevExpress.XtraGrid.Views.Grid.GridViewAppearances) As DevExpress.Utils.AppearanceObject
-        Return appearances.GroupFooter
     End Function
 End Class
 Friend NotInheritable Class Outline
@@ -633,14 +647,9 @@ Friend NotInheritable Class PageRenderer
         page.Draw(graphics, bounds)
     End Sub
 End Class
-Friend NotInheritable Class PageSetter1
-    Friend Shared Sub Invoke(margins As DataDynamics.ActiveReports.Margins, value As Single)
-        margins.Bottom = value
-    End Sub
-End Class
-Friend NotInheritable Class PageSetter2
-    Friend Shared Sub Invoke(margins As DataDynamics.ActiveReports.Margins, value As Single)
-        margins.Left = value
+Friend NotInheritable Class PaperWidthSetter
+    Friend Shared Sub Invoke(settings As DataDynamics.ActiveReports.PageSettings, value As Single)
+        settings.PaperWidth = value
     End Sub
 End Class
 Friend NotInheritable Class ParameterAdder
@@ -667,17 +676,19 @@ Friend NotInheritable Class PictureBackColorProvider
         Return Color.Transparent
     End Function
 End Class
-Friend NotInheritable Class PropertyWriter
+Friend NotInheritable Class PictureImageSetter
     Friend Shared Sub Invoke(picture As DataDynamics.ActiveReports.Picture, image As Image)
         picture.Image = image
     End Sub
 End Class
-''' <summary>
-''' Visual Basic's LTrim.
-''' </summary>
-Friend NotInheritable Class Queue
-    Friend Shared Function Run(text As String) As String
-        Return LTrim(text)
+Friend NotInheritable Class PngFormatProvider
+    Friend Shared Function Run() As System.Drawing.Imaging.ImageFormat
+        Return System.Drawing.Imaging.ImageFormat.Png
+    End Function
+End Class
+Friend NotInheritable Class ProductNameReader
+    Friend Shared Function Run() As String
+        Return Application.ProductName
     End Function
 End Class
 Friend NotInheritable Class ReaderCloser
@@ -708,9 +719,17 @@ Friend NotInheritable Class RegexMatcher
         Return pattern.Match(text)
     End Function
 End Class
-Friend NotInheritable Class Registry
-    Friend Shared Sub Invoke(item As DevExpress.XtraGrid.GridColumnSummaryItem, format As String)
-        item.DisplayFormat = format
+Friend NotInheritable Class ReportControlLeftSetter
+    ''' <summary>
+    ''' Moves the control to the given left edge, in inches.
+    ''' </summary>
+    Friend Shared Sub Invoke(control As DataDynamics.ActiveReports.ARControl, value As Single)
+        control.Left = value
+    End Sub
+End Class
+Friend NotInheritable Class ReportControlVisibleSetter
+    Friend Shared Sub Invoke(control As DataDynamics.ActiveReports.ARControl, value As Boolean)
+        control.Visible = value
     End Sub
 End Class
 Friend NotInheritable Class Reporter
@@ -719,6 +738,89 @@ Friend NotInheritable Class Reporter
     End Sub
     Friend Shared Sub SetHandled(e As KeyEventArgs, value As Boolean)
         Invoke(e, value)
+    End Sub
+End Class
+Friend NotInheritable Class ReportTextReader
+    Friend Shared Function Apply(box As DataDynamics.ActiveReports.TextBox) As String
+        Return box.Text
+    End Function
+End Class
+Friend NotInheritable Class ReportTextSetter
+    Friend Shared Sub Invoke(target As DataDynamics.ActiveReports.Label, value As String)
+        target.Text = value
+    End Sub
+End Class
+Friend NotInheritable Class RightMarginSetter
+    Friend Shared Sub Invoke(margins As DataDynamics.ActiveReports.Margins, value As Single)
+        margins.Right = value
+    End Sub
+End Class
+''' <summary>
+''' Visual Basic's Right.
+''' </summary>
+Friend NotInheritable Class RightSlicer
+    Friend Shared Function Invoke(text As String, length As Integer) As String
+        Return Right(text, length)
+    End Function
+End Class
+''' <summary>
+''' Visual Basic's RTrim.
+''' </summary>
+Friend NotInheritable Class RightTrimmer
+    Friend Shared Function Invoke(text As String) As String
+        Return RTrim(text)
+    End Function
+End Class
+Friend NotInheritable Class RowCellValueReader
+    Friend Shared Function Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView, rowHandle As Integer, column As DevExpress.XtraGrid.Columns.GridColumn) As Object
+        Return view.GetRowCellValue(rowHandle, column)
+    End Function
+    Friend Shared Function Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView, rowHandle As Integer, fieldName As String) As Object
+        Return view.GetRowCellValue(rowHandle, fieldName)
+    End Function
+End Class
+Friend NotInheritable Class RowCountReader
+    Friend Shared Function Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView) As Integer
+        Return view.RowCount
+    End Function
+End Class
+Friend NotInheritable Class RowDeleter
+    Friend Shared Sub Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView, rowHandle As Integer)
+        view.DeleteRow(rowHandle)
+    End Sub
+End Class
+Friend NotInheritable Class RowHeightSetter
+    Friend Shared Sub Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView, value As Integer)
+        view.RowHeight = value
+    End Sub
+End Class
+Friend NotInheritable Class RowLocator
+    ''' <summary>
+    ''' Row handle of the first row whose fieldName cell equals value, or a negative handle when
+    ''' none does.
+    ''' </summary>
+    Friend Shared Function Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView, fieldName As String, value As Object, completed As DevExpress.Data.OperationCompleted()) As Integer
+        Return view.LocateByValue(fieldName, value, completed)
+    End Function
+End Class
+Friend NotInheritable Class RowSelector
+    Friend Shared Sub Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView, rowHandle As Integer)
+        view.SelectRow(rowHandle)
+    End Sub
+End Class
+Friend NotInheritable Class SelectedIndexReader
+    Friend Shared Function Invoke(box As ComboBox) As Integer
+        Return box.SelectedIndex
+    End Function
+End Class
+Friend NotInheritable Class SelectedIndexWriter
+    Friend Shared Sub Invoke(box As ComboBox, index As Integer)
+        box.SelectedIndex = index
+    End Sub
+End Class
+Friend NotInheritable Class SelectedTabSetter
+    Friend Shared Sub Invoke(tabs As DevComponents.DotNetBar.SuperTabControl, tab As DevComponents.DotNetBar.SuperTabItem)
+        tabs.SelectedTab = tab
     End Sub
 End Class
 Friend NotInheritable Class SelectionFlagSetter
@@ -731,10 +833,15 @@ Friend NotInheritable Class SelectionOptionsAccessor
         Return view.OptionsSelection
     End Function
 End Class
-Friend NotInheritable Class Slicer
-    Friend Shared Function Invoke(items As ToolStripItemCollection, item As ToolStripItem) As Integer
-        Return items.Add(item)
-    End Function
+Friend NotInheritable Class ShowFooterSetter
+    Friend Shared Sub Invoke(options As DevExpress.XtraGrid.Views.Grid.GridOptionsView, value As Boolean)
+        options.ShowFooter = value
+    End Sub
+End Class
+Friend NotInheritable Class ShowGroupPanelSetter
+    Friend Shared Sub Invoke(options As DevExpress.XtraGrid.Views.Grid.GridOptionsView, value As Boolean)
+        options.ShowGroupPanel = value
+    End Sub
 End Class
 Friend NotInheritable Class SQLiteConnectionHolder
     Friend Shared SqlConnection As System.Data.SQLite.SQLiteConnection
@@ -771,10 +878,11 @@ Friend NotInheritable Class StringConcat
     Friend Shared Function Run(first As String, second As String) As String
         Return Invoke(first, second)
     End Function
-End Class
-Friend NotInheritable Class StringHelper3
-    Friend Shared Function Invoke(columns As DevExpress.XtraGrid.Columns.GridColumnCollection, fieldName As String) As DevExpress.XtraGrid.Columns.GridColumn
-        Return columns(fieldName)
+    Friend Shared Function Invoke(parts As String()) As String
+        Return String.Concat(parts)
+    End Function
+    Friend Shared Function Invoke(first As String, second As String, third As String) As String
+        Return String.Concat(first, second, third)
     End Function
 End Class
 Friend NotInheritable Class StringSplitter
@@ -786,6 +894,11 @@ Friend NotInheritable Class StringTypeAccess
     Friend Shared Function GetTypeHandle() As RuntimeTypeHandle
         Return GetType(String).TypeHandle
     End Function
+End Class
+Friend NotInheritable Class SummaryDisplayFormatSetter
+    Friend Shared Sub Invoke(item As DevExpress.XtraGrid.GridColumnSummaryItem, format As String)
+        item.DisplayFormat = format
+    End Sub
 End Class
 Friend NotInheritable Class TableContains
     Friend Shared Function Invoke(table As Hashtable, key As Object) As Boolean
@@ -811,11 +924,16 @@ Friend NotInheritable Class TablesReader
     End Function
 End Class
 ''' <summary>
-''' Visual Basic's RTrim.
+''' Visual Basic's string comparison: 0 when equal, -1 or 1 otherwise.
 ''' </summary>
-Friend NotInheritable Class TextSanitizer
-    Friend Shared Function Invoke(text As String) As String
-        Return RTrim(text)
+Friend NotInheritable Class TextComparer
+    Friend Shared Function Invoke(left As String, right As String, textCompare As Boolean) As Integer
+        Return Microsoft.VisualBasic.CompilerServices.Operators.CompareString(left, right, textCompare)
+    End Function
+End Class
+Friend NotInheritable Class TextLengthReader
+    Friend Shared Function Invoke(text As String) As Integer
+        Return text.Length
     End Function
 End Class
 Friend NotInheritable Class TextSlicer
@@ -823,19 +941,17 @@ Friend NotInheritable Class TextSlicer
         Return Mid(text, startIndex + 1, length)
     End Function
 End Class
-Friend NotInheritable Class Ticker
-    Friend Shared Sub Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView, rowHandle As Integer)
-        view.DeleteRow(rowHandle)
-    End Sub
+''' <summary>
+''' Visual Basic's Trim.
+''' </summary>
+Friend NotInheritable Class TextTrimmer
+    Friend Shared Function Invoke(text As String) As String
+        Return Trim(text)
+    End Function
 End Class
-Friend NotInheritable Class Timer2
-    Friend Shared Sub Invoke(margins As DataDynamics.ActiveReports.Margins, value As Single)
-        margins.Right = value
-    End Sub
-End Class
-Friend NotInheritable Class Toolbar
-    Friend Shared Function Invoke(parts As String()) As String
-        Return String.Concat(parts)
+Friend NotInheritable Class ToolItemAdder
+    Friend Shared Function Invoke(items As ToolStripItemCollection, item As ToolStripItem) As Integer
+        Return items.Add(item)
     End Function
 End Class
 Friend NotInheritable Class ToolItemRemover
@@ -848,20 +964,50 @@ Friend NotInheritable Class ToolsAccessor
         Return toolStrip.Items
     End Function
 End Class
+Friend NotInheritable Class ToolStripAccessor
+    Friend Shared Function Invoke(toolbar As DataDynamics.ActiveReports.Viewer.Viewer.ViewerToolbar) As ToolStrip
+        Return toolbar.ToolStrip
+    End Function
+End Class
+Friend NotInheritable Class TopMarginSetter
+    Friend Shared Sub Invoke(margins As DataDynamics.ActiveReports.Margins, value As Single)
+        margins.Top = value
+    End Sub
+End Class
 Friend NotInheritable Class Tuner
     Friend Shared Sub Invoke(target As Control, value As Boolean)
         target.Enabled = value
     End Sub
 End Class
-Friend NotInheritable Class TypeConverter
-    Friend Shared Function Invoke(value As Object) As Double
-        Return CDbl(value)
-    End Function
+Friend NotInheritable Class UpdateEnder
+    Friend Shared Sub Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView)
+        view.EndUpdate()
+    End Sub
 End Class
 Friend NotInheritable Class UpdateStarter
     Friend Shared Sub Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView)
         view.BeginUpdate()
     End Sub
+End Class
+Friend NotInheritable Class UpperCaseConverter
+    Friend Shared Function Invoke(text As String) As String
+        Return UCase(text)
+    End Function
+End Class
+Friend NotInheritable Class ViewAppearanceAccessor
+    Friend Shared Function Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView) As DevExpress.XtraGrid.Views.Grid.GridViewAppearances
+        Return view.Appearance
+    End Function
+End Class
+Friend NotInheritable Class ViewColumnsAccessor
+    Friend Shared Function Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView) As DevExpress.XtraGrid.Columns.GridColumnCollection
+        Return view.Columns
+    End Function
+End Class
+Friend NotInheritable Class ViewDataSourceReader
+    Friend Shared Function Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView) As Object
+        Return view.DataSource
+    End Function
 End Class
 Friend NotInheritable Class ViewerFlagSetter
     Friend Shared Sub Invoke(contents As DataDynamics.ActiveReports.Viewer.TableOfContents, value As Boolean)
@@ -873,25 +1019,10 @@ Friend NotInheritable Class ViewerPartAccessor
         Return viewer.ReportViewer
     End Function
 End Class
-Friend NotInheritable Class ViewIntegerSetter
-    Friend Shared Sub Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView, value As Integer)
-        view.ColumnPanelRowHeight = value
-    End Sub
-End Class
-Friend NotInheritable Class ViewInvoker
-    Friend Shared Sub Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView)
-        view.ExpandAllGroups()
-    End Sub
-End Class
-Friend NotInheritable Class ViewNavigator
-    Friend Shared Sub Invoke(tabs As DevComponents.DotNetBar.SuperTabControl, tab As DevComponents.DotNetBar.SuperTabItem)
-        tabs.SelectedTab = tab
-    End Sub
-End Class
-Friend NotInheritable Class ViewOptionFlagSetter
-    Friend Shared Sub Invoke(options As DevExpress.XtraGrid.Views.Grid.GridOptionsView, value As Boolean)
-        options.ShowFooter = value
-    End Sub
+Friend NotInheritable Class ViewerToolbarAccessor
+    Friend Shared Function Invoke(viewer As DataDynamics.ActiveReports.Viewer.Viewer) As DataDynamics.ActiveReports.Viewer.Viewer.ViewerToolbar
+        Return viewer.Toolbar
+    End Function
 End Class
 Friend NotInheritable Class ViewOptionsAccessor
     Friend Shared Function Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView) As DevExpress.XtraGrid.Views.Grid.GridOptionsView
@@ -908,16 +1039,50 @@ Friend NotInheritable Class VisualBasicStringsTypeAccess
         Return GetType(Microsoft.VisualBasic.Strings).TypeHandle
     End Function
 End Class
+''' <summary>
+''' White: the fill under an exported page (MainForm.Exports paints the same fill white), the back of
+''' the editable amount box and the text of the settings form's top buttons.
+''' </summary>
+Friend NotInheritable Class WhiteColorProvider
+    Friend Shared Function Run() As Color
+        Return Color.White
+    End Function
+End Class
+''' <summary>
+''' The back colour of the grid's even rows.
+''' </summary>
+Friend NotInheritable Class WhiteSmokeColorProvider
+    Friend Shared Function Create() As Color
+        Return Color.WhiteSmoke
+    End Function
+End Class
 Friend NotInheritable Class Wizard
     Friend Shared Function Run() As SaveFileDialog
         Return New SaveFileDialog()
     End Function
 End Class
-Friend NotInheritable Class Wrapper
-    Friend Shared Function Run(commandText As String, connection As System.Data.SQLite.SQLiteConnection) As System.Data.SQLite.SQLiteCommand
-        Return New System.Data.SQLite.SQLiteCommand(commandText, connection)
+Friend NotInheritable Class WordWrapSetter
+    Friend Shared Sub Invoke(options As DevExpress.Utils.TextOptions, value As DevExpress.Utils.WordWrap)
+        options.WordWrap = value
+    End Sub
+End Class
+Friend NotInheritable Class XlsExporter
+    Friend Shared Sub Invoke(grid As DevExpress.XtraGrid.GridControl, filePath As String)
+        grid.ExportToXls(filePath)
+    End Sub
+End Class
+Friend NotInheritable Class XlsxExporter
+    Friend Shared Sub Invoke(grid As DevExpress.XtraGrid.GridControl, filePath As String)
+        grid.ExportToXlsx(filePath)
+    End Sub
+End Class
+Friend NotInheritable Class YearReader
+    Friend Shared Function Invoke(value As Date) As Integer
+        Return Year(value)
     End Function
-    Friend Shared Function Execute(commandText As String, connection As System.Data.SQLite.SQLiteConnection) As System.Data.SQLite.SQLiteCommand
-        Return Run(commandText, connection)
-    End Function
+End Class
+Friend NotInheritable Class ZoomSetter
+    Friend Shared Sub Invoke(viewer As DataDynamics.ActiveReports.Viewer.ReportViewer, zoom As Single)
+        viewer.Zoom = zoom
+    End Sub
 End Class

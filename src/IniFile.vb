@@ -43,7 +43,7 @@ Public NotInheritable Class IniFile
             entryPattern = PrintHelper37.Call(ResourceStrings.GetString(294), CType(IntConstantProvider.GetValue(220), RegexOptions))
             Do While If(StreamEnd.Invoke(reader), 1, 0) = IntConstantProvider.GetValue(276)
                 line = LineReader.Invoke(reader)
-                j = (If(LikeMatcher.Run(line, String.Empty, IntConstantProvider.GetValue(224) <> 0) = IntConstantProvider.GetValue(228), 1, 0) = IntConstantProvider.GetValue(232))
+                j = (If(TextComparer.Invoke(line, String.Empty, IntConstantProvider.GetValue(224) <> 0) = IntConstantProvider.GetValue(228), 1, 0) = IntConstantProvider.GetValue(232))
                 If j Then
                     found = MatchHolder.Resource
                     j = MatchSuccess.Invoke(RegexMatcher.Invoke(commentPattern, line))
@@ -113,7 +113,7 @@ Public NotInheritable Class IniFile
                     entryEnumerator = SentinelHolder092.Invoke(currentSection.Entries)
                     Do While SentinelHolder026.Invoke(entryEnumerator)
                         currentEntry = CType(EnumeratorCurrent.Invoke(entryEnumerator), Section.Entry)
-                        g = (If(LikeMatcher.Run(currentEntry.Value, String.Empty, IntConstantProvider.GetValue(284) <> 0) = IntConstantProvider.GetValue(288), 1, 0) = IntConstantProvider.GetValue(292))
+                        g = (If(TextComparer.Invoke(currentEntry.Value, String.Empty, IntConstantProvider.GetValue(284) <> 0) = IntConstantProvider.GetValue(288), 1, 0) = IntConstantProvider.GetValue(292))
                         If g Then
                             PrintHelper24.Call(Converter.Call(ResourceStrings.GetString(632), currentEntry.Name, currentEntry.Value))
                             ExportHelper36.Invoke(writer, Converter.Call(ResourceStrings.GetString(673), currentEntry.Name, currentEntry.Value))
@@ -311,7 +311,7 @@ Public NotInheritable Class IniFile
         Public Function EnsureEntry(ByVal key As String) As Entry
             key = Parser.Invoke(key)
             Dim result As Entry = Nothing
-            If (If(Channel.Invoke(key) = IntConstantProvider.GetValue(372), 1, 0) = IntConstantProvider.GetValue(376)) Then
+            If (If(TextLengthReader.Invoke(key) = IntConstantProvider.GetValue(372), 1, 0) = IntConstantProvider.GetValue(376)) Then
                 If TableContains.Invoke(Me.entryTable, key) Then
                     result = CType(SentinelHolder079.Invoke(Me.entryTable, key), Entry)
                 Else
@@ -363,7 +363,7 @@ Public NotInheritable Class IniFile
         Public Function Rename(ByVal newName As String) As Boolean
             newName = Parser.Invoke(newName)
             Dim existing As Section
-            Dim e As Boolean = (If(Channel.Invoke(newName) = IntConstantProvider.GetValue(396), 1, 0) = IntConstantProvider.GetValue(400))
+            Dim e As Boolean = (If(TextLengthReader.Invoke(newName) = IntConstantProvider.GetValue(396), 1, 0) = IntConstantProvider.GetValue(400))
             If e Then
                 existing = Me.owner.GetSection(newName)
                 e = (If(Not (existing Is Me OrElse existing Is Nothing), IntConstantProvider.GetValue(408), IntConstantProvider.GetValue(404)) And &HFF) <> 0
@@ -442,7 +442,7 @@ Public NotInheritable Class IniFile
             Public Function Rename(ByVal newKey As String) As Boolean
                 newKey = Parser.Invoke(newKey)
                 Dim existing As Entry
-                Dim e As Boolean = (If(Channel.Invoke(newKey) = IntConstantProvider.GetValue(424), 1, 0) = IntConstantProvider.GetValue(428))
+                Dim e As Boolean = (If(TextLengthReader.Invoke(newKey) = IntConstantProvider.GetValue(424), 1, 0) = IntConstantProvider.GetValue(428))
                 If e Then
                     existing = Me.parent.GetEntry(newKey)
                     e = (If(Not (existing Is Me OrElse existing Is Nothing), IntConstantProvider.GetValue(436), IntConstantProvider.GetValue(432)) And &HFF) <> 0

@@ -49,12 +49,12 @@ Module IniUtilities
     End Function
 
     Public Function NormalizeText(ByVal Text As String) As String
-        Text = NormalizedTextReader.Invoke(Text)
+        Text = UpperCaseConverter.Invoke(Text)
         ' Three different substrings are all replaced by the same text, so they come out
         ' identical. The check below may append that text once more, depending on the end of
         ' Result.
         Dim Result As String = ProtectedInstanceHolder040.Run(ProtectedInstanceHolder040.Run(ProtectedInstanceHolder040.Run(Text, ResourceStrings.GetString(23790), ResourceStrings.GetString(18872)), ResourceStrings.GetString(23811), ResourceStrings.GetString(18872)), ResourceStrings.GetString(23836), ResourceStrings.GetString(18872))
-        If If(LikeMatcher.Invoke(Factory.Invoke(Result, IntConstantProvider.GetInt(11132)), ResourceStrings.GetString(18872), IntConstantProvider.GetInt(11136) <> 0) = IntConstantProvider.GetInt(11140), 1, 0) = IntConstantProvider.GetInt(11144) Then Result = StringConcat.Invoke(Result, ResourceStrings.GetString(18872))
+        If If(TextComparer.Invoke(RightSlicer.Invoke(Result, IntConstantProvider.GetInt(11132)), ResourceStrings.GetString(18872), IntConstantProvider.GetInt(11136) <> 0) = IntConstantProvider.GetInt(11140), 1, 0) = IntConstantProvider.GetInt(11144) Then Result = StringConcat.Invoke(Result, ResourceStrings.GetString(18872))
         Return Result
     End Function
 
@@ -134,10 +134,10 @@ Module IniUtilities
         ' whole value is the first part, and the second part is built from a constant.
         Check = If(SharedHolder017.Invoke(Value, ResourceStrings.GetString(23865), CType(IntConstantProvider.GetInt(11296), CompareMethod)) = IntConstantProvider.GetInt(11300), 1, 0) = IntConstantProvider.GetInt(11304)
         If Check Then
-            Parts = Dumper.Invoke(Value, ResourceStrings.GetString(23865), IntConstantProvider.GetInt(11308), CType(IntConstantProvider.GetInt(11312), CompareMethod))
+            Parts = DelimitedTextSplitter.Invoke(Value, ResourceStrings.GetString(23865), IntConstantProvider.GetInt(11308), CType(IntConstantProvider.GetInt(11312), CompareMethod))
             Args = ObjectArrayFactory.Create(IntConstantProvider.GetInt(11316))
             Args(IntConstantProvider.GetInt(11320)) = IntConstantProvider.GetInt(11324)
-            FirstPart = SentinelHolder080.Invoke(TypeConverter.Invoke(InstanceHolder054.Invoke(Parts, Args, StringArrayHolder.Names)))
+            FirstPart = SentinelHolder080.Invoke(DoubleConverter.Invoke(InstanceHolder054.Invoke(Parts, Args, StringArrayHolder.Names)))
             Args = ObjectArrayFactory.Create(IntConstantProvider.GetInt(11328))
             Args(IntConstantProvider.GetInt(11332)) = IntConstantProvider.GetInt(11336)
             SecondPart = SentinelHolder059.Invoke(InstanceHolder054.Invoke(Parts, Args, StringArrayHolder.Names))
@@ -153,32 +153,32 @@ Module IniUtilities
                 Check = If(DbNullConverter.Invoke(Outline.Invoke(FirstPart, Index, IntConstantProvider.GetInt(11360))) = IntConstantProvider.GetNumber(11364), 1, 0) = IntConstantProvider.GetInt(11372)
                 ' Places is indexed by the digit's distance from the end of the part, so each
                 ' digit gets the place word for its position.
-                If Check Then Result = MessageFormatter.Invoke(Result, GetDigitText(SentinelHolder098.Invoke(Outline.Invoke(FirstPart, Index, IntConstantProvider.GetInt(11376)))), Places(Upper - Index))
+                If Check Then Result = StringConcat.Invoke(Result, GetDigitText(SentinelHolder098.Invoke(Outline.Invoke(FirstPart, Index, IntConstantProvider.GetInt(11376)))), Places(Upper - Index))
             Next
             Result = StringConcat.Invoke(Result, ResourceStrings.GetString(23909))
         End If
-        FirstPart = Queue.Run(Factory.Invoke(FirstPart, IntConstantProvider.GetInt(11384)))
+        FirstPart = LeftTrimmer.Run(RightSlicer.Invoke(FirstPart, IntConstantProvider.GetInt(11384)))
         For Index = IntConstantProvider.GetInt(11388) To DefaultValueHolder.Invoke(FirstPart) Step IntConstantProvider.GetInt(11412)
             Check = If(DbNullConverter.Invoke(Outline.Invoke(FirstPart, Index, IntConstantProvider.GetInt(11392))) = IntConstantProvider.GetNumber(11396), 1, 0) = IntConstantProvider.GetInt(11404)
-            If Check Then Result = MessageFormatter.Invoke(Result, GetDigitText(SentinelHolder098.Invoke(Outline.Invoke(FirstPart, Index, IntConstantProvider.GetInt(11408)))), Places(DefaultValueHolder.Invoke(FirstPart) - Index))
+            If Check Then Result = StringConcat.Invoke(Result, GetDigitText(SentinelHolder098.Invoke(Outline.Invoke(FirstPart, Index, IntConstantProvider.GetInt(11408)))), Places(DefaultValueHolder.Invoke(FirstPart) - Index))
         Next
-        Check = DefaultValueHolder.Invoke(FirstPart) > IntConstantProvider.GetInt(11416) And LikeMatcher.Invoke(Factory.Invoke(Result, IntConstantProvider.GetInt(11420)), ResourceStrings.GetString(23918), IntConstantProvider.GetInt(11424) <> 0) = IntConstantProvider.GetInt(11428)
+        Check = DefaultValueHolder.Invoke(FirstPart) > IntConstantProvider.GetInt(11416) And TextComparer.Invoke(RightSlicer.Invoke(Result, IntConstantProvider.GetInt(11420)), ResourceStrings.GetString(23918), IntConstantProvider.GetInt(11424) <> 0) = IntConstantProvider.GetInt(11428)
         If Check Then Result = StringConcat.Invoke(Outline.Invoke(Result, IntConstantProvider.GetInt(11432), DefaultValueHolder.Invoke(Result) - IntConstantProvider.GetInt(11436)), ResourceStrings.GetString(23929))
         Check = If(DbNullConverter.Invoke(SecondPart) = IntConstantProvider.GetNumber(11440), 1, 0) = IntConstantProvider.GetInt(11448)
         If Check Then
             Found = DefaultValueHolder.Invoke(SecondPart) = IntConstantProvider.GetInt(11452)
             If Found Then
-                SecondResult = MessageFormatter.Invoke(SecondResult, GetDigitText(SentinelHolder098.Invoke(Outline.Invoke(SecondPart, IntConstantProvider.GetInt(11456), IntConstantProvider.GetInt(11460)))), ResourceStrings.GetString(23868))
+                SecondResult = StringConcat.Invoke(SecondResult, GetDigitText(SentinelHolder098.Invoke(Outline.Invoke(SecondPart, IntConstantProvider.GetInt(11456), IntConstantProvider.GetInt(11460)))), ResourceStrings.GetString(23868))
             Else
                 For Index = IntConstantProvider.GetInt(11464) To DefaultValueHolder.Invoke(SecondPart) Step IntConstantProvider.GetInt(11488)
                     Found = If(DbNullConverter.Invoke(Outline.Invoke(SecondPart, Index, IntConstantProvider.GetInt(11468))) = IntConstantProvider.GetNumber(11472), 1, 0) = IntConstantProvider.GetInt(11480)
-                    If Found Then SecondResult = MessageFormatter.Invoke(SecondResult, GetDigitText(SentinelHolder098.Invoke(Outline.Invoke(SecondPart, Index, IntConstantProvider.GetInt(11484)))), Places(DefaultValueHolder.Invoke(SecondPart) - Index))
+                    If Found Then SecondResult = StringConcat.Invoke(SecondResult, GetDigitText(SentinelHolder098.Invoke(Outline.Invoke(SecondPart, Index, IntConstantProvider.GetInt(11484)))), Places(DefaultValueHolder.Invoke(SecondPart) - Index))
                 Next
             End If
         End If
         ' Like with an empty pattern matches only an empty string. A value that produced no words
         ' therefore reads as the word GetDigitText gives for 0.
-        Found = LikeMatcher.Invoke(Result, "", IntConstantProvider.GetInt(11492) <> 0) = IntConstantProvider.GetInt(11496)
+        Found = TextComparer.Invoke(Result, "", IntConstantProvider.GetInt(11492) <> 0) = IntConstantProvider.GetInt(11496)
         If Found Then Result = ResourceStrings.GetString(23938)
         Found = If(DbNullConverter.Invoke(SecondPart) = IntConstantProvider.GetNumber(11500), 1, 0) = IntConstantProvider.GetInt(11508)
         If Found Then
@@ -196,7 +196,7 @@ Module IniUtilities
         Result = InstanceHolder123.Invoke(Result, ResourceStrings.GetString(24052), ResourceStrings.GetString(24071), IntConstantProvider.GetInt(11548), IntConstantProvider.GetInt(11552), CType(IntConstantProvider.GetInt(11556), CompareMethod))
         ' Depending on how the whole result compares with the ending appended above, the word for
         ' digit 0 is put in front.
-        Found = LikeMatcher.Invoke(Result, ResourceStrings.GetString(23962), IntConstantProvider.GetInt(11560) <> 0) = IntConstantProvider.GetInt(11564)
+        Found = TextComparer.Invoke(Result, ResourceStrings.GetString(23962), IntConstantProvider.GetInt(11560) <> 0) = IntConstantProvider.GetInt(11564)
         If Found Then Result = StringConcat.Invoke(ResourceStrings.GetString(23938), Result)
         Found = If(IsShort, 1, 0) = IntConstantProvider.GetInt(11568)
         If Found Then
@@ -242,7 +242,7 @@ Module IniUtilities
 
     Public Function FormatDateText(ByVal dt As Date) As String
         ' The day number passed to the formatter is the ordinal from the date plus a fixed offset.
-        Dim DayNumber As Integer = DateOrdinalCalculator.Invoke(dt) + IntConstantProvider.GetInt(11580)
+        Dim DayNumber As Integer = YearReader.Invoke(dt) + IntConstantProvider.GetInt(11580)
         Return StringConcat.Invoke(SharedHolder067.Invoke(dt, ResourceStrings.GetString(24155)), InstanceHolder125.Invoke(DayNumber))
     End Function
 
@@ -299,7 +299,7 @@ Module IniUtilities
     Public Function GetDayOfWeekIndex() As Byte
         Dim DayValue As Integer
         Dim Today As Date = PrintHelper05.Invoke()
-        DayValue = DateToInt.Invoke(Today)
+        DayValue = MonthReader.Invoke(Today)
         ' CByte raises OverflowException if the difference is negative or above 255.
         Return CByte(DayValue - IntConstantProvider.GetInt(11620))
     End Function
@@ -309,7 +309,7 @@ Module IniUtilities
         Dim DayNumber, Offset As Integer
         Try
             Dim Today As Date = PrintHelper05.Invoke()
-            DayNumber = DateOrdinalCalculator.Invoke(Today)
+            DayNumber = YearReader.Invoke(Today)
             Offset = DayNumber + IntConstantProvider.GetInt(11624)
             Result = SharedHolder082.Invoke(Offset, ResourceStrings.GetString(18076))
         Catch ex As Exception

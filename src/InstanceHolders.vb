@@ -36,11 +36,6 @@ Friend NotInheritable Class InstanceHolder030
         Return Type.GetTypeFromHandle(handle)
     End Function
 End Class
-Friend NotInheritable Class InstanceHolder041
-    Friend Shared Function Create(familyName As String, emSize As Single) As Font
-        Return New Font(familyName, emSize)
-    End Function
-End Class
 Friend NotInheritable Class InstanceHolder044
     Friend Shared Function Run(color As Color) As SolidBrush
         Return New SolidBrush(color)
@@ -95,14 +90,6 @@ End Class
 Friend NotInheritable Class InstanceHolder125
     Friend Shared Function Invoke(value As Integer) As String
         Return value.ToString()
-    End Function
-End Class
-Friend NotInheritable Class InstanceHolder128
-    ''' <summary>
-    ''' The date part alone, its time set to midnight.
-    ''' </summary>
-    Friend Shared Function Run(value As Date) As Date
-        Return value.Date
     End Function
 End Class
 Friend NotInheritable Class InstanceHolder130

@@ -17,10 +17,10 @@ Partial Public NotInheritable Class MainForm
     Private Sub InitializeColumns()
         ' This is called once, on the same object the columns are added to, before the first
         ' column is created.
-        SentinelHolder022.Invoke(ProtectedInstanceHolder105.Invoke(Me.ResultsGridView))
+        ColumnsClearer.Invoke(ViewColumnsAccessor.Invoke(Me.ResultsGridView))
         ' The first column uses string 10677 for its field and its heading. Every later column
         ' takes its heading from a different string than the field name passed here.
-        Dim AddColumn As GridColumn = ExportHelper25.Invoke(ProtectedInstanceHolder105.Invoke(Me.ResultsGridView), ResourceStrings.GetString(10677))
+        Dim AddColumn As GridColumn = FieldColumnAdder.Invoke(ViewColumnsAccessor.Invoke(Me.ResultsGridView), ResourceStrings.GetString(10677))
         ' The With block supplies nothing. No call inside starts with a dot, and each one passes
         ' AddColumn itself, so reassigning AddColumn after End With is harmless. The same holds
         ' for every With block in this method.
@@ -33,7 +33,7 @@ Partial Public NotInheritable Class MainForm
             SharedHolder002.Invoke(AddColumn, IntConstantProvider.GetInt32(5288) <> 0)
         End With
 
-        AddColumn = ExportHelper25.Invoke(ProtectedInstanceHolder105.Invoke(Me.ResultsGridView), ResourceStrings.GetString(2924))
+        AddColumn = FieldColumnAdder.Invoke(ViewColumnsAccessor.Invoke(Me.ResultsGridView), ResourceStrings.GetString(2924))
         With AddColumn
             ColumnCaption.Invoke(AddColumn, ResourceStrings.GetString(2924))
             ColumnFieldName.Invoke(AddColumn, ResourceStrings.GetString(1748))
@@ -41,7 +41,7 @@ Partial Public NotInheritable Class MainForm
             SharedHolder002.Invoke(AddColumn, IntConstantProvider.GetInt32(5296) <> 0)
         End With
 
-        AddColumn = ExportHelper25.Invoke(ProtectedInstanceHolder105.Invoke(Me.ResultsGridView), ResourceStrings.GetString(2899))
+        AddColumn = FieldColumnAdder.Invoke(ViewColumnsAccessor.Invoke(Me.ResultsGridView), ResourceStrings.GetString(2899))
         With AddColumn
             ColumnCaption.Invoke(AddColumn, ResourceStrings.GetString(2899))
             ColumnFieldName.Invoke(AddColumn, ResourceStrings.GetString(2473))
@@ -49,7 +49,7 @@ Partial Public NotInheritable Class MainForm
             SharedHolder002.Invoke(AddColumn, IntConstantProvider.GetInt32(5304) <> 0)
         End With
 
-        AddColumn = ExportHelper25.Invoke(ProtectedInstanceHolder105.Invoke(Me.ResultsGridView), ResourceStrings.GetString(2943))
+        AddColumn = FieldColumnAdder.Invoke(ViewColumnsAccessor.Invoke(Me.ResultsGridView), ResourceStrings.GetString(2943))
         With AddColumn
             ColumnCaption.Invoke(AddColumn, ResourceStrings.GetString(2943))
             ColumnFieldName.Invoke(AddColumn, ResourceStrings.GetString(2445))
@@ -57,7 +57,7 @@ Partial Public NotInheritable Class MainForm
             SharedHolder002.Invoke(AddColumn, IntConstantProvider.GetInt32(5312) <> 0)
         End With
 
-        AddColumn = ExportHelper25.Invoke(ProtectedInstanceHolder105.Invoke(Me.ResultsGridView), ResourceStrings.GetString(2958))
+        AddColumn = FieldColumnAdder.Invoke(ViewColumnsAccessor.Invoke(Me.ResultsGridView), ResourceStrings.GetString(2958))
         With AddColumn
             ' From this column on, ColumnCaption is not called. Only the first four columns get a
             ' caption set here.
@@ -74,7 +74,7 @@ Partial Public NotInheritable Class MainForm
             SharedHolder002.Invoke(AddColumn, IntConstantProvider.GetInt32(5332) <> 0)
         End With
 
-        AddColumn = ExportHelper25.Invoke(ProtectedInstanceHolder105.Invoke(Me.ResultsGridView), ResourceStrings.GetString(2977))
+        AddColumn = FieldColumnAdder.Invoke(ViewColumnsAccessor.Invoke(Me.ResultsGridView), ResourceStrings.GetString(2977))
         With AddColumn
             ColumnFieldName.Invoke(AddColumn, ResourceStrings.GetString(2373))
             ExportHelper89.Invoke(AddColumn, IntConstantProvider.GetInt32(5336))
@@ -85,7 +85,7 @@ Partial Public NotInheritable Class MainForm
             SharedHolder002.Invoke(AddColumn, IntConstantProvider.GetInt32(5352) <> 0)
         End With
 
-        AddColumn = ExportHelper25.Invoke(ProtectedInstanceHolder105.Invoke(Me.ResultsGridView), ResourceStrings.GetString(10698))
+        AddColumn = FieldColumnAdder.Invoke(ViewColumnsAccessor.Invoke(Me.ResultsGridView), ResourceStrings.GetString(10698))
         With AddColumn
             ColumnFieldName.Invoke(AddColumn, ResourceStrings.GetString(2339))
             ExportHelper89.Invoke(AddColumn, IntConstantProvider.GetInt32(5356))
@@ -96,7 +96,7 @@ Partial Public NotInheritable Class MainForm
             SharedHolder002.Invoke(AddColumn, IntConstantProvider.GetInt32(5372) <> 0)
         End With
 
-        AddColumn = ExportHelper25.Invoke(ProtectedInstanceHolder105.Invoke(Me.ResultsGridView), ResourceStrings.GetString(2994))
+        AddColumn = FieldColumnAdder.Invoke(ViewColumnsAccessor.Invoke(Me.ResultsGridView), ResourceStrings.GetString(2994))
         With AddColumn
             ColumnFieldName.Invoke(AddColumn, ResourceStrings.GetString(2289))
             ExportHelper89.Invoke(AddColumn, IntConstantProvider.GetInt32(5376))
@@ -107,7 +107,7 @@ Partial Public NotInheritable Class MainForm
             SharedHolder002.Invoke(AddColumn, IntConstantProvider.GetInt32(5392) <> 0)
         End With
 
-        AddColumn = ExportHelper25.Invoke(ProtectedInstanceHolder105.Invoke(Me.ResultsGridView), ResourceStrings.GetString(3013))
+        AddColumn = FieldColumnAdder.Invoke(ViewColumnsAccessor.Invoke(Me.ResultsGridView), ResourceStrings.GetString(3013))
         With AddColumn
             ColumnFieldName.Invoke(AddColumn, ResourceStrings.GetString(2215))
             ExportHelper89.Invoke(AddColumn, IntConstantProvider.GetInt32(5396))
@@ -121,7 +121,7 @@ Partial Public NotInheritable Class MainForm
             ProtectedInstanceHolder106.Invoke(SharedHolder089.Invoke(ExportHelper21.Invoke(AddColumn)), IntConstantProvider.GetInt32(5416))
         End With
 
-        AddColumn = ExportHelper25.Invoke(ProtectedInstanceHolder105.Invoke(Me.ResultsGridView), ResourceStrings.GetString(3036))
+        AddColumn = FieldColumnAdder.Invoke(ViewColumnsAccessor.Invoke(Me.ResultsGridView), ResourceStrings.GetString(3036))
         With AddColumn
             ColumnFieldName.Invoke(AddColumn, ResourceStrings.GetString(2161))
             ExportHelper89.Invoke(AddColumn, IntConstantProvider.GetInt32(5420))
@@ -133,7 +133,7 @@ Partial Public NotInheritable Class MainForm
             ProtectedInstanceHolder106.Invoke(SharedHolder089.Invoke(ExportHelper21.Invoke(AddColumn)), IntConstantProvider.GetInt32(5440))
         End With
 
-        AddColumn = ExportHelper25.Invoke(ProtectedInstanceHolder105.Invoke(Me.ResultsGridView), ResourceStrings.GetString(3074))
+        AddColumn = FieldColumnAdder.Invoke(ViewColumnsAccessor.Invoke(Me.ResultsGridView), ResourceStrings.GetString(3074))
         With AddColumn
             ColumnFieldName.Invoke(AddColumn, ResourceStrings.GetString(11156))
             ExportHelper89.Invoke(AddColumn, IntConstantProvider.GetInt32(5444))
@@ -142,7 +142,7 @@ Partial Public NotInheritable Class MainForm
             SharedHolder002.Invoke(AddColumn, IntConstantProvider.GetInt32(5456) <> 0)
         End With
 
-        AddColumn = ExportHelper25.Invoke(ProtectedInstanceHolder105.Invoke(Me.ResultsGridView), ResourceStrings.GetString(3057))
+        AddColumn = FieldColumnAdder.Invoke(ViewColumnsAccessor.Invoke(Me.ResultsGridView), ResourceStrings.GetString(3057))
         With AddColumn
             ColumnFieldName.Invoke(AddColumn, ResourceStrings.GetString(2251))
             ExportHelper89.Invoke(AddColumn, IntConstantProvider.GetInt32(5460))
@@ -161,8 +161,8 @@ Partial Public NotInheritable Class MainForm
             ' myview.
             Ledger.Invoke(SharedHolder090.Invoke(myview), IntConstantProvider.GetInt32(5480) <> 0)
             SharedHolder049.Invoke(ViewOptionsAccessor.Invoke(myview), IntConstantProvider.GetInt32(5484) <> 0)
-            ViewOptionFlagSetter.Invoke(ViewOptionsAccessor.Invoke(myview), IntConstantProvider.GetInt32(5488) <> 0)
-            ProtectedInstanceHolder052.Invoke(ViewOptionsAccessor.Invoke(myview), IntConstantProvider.GetInt32(5492) <> 0)
+            ShowFooterSetter.Invoke(ViewOptionsAccessor.Invoke(myview), IntConstantProvider.GetInt32(5488) <> 0)
+            ShowGroupPanelSetter.Invoke(ViewOptionsAccessor.Invoke(myview), IntConstantProvider.GetInt32(5492) <> 0)
             ExportHelper41.Invoke(ViewOptionsAccessor.Invoke(myview), IntConstantProvider.GetInt32(5496) <> 0)
             ExportHelper06.Invoke(ViewOptionsAccessor.Invoke(myview), IntConstantProvider.GetInt32(5500) <> 0)
             SharedHolder080.Invoke(ViewOptionsAccessor.Invoke(myview), IntConstantProvider.GetInt32(5504) <> 0)
@@ -178,23 +178,23 @@ Partial Public NotInheritable Class MainForm
         With Me.ResultsGridView
             ' Name string 821 is also passed at 160 and 161. Changing that resource affects all
             ' three created values.
-            ProtectedInstanceHolder082.Invoke(ExportHelper46.Invoke(ProtectedInstanceHolder009.Invoke(Me.ResultsGridView)), InstanceHolder041.Create(ResourceStrings.GetString(821), IntConstantProvider.GetSingle(5524)))
-            ProtectedInstanceHolder082.Invoke(SharedHolder032.Invoke(ProtectedInstanceHolder009.Invoke(Me.ResultsGridView)), SentinelHolder033.Invoke(ExportHelper46.Invoke(ProtectedInstanceHolder009.Invoke(Me.ResultsGridView))))
-            ProtectedInstanceHolder082.Invoke(ExportHelper49.Invoke(ProtectedInstanceHolder009.Invoke(Me.ResultsGridView)), SentinelHolder033.Invoke(ExportHelper46.Invoke(ProtectedInstanceHolder009.Invoke(Me.ResultsGridView))))
-            ProtectedInstanceHolder082.Invoke(ExtraAppearanceAccessor.Invoke(ProtectedInstanceHolder009.Invoke(Me.ResultsGridView)), Dispatcher.Create(ResourceStrings.GetString(821), IntConstantProvider.GetSingle(5528), IntConstantProvider.GetInt32(5532)))
-            ProtectedInstanceHolder082.Invoke(OtherAppearanceAccessor.Invoke(ProtectedInstanceHolder009.Invoke(Me.ResultsGridView)), Dispatcher.Create(ResourceStrings.GetString(821), IntConstantProvider.GetSingle(5536), IntConstantProvider.GetInt32(5540)))
-            AppearanceValueSetter.Invoke(SharedHolder032.Invoke(ProtectedInstanceHolder009.Invoke(Me.ResultsGridView)), PrintHelper03.Run())
-            AppearanceValueSetter.Invoke(ExportHelper49.Invoke(ProtectedInstanceHolder009.Invoke(Me.ResultsGridView)), AppearanceValueFactory.Create())
-            ExportHelper43.Invoke(Me.ResultsGridView, IntConstantProvider.GetInt32(5544))
-            ViewIntegerSetter.Invoke(Me.ResultsGridView, IntConstantProvider.GetInt32(5548))
+            AppearanceFontSetter.Invoke(ExportHelper46.Invoke(ViewAppearanceAccessor.Invoke(Me.ResultsGridView)), FontFactory.Create(ResourceStrings.GetString(821), IntConstantProvider.GetSingle(5524)))
+            AppearanceFontSetter.Invoke(OddRowAppearanceAccessor.Invoke(ViewAppearanceAccessor.Invoke(Me.ResultsGridView)), AppearanceFontReader.Invoke(ExportHelper46.Invoke(ViewAppearanceAccessor.Invoke(Me.ResultsGridView))))
+            AppearanceFontSetter.Invoke(EvenRowAppearanceAccessor.Invoke(ViewAppearanceAccessor.Invoke(Me.ResultsGridView)), AppearanceFontReader.Invoke(ExportHelper46.Invoke(ViewAppearanceAccessor.Invoke(Me.ResultsGridView))))
+            AppearanceFontSetter.Invoke(GroupRowAppearanceAccessor.Invoke(ViewAppearanceAccessor.Invoke(Me.ResultsGridView)), FontFactory.Create(ResourceStrings.GetString(821), IntConstantProvider.GetSingle(5528), IntConstantProvider.GetInt32(5532)))
+            AppearanceFontSetter.Invoke(GroupFooterAppearanceAccessor.Invoke(ViewAppearanceAccessor.Invoke(Me.ResultsGridView)), FontFactory.Create(ResourceStrings.GetString(821), IntConstantProvider.GetSingle(5536), IntConstantProvider.GetInt32(5540)))
+            AppearanceBackColorSetter.Invoke(OddRowAppearanceAccessor.Invoke(ViewAppearanceAccessor.Invoke(Me.ResultsGridView)), PrintHelper03.Run())
+            AppearanceBackColorSetter.Invoke(EvenRowAppearanceAccessor.Invoke(ViewAppearanceAccessor.Invoke(Me.ResultsGridView)), WhiteSmokeColorProvider.Create())
+            RowHeightSetter.Invoke(Me.ResultsGridView, IntConstantProvider.GetInt32(5544))
+            ColumnPanelRowHeightSetter.Invoke(Me.ResultsGridView, IntConstantProvider.GetInt32(5548))
             ' This acts on the same ExportHelper46 part that 158 and 159 read from, and it runs
             ' after those two reads.
-            ExportHelper13.Invoke(SharedHolder089.Invoke(ExportHelper46.Invoke(ProtectedInstanceHolder009.Invoke(Me.ResultsGridView))), IntConstantProvider.GetInt32(5552))
-            SentinelHolder036.Invoke(SharedHolder090.Invoke(Me.ResultsGridView), IntConstantProvider.GetInt32(5556) <> 0)
-            SentinelHolder048.Invoke(SharedHolder090.Invoke(Me.ResultsGridView), IntConstantProvider.GetInt32(5560))
-            DefaultBooleanSetter.Invoke(SharedHolder090.Invoke(Me.ResultsGridView), IntConstantProvider.GetInt32(5564))
-            ViewOptionFlagSetter.Invoke(ViewOptionsAccessor.Invoke(Me.ResultsGridView), IntConstantProvider.GetInt32(5568) <> 0)
-            ExportHelper28.Invoke(ViewOptionsAccessor.Invoke(Me.ResultsGridView), IntConstantProvider.GetInt32(5572))
+            WordWrapSetter.Invoke(SharedHolder089.Invoke(ExportHelper46.Invoke(ViewAppearanceAccessor.Invoke(Me.ResultsGridView))), IntConstantProvider.GetInt32(5552))
+            BehaviorReadOnlySetter.Invoke(SharedHolder090.Invoke(Me.ResultsGridView), IntConstantProvider.GetInt32(5556) <> 0)
+            EditorShowModeSetter.Invoke(SharedHolder090.Invoke(Me.ResultsGridView), IntConstantProvider.GetInt32(5560))
+            AllowAddRowsSetter.Invoke(SharedHolder090.Invoke(Me.ResultsGridView), IntConstantProvider.GetInt32(5564))
+            ShowFooterSetter.Invoke(ViewOptionsAccessor.Invoke(Me.ResultsGridView), IntConstantProvider.GetInt32(5568) <> 0)
+            GroupFooterShowModeSetter.Invoke(ViewOptionsAccessor.Invoke(Me.ResultsGridView), IntConstantProvider.GetInt32(5572))
         End With
 
     End Sub

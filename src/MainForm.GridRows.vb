@@ -93,38 +93,38 @@ Partial Public NotInheritable Class MainForm
     Private Sub RefreshGridView(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Or evaluates both operands, so the pattern test on the period text runs even when the
         ' first check already matches.
-        If Channel.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetValue(6908) _
-            Or LikeMatcher.Run(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetValue(6912) <> 0) = IntConstantProvider.GetValue(6916) Then Exit Sub
+        If TextLengthReader.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetValue(6908) _
+            Or TextComparer.Invoke(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetValue(6912) <> 0) = IntConstantProvider.GetValue(6916) Then Exit Sub
         OnImportClick(HandlerOwnerResolver.Run(sender), e)
-        ViewNavigator.Invoke(TabHost, ReportTab)
+        SelectedTabSetter.Invoke(TabHost, ReportTab)
     End Sub
     Private Sub ConfirmAndRefreshGrid(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If Channel.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetValue(6920) Or LikeMatcher.Run(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetValue(6924) <> 0) = IntConstantProvider.GetValue(6928) Then Exit Sub
+        If TextLengthReader.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetValue(6920) Or TextComparer.Invoke(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetValue(6924) <> 0) = IntConstantProvider.GetValue(6928) Then Exit Sub
         ' The busy flag is set before the progress dialog is shown and the grid is rebound.
         SqliteDatabase.IsBusy = IntConstantProvider.GetValue(6932) <> 0
-        Dim result As DialogResult = SharedHolder125.Invoke(My.Forms.EntryForm)
-        ExportHelper56.Invoke(ResultsGrid, BuildRecordTable(IntConstantProvider.GetValue(6936) <> 0, IntConstantProvider.GetValue(6940)))
+        Dim result As DialogResult = DialogShower.Invoke(My.Forms.EntryForm)
+        DataSourceWriter.Invoke(ResultsGrid, BuildRecordTable(IntConstantProvider.GetValue(6936) <> 0, IntConstantProvider.GetValue(6940)))
         ' Columns and group summaries are set up after binding, so they apply to the newly bound
         ' table.
         InitializeColumns()
         ConfigureGroupSummaries()
-        ViewNavigator.Invoke(TabHost, ReportTab)
+        SelectedTabSetter.Invoke(TabHost, ReportTab)
     End Sub
     Private Sub ProcessSelectedRecords(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim result As String
         Dim p As Long
         Dim b As Byte
         Dim lastError As System.Exception
-        If Channel.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetValue(6944) Or LikeMatcher.Run(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetValue(6948) <> 0) = IntConstantProvider.GetValue(6952) Then
+        If TextLengthReader.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetValue(6944) Or TextComparer.Invoke(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetValue(6948) <> 0) = IntConstantProvider.GetValue(6952) Then
             Exit Sub
         Else
             ' Nothing is processed when the grid's count equals this constant.
-            If SharedHolder065.Invoke(ResultsGridView) = IntConstantProvider.GetValue(6956) Then Exit Sub
+            If RowCountReader.Invoke(ResultsGridView) = IntConstantProvider.GetValue(6956) Then Exit Sub
             Try
                 ' The key and the display text both come from the focused row, so the prompt and
                 ' the database command refer to the same customer.
-                p = PrintHelper06.Run(ObjectTextConverter.Invoke(ExportHelper22.Invoke(ResultsGridView, FocusedRowReader.Invoke(ResultsGridView), ColumnLookup.Invoke(ProtectedInstanceHolder105.Invoke(ResultsGridView), ResourceStrings.GetString(10677)))))
-                result = ObjectTextConverter.Invoke(ExportHelper22.Invoke(ResultsGridView, FocusedRowReader.Invoke(ResultsGridView), ColumnLookup.Invoke(ProtectedInstanceHolder105.Invoke(ResultsGridView), ResourceStrings.GetString(2899))))
+                p = LongConverter.Run(ObjectTextConverter.Invoke(RowCellValueReader.Invoke(ResultsGridView, FocusedRowReader.Invoke(ResultsGridView), ColumnLookup.Invoke(ViewColumnsAccessor.Invoke(ResultsGridView), ResourceStrings.GetString(10677)))))
+                result = ObjectTextConverter.Invoke(RowCellValueReader.Invoke(ResultsGridView, FocusedRowReader.Invoke(ResultsGridView), ColumnLookup.Invoke(ViewColumnsAccessor.Invoke(ResultsGridView), ResourceStrings.GetString(2899))))
                 If p = IntConstantProvider.GetValue(6960) Then Exit Sub
                 ExportHelper18.Invoke(ResultsGrid)
                 ' The prompt includes the customer text, and the answer is narrowed to a byte for
@@ -138,9 +138,9 @@ Partial Public NotInheritable Class MainForm
                     Dim ok As Boolean = SqliteDatabase.TryExecute(SqliteDatabase.PendingText)
                     ' A failed delete has shown its error already and keeps the row.
                     If Not ok Then Exit Sub
-                    SharedHolder125.Invoke(My.Forms.SplashForm2)
-                    Ticker.Invoke(ResultsGridView, FocusedRowReader.Invoke(ResultsGridView))
-                    Exporter.Invoke(RecordCountLabel, MessageFormatter.Run(ResourceStrings.GetString(11101), SharedHolder106.Invoke(SharedHolder065.Invoke(ResultsGridView)), ResourceStrings.GetString(11120)))
+                    DialogShower.Invoke(My.Forms.SplashForm2)
+                    RowDeleter.Invoke(ResultsGridView, FocusedRowReader.Invoke(ResultsGridView))
+                    ControlTextSetter.Invoke(RecordCountLabel, StringConcat.Invoke(ResourceStrings.GetString(11101), SharedHolder106.Invoke(RowCountReader.Invoke(ResultsGridView)), ResourceStrings.GetString(11120)))
                 End If
             Catch ex As Exception
                 ' Any failure while reading the row, prompting or executing is logged here and
@@ -155,13 +155,13 @@ Partial Public NotInheritable Class MainForm
         Dim dlg As System.Windows.Forms.SaveFileDialog
         Dim lastError As System.Exception
         Dim dlgRef As System.Windows.Forms.SaveFileDialog
-        If SharedHolder065.Invoke(ResultsGridView) = IntConstantProvider.GetValue(6980) Then Exit Sub
+        If RowCountReader.Invoke(ResultsGridView) = IntConstantProvider.GetValue(6980) Then Exit Sub
         Try
             dlg = Wizard.Run()
             SentinelHolder002.Invoke(ctlExportOption, IntConstantProvider.GetValue(6984) <> 0)
             dlgRef = dlg
             ' The suggested file name depends on how the grid's count compares with this constant.
-            If SharedHolder065.Invoke(ResultsGridView) < IntConstantProvider.GetValue(6988) Then
+            If RowCountReader.Invoke(ResultsGridView) < IntConstantProvider.GetValue(6988) Then
                 DialogFileNameWriter.Invoke(dlgRef, ResourceStrings.GetString(18325))
             Else
                 DialogFileNameWriter.Invoke(dlgRef, ResourceStrings.GetString(18396))
@@ -175,10 +175,10 @@ Partial Public NotInheritable Class MainForm
             If CInt(ProtectedInstanceHolder018.Invoke(dlg)) = IntConstantProvider.GetValue(6996) Then
                 ' The file name is matched against a pattern to pick the export routine; names
                 ' that do not match go through the other routine.
-                If LikeMatcher.Run(Factory.Run(DialogFileNameReader.Invoke(dlg), IntConstantProvider.GetValue(7000)), ResourceStrings.GetString(18479), IntConstantProvider.GetValue(7004) <> 0) = IntConstantProvider.GetValue(7008) Then
-                    Journal.Invoke(ResultsGrid, DialogFileNameReader.Invoke(dlg))
+                If TextComparer.Invoke(RightSlicer.Invoke(DialogFileNameReader.Invoke(dlg), IntConstantProvider.GetValue(7000)), ResourceStrings.GetString(18479), IntConstantProvider.GetValue(7004) <> 0) = IntConstantProvider.GetValue(7008) Then
+                    XlsExporter.Invoke(ResultsGrid, DialogFileNameReader.Invoke(dlg))
                 Else
-                    SentinelHolder005.Invoke(ResultsGrid, DialogFileNameReader.Invoke(dlg))
+                    XlsxExporter.Invoke(ResultsGrid, DialogFileNameReader.Invoke(dlg))
                 End If
                 ' Runs only after one of the two exports above completes without an exception.
                 InstanceHolder001.Run(DialogFileNameReader.Invoke(dlg))

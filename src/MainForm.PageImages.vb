@@ -18,7 +18,7 @@ Partial Public NotInheritable Class MainForm
         Dim nextNumber As Integer
         Dim values As String()
         ' This page-count value makes the export do nothing at all.
-        If SharedHolder065.Invoke(ResultsGridView) = IntConstantProvider.GetInt(7476) Then
+        If RowCountReader.Invoke(ResultsGridView) = IntConstantProvider.GetInt(7476) Then
         Else
             ' Leaves before any dialog appears when this check on the current report holds.
             If InstanceHolder131.Run(_currentRow) Then
@@ -39,13 +39,13 @@ Partial Public NotInheritable Class MainForm
                     For Each reportPage As Page In SentinelHolder078.Invoke(reportDocument)
                         ProtectedInstanceHolder093.Invoke(reportPage, IntConstantProvider.GetInt(7488))
                         ' The bitmap takes the page's size cut down to whole pixels.
-                        pageBitmap = PrintHelper16.Run(CInt(DoubleToInt.Run(ExportHelper12.Invoke(reportPage))),
-                                                       CInt(DoubleToInt.Run(SharedHolder139.Invoke(reportPage))))
+                        pageBitmap = PrintHelper16.Run(CInt(FloorCalculator.Run(ExportHelper12.Invoke(reportPage))),
+                                                       CInt(FloorCalculator.Run(SharedHolder139.Invoke(reportPage))))
                         pageGraphics = GraphicsFactory.Run(pageBitmap)
                         ' Paints the whole bitmap first, so areas the page leaves blank are not
                         ' left at the bitmap's initial pixels.
                         RectangleFiller.Invoke(pageGraphics,
-                                               InstanceHolder044.Run(DarkTextColorProvider.Run()),
+                                               InstanceHolder044.Run(WhiteColorProvider.Run()),
                                                IntConstantProvider.GetInt(7492),
                                                IntConstantProvider.GetInt(7496),
                                                ExportHelper74.Invoke(pageBitmap),
@@ -61,7 +61,7 @@ Partial Public NotInheritable Class MainForm
                         fileName = SentinelHolder011.Invoke(folderDialog)
                         ' Adds the separator string only when the path does not already end with
                         ' it, so it is never doubled.
-                        If If(LikeMatcher.Run(Factory.Run(fileName, IntConstantProvider.GetInt(7508)),
+                        If If(TextComparer.Invoke(RightSlicer.Invoke(fileName, IntConstantProvider.GetInt(7508)),
                                               ResourceStrings.GetString(18872),
                                               IntConstantProvider.GetInt(7512) <> 0) = IntConstantProvider.GetInt(7516), 1, 0) _
                             = IntConstantProvider.GetInt(7520) Then
@@ -73,9 +73,9 @@ Partial Public NotInheritable Class MainForm
                         values(IntConstantProvider.GetInt(7528)) = fileName
                         values(IntConstantProvider.GetInt(7532)) = ResourceStrings.GetString(18875)
                         values(IntConstantProvider.GetInt(7536)) =
-                            Factory.Run(
+                            RightSlicer.Invoke(
                                 StringConcat.Run(ResourceStrings.GetString(18071),
-                                                 SharedHolder106.Invoke(SharedHolder008.Invoke(CategoryComboBox) +
+                                                 SharedHolder106.Invoke(SelectedIndexReader.Invoke(CategoryComboBox) +
                                                                      IntConstantProvider.GetInt(7540))),
                                 IntConstantProvider.GetInt(7544))
                         values(IntConstantProvider.GetInt(7548)) = ResourceStrings.GetString(18884)
@@ -84,13 +84,13 @@ Partial Public NotInheritable Class MainForm
                         nextNumber = pageNumber + IntConstantProvider.GetInt(7556)
                         values(IntConstantProvider.GetInt(7552)) = InstanceHolder125.Invoke(nextNumber)
                         values(IntConstantProvider.GetInt(7560)) = ResourceStrings.GetString(18887)
-                        Notifier.Invoke(pageBitmap, Global.Reports.Toolbar.Invoke(values), ImageFormatProvider.Run())
+                        ImageSaver.Invoke(pageBitmap, StringConcat.Invoke(values), PngFormatProvider.Run())
                         pageGraphics.Dispose()
                         pageBitmap.Dispose()
                         pageNumber += IntConstantProvider.GetInt(7564)
                     Next
                     ' Runs only after every page has been saved, then opens the folder.
-                    SharedHolder125.Invoke(My.Forms.SplashForm2)
+                    DialogShower.Invoke(My.Forms.SplashForm2)
                     U.HideWaiting()
                     InstanceHolder001.Run(SentinelHolder011.Invoke(folderDialog))
                 End If
@@ -106,8 +106,8 @@ Partial Public NotInheritable Class MainForm
 
     Private Sub LayoutPages(ByVal sender As Object, ByVal e As EventArgs)
         ' With this page count there is nothing to lay out, so the settings tab opens instead.
-        If SharedHolder065.Invoke(ResultsGridView) = IntConstantProvider.GetInt(7580) Then
-            ViewNavigator.Invoke(TabHost, ReportTab)
+        If RowCountReader.Invoke(ResultsGridView) = IntConstantProvider.GetInt(7580) Then
+            SelectedTabSetter.Invoke(TabHost, ReportTab)
         Else
             ' Settings are reloaded on each layout so the pages reflect the stored values.
             SqliteDatabase.LoadSettings()
@@ -117,13 +117,13 @@ Partial Public NotInheritable Class MainForm
             PrintSettings.ShowLines = IntConstantProvider.GetInt(7592) <> 0
             PrintSettings.ColumnCount = IntConstantProvider.GetInt(7596)
             ' The check picks one of two layouts. The second adds a further set of copies.
-            If If(BoolConverter.Invoke(IncludeCheckBox), 1, 0) = IntConstantProvider.GetInt(7600) Then
+            If If(CheckedReader.Invoke(IncludeCheckBox), 1, 0) = IntConstantProvider.GetInt(7600) Then
                 _currentRow = New DesignedReport()
                 PrintSettings.PageMode = IntConstantProvider.GetInt(7604)
                 ItemList.Invoke(_currentRow)
                 ' Each pass builds a new report and inserts one of its pages into the current
                 ' report at the loop index.
-                For index As Integer = IntConstantProvider.GetInt(7608) To SharedHolder065.Invoke(ResultsGridView) - IntConstantProvider.GetInt(7612) Step IntConstantProvider.GetInt(7620)
+                For index As Integer = IntConstantProvider.GetInt(7608) To RowCountReader.Invoke(ResultsGridView) - IntConstantProvider.GetInt(7612) Step IntConstantProvider.GetInt(7620)
                     Dim copy As New DesignedReport()
                     ItemList.Invoke(copy)
                     ProtectedInstanceHolder096.Invoke(
@@ -131,13 +131,13 @@ Partial Public NotInheritable Class MainForm
                         ExportHelper37.Invoke(SentinelHolder078.Invoke(ProtectedInstanceHolder060.Invoke(copy)),
                                               IntConstantProvider.GetInt(7616)))
                 Next
-                SharedHolder124.Invoke(ViewerPartAccessor.Invoke(ReportViewer), IntConstantProvider.GetSingle(7624))
+                ZoomSetter.Invoke(ViewerPartAccessor.Invoke(ReportViewer), IntConstantProvider.GetSingle(7624))
                 SentinelHolder068.Invoke(ReportViewer, ProtectedInstanceHolder060.Invoke(_currentRow))
             Else
                 _currentRow = New DesignedReport()
                 PrintSettings.PageMode = IntConstantProvider.GetInt(7628)
                 ItemList.Invoke(_currentRow)
-                For index As Integer = IntConstantProvider.GetInt(7632) To SharedHolder065.Invoke(ResultsGridView) - IntConstantProvider.GetInt(7636) Step IntConstantProvider.GetInt(7644)
+                For index As Integer = IntConstantProvider.GetInt(7632) To RowCountReader.Invoke(ResultsGridView) - IntConstantProvider.GetInt(7636) Step IntConstantProvider.GetInt(7644)
                     Dim copy As New DesignedReport()
                     ItemList.Invoke(copy)
                     ProtectedInstanceHolder096.Invoke(
@@ -147,7 +147,7 @@ Partial Public NotInheritable Class MainForm
                 Next
                 ' PageMode is set before each copy is built. It still holds this value after the
                 ' method returns.
-                For index As Integer = IntConstantProvider.GetInt(7648) To SharedHolder065.Invoke(ResultsGridView) - IntConstantProvider.GetInt(7652) Step IntConstantProvider.GetInt(7664)
+                For index As Integer = IntConstantProvider.GetInt(7648) To RowCountReader.Invoke(ResultsGridView) - IntConstantProvider.GetInt(7652) Step IntConstantProvider.GetInt(7664)
                     Dim extraCopy As New DesignedReport()
                     PrintSettings.PageMode = IntConstantProvider.GetInt(7656)
                     ItemList.Invoke(extraCopy)
@@ -157,10 +157,10 @@ Partial Public NotInheritable Class MainForm
                                               IntConstantProvider.GetInt(7660)))
                 Next
                 SentinelHolder068.Invoke(ReportViewer, ProtectedInstanceHolder060.Invoke(_currentRow))
-                SharedHolder124.Invoke(ViewerPartAccessor.Invoke(ReportViewer), IntConstantProvider.GetSingle(7668))
+                ZoomSetter.Invoke(ViewerPartAccessor.Invoke(ReportViewer), IntConstantProvider.GetSingle(7668))
             End If
             ' The preview tab opens only after the document has been given to the viewer.
-            ViewNavigator.Invoke(TabHost, PreviewTab)
+            SelectedTabSetter.Invoke(TabHost, PreviewTab)
         End If
     End Sub
 

@@ -7,13 +7,13 @@ Partial Public NotInheritable Class MainForm
     Private Sub HandleKeyPress2(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         ' Or does not short-circuit, so both tests on the search text always run. When either
         ' matches, the key press is ignored.
-        Dim isInvalid As Boolean = LikeMatcher.Run(Queue.Run(ExportHelper07.Invoke(SearchTextBox)), "", IntConstantProvider.GetInt(7020) <> 0) = IntConstantProvider.GetInt(7024) Or DefaultValueHolder.Invoke(Queue.Run(ExportHelper07.Invoke(SearchTextBox))) = IntConstantProvider.GetInt(7028)
+        Dim isInvalid As Boolean = TextComparer.Invoke(LeftTrimmer.Run(ExportHelper07.Invoke(SearchTextBox)), "", IntConstantProvider.GetInt(7020) <> 0) = IntConstantProvider.GetInt(7024) Or DefaultValueHolder.Invoke(LeftTrimmer.Run(ExportHelper07.Invoke(SearchTextBox))) = IntConstantProvider.GetInt(7028)
         If Not isInvalid Then
             isInvalid = CharCodeConverter.Run(KeyCharReader.Invoke(e)) = IntConstantProvider.GetInt(7032)
             If isInvalid Then
                 ' Both filter-box tests always run. A match clears the search box and returns
                 ' before the grid is reloaded.
-                If Channel.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetInt(7036) Or LikeMatcher.Run(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetInt(7040) <> 0) = IntConstantProvider.GetInt(7044) Then
+                If TextLengthReader.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetInt(7036) Or TextComparer.Invoke(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetInt(7040) <> 0) = IntConstantProvider.GetInt(7044) Then
                     ProtectedInstanceHolder079.Invoke(SearchTextBox, "")
                     SentinelHolder062.Invoke(e, IntConstantProvider.GetInt(7048) <> 0)
                     Return
@@ -21,29 +21,29 @@ Partial Public NotInheritable Class MainForm
                 SentinelHolder062.Invoke(e, IntConstantProvider.GetInt(7052) <> 0)
                 ' The search text is rewritten by one replacement and two plain substitutions
                 ' before the grid is rebuilt. It is cleared only after the rebuild.
-                ProtectedInstanceHolder079.Invoke(SearchTextBox, ProtectedInstanceHolder040.Run(ProtectedInstanceHolder040.Run(InstanceHolder123.Invoke(Queue.Run(ExportHelper07.Invoke(SearchTextBox)), ResourceStrings.GetString(3516), "", IntConstantProvider.GetInt(7056), IntConstantProvider.GetInt(7060), CType(IntConstantProvider.GetInt(7064), CompareMethod)), ResourceStrings.GetString(18486), ""), ResourceStrings.GetString(18489), ""))
-                ExportHelper56.Invoke(ResultsGrid, BuildRecordTable(IntConstantProvider.GetInt(7068) <> 0, IntConstantProvider.GetInt(7072)))
+                ProtectedInstanceHolder079.Invoke(SearchTextBox, ProtectedInstanceHolder040.Run(ProtectedInstanceHolder040.Run(InstanceHolder123.Invoke(LeftTrimmer.Run(ExportHelper07.Invoke(SearchTextBox)), ResourceStrings.GetString(3516), "", IntConstantProvider.GetInt(7056), IntConstantProvider.GetInt(7060), CType(IntConstantProvider.GetInt(7064), CompareMethod)), ResourceStrings.GetString(18486), ""), ResourceStrings.GetString(18489), ""))
+                DataSourceWriter.Invoke(ResultsGrid, BuildRecordTable(IntConstantProvider.GetInt(7068) <> 0, IntConstantProvider.GetInt(7072)))
                 ' Columns and group summaries are set up again after each new table is bound.
                 ' Every search resets them.
                 InitializeColumns()
                 ConfigureGroupSummaries()
                 ProtectedInstanceHolder079.Invoke(SearchTextBox, "")
-                ViewNavigator.Invoke(TabHost, ReportTab)
+                SelectedTabSetter.Invoke(TabHost, ReportTab)
             End If
         End If
     End Sub
 
     Private Sub SaveChanges(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Channel.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetInt(7076) Or LikeMatcher.Run(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetInt(7080) <> 0) = IntConstantProvider.GetInt(7084) Then
+        If TextLengthReader.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetInt(7076) Or TextComparer.Invoke(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetInt(7080) <> 0) = IntConstantProvider.GetInt(7084) Then
             ProtectedInstanceHolder079.Invoke(SearchTextBox, "")
         Else
             Try
                 ' A failure in any of these four steps skips the tab switch and lands in the
                 ' handler below.
-                ExportHelper56.Invoke(ResultsGrid, BuildRecordTable(IntConstantProvider.GetInt(7088) <> 0, IntConstantProvider.GetInt(7092)))
+                DataSourceWriter.Invoke(ResultsGrid, BuildRecordTable(IntConstantProvider.GetInt(7088) <> 0, IntConstantProvider.GetInt(7092)))
                 InitializeColumns()
                 ConfigureGroupSummaries()
-                ViewNavigator.Invoke(TabHost, ReportTab)
+                SelectedTabSetter.Invoke(TabHost, ReportTab)
             Catch ex As Exception
                 ' The exception is passed on before the dialog is shown, so it is handled even if
                 ' the user dismisses the box.
@@ -57,22 +57,22 @@ Partial Public NotInheritable Class MainForm
     Private Sub BuildRows(ByVal sender As Object, ByVal e As System.EventArgs)
         ' When the row count equals this value, no report is built and only the records tab is
         ' shown.
-        Dim isEmpty As Boolean = SharedHolder065.Invoke(ResultsGridView) = IntConstantProvider.GetInt(7104)
+        Dim isEmpty As Boolean = RowCountReader.Invoke(ResultsGridView) = IntConstantProvider.GetInt(7104)
         If isEmpty Then
-            ViewNavigator.Invoke(TabHost, ReportTab)
+            SelectedTabSetter.Invoke(TabHost, ReportTab)
         Else
             SqliteDatabase.LoadSettings()
             ' LoadSettings runs first, so the connection is read after settings are loaded.
-            _currentRow = ConnectionHolder.Connection
+            _currentRow = DesignedReportHolder.Report
             ' Each print job counts its report pages from the first again.
             SalesReport._cacheSlot = 0
-            Dim isSingle As Boolean = (If(BoolConverter.Invoke(IncludeCheckBox), 1, 0)) = IntConstantProvider.GetInt(7108)
+            Dim isSingle As Boolean = (If(CheckedReader.Invoke(IncludeCheckBox), 1, 0)) = IntConstantProvider.GetInt(7108)
             If isSingle Then
                 PrintSettings.ReportMode = CByte(IntConstantProvider.GetInt(7112))
                 _detailForm = New SalesReport()
                 ItemList.Invoke(_detailForm)
                 SentinelHolder068.Invoke(ReportViewer, ProtectedInstanceHolder060.Invoke(_detailForm))
-                SharedHolder124.Invoke(ViewerPartAccessor.Invoke(ReportViewer), IntConstantProvider.GetValue(7116))
+                ZoomSetter.Invoke(ViewerPartAccessor.Invoke(ReportViewer), IntConstantProvider.GetValue(7116))
             Else
                 PrintSettings.ReportMode = CByte(IntConstantProvider.GetInt(7120))
                 _detailForm = New SalesReport()
@@ -89,17 +89,17 @@ Partial Public NotInheritable Class MainForm
                     i += IntConstantProvider.GetInt(7132)
                 Loop
                 SentinelHolder068.Invoke(ReportViewer, ProtectedInstanceHolder060.Invoke(_detailForm))
-                SharedHolder124.Invoke(ViewerPartAccessor.Invoke(ReportViewer), IntConstantProvider.GetValue(7136))
+                ZoomSetter.Invoke(ViewerPartAccessor.Invoke(ReportViewer), IntConstantProvider.GetValue(7136))
             End If
-            ViewNavigator.Invoke(TabHost, PreviewTab)
+            SelectedTabSetter.Invoke(TabHost, PreviewTab)
         End If
     End Sub
 
     Private Sub RebuildItems(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim isEmpty As Boolean = SharedHolder065.Invoke(ResultsGridView) = IntConstantProvider.GetInt(7140)
+        Dim isEmpty As Boolean = RowCountReader.Invoke(ResultsGridView) = IntConstantProvider.GetInt(7140)
         If isEmpty Then
             Dim result As DialogResult = MessageBoxes.Run(ResourceStrings.GetString(18507), ResourceStrings.GetString(3322), CType(IntConstantProvider.GetInt(7144), MessageBoxButtons), CType(IntConstantProvider.GetInt(7148), MessageBoxIcon))
-            ViewNavigator.Invoke(TabHost, ReportTab)
+            SelectedTabSetter.Invoke(TabHost, ReportTab)
         Else
             SqliteDatabase.LoadSettings()
             ' These four fields are set after LoadSettings, so they take these values whatever
@@ -108,7 +108,7 @@ Partial Public NotInheritable Class MainForm
             PrintSettings.Preview = IntConstantProvider.GetInt(7156) <> 0
             PrintSettings.OpenTabOutlook = IntConstantProvider.GetInt(7160) <> 0
             PrintSettings.ReportQuality = CByte(IntConstantProvider.GetInt(7164))
-            Dim isSingle As Boolean = (If(BoolConverter.Invoke(IncludeCheckBox), 1, 0)) = IntConstantProvider.GetInt(7168)
+            Dim isSingle As Boolean = (If(CheckedReader.Invoke(IncludeCheckBox), 1, 0)) = IntConstantProvider.GetInt(7168)
             If isSingle Then
                 _currentRow = New DesignedReport()
                 PrintSettings.ReportMode = CByte(IntConstantProvider.GetInt(7172))
@@ -116,21 +116,21 @@ Partial Public NotInheritable Class MainForm
                 Dim i As Integer = IntConstantProvider.GetInt(7176)
                 ' The range follows the grid's row count and is inclusive. If the count leaves j
                 ' below i, no pages are added.
-                Dim j As Integer = SharedHolder065.Invoke(ResultsGridView) - IntConstantProvider.GetInt(7180)
+                Dim j As Integer = RowCountReader.Invoke(ResultsGridView) - IntConstantProvider.GetInt(7180)
                 Do While i <= j
                     Dim pageReport As New DesignedReport()
                     ItemList.Invoke(pageReport)
                     ProtectedInstanceHolder096.Invoke(SentinelHolder078.Invoke(ProtectedInstanceHolder060.Invoke(_currentRow)), i, ExportHelper37.Invoke(SentinelHolder078.Invoke(ProtectedInstanceHolder060.Invoke(pageReport)), IntConstantProvider.GetInt(7184)))
                     i += IntConstantProvider.GetInt(7188)
                 Loop
-                SharedHolder124.Invoke(ViewerPartAccessor.Invoke(ReportViewer), IntConstantProvider.GetValue(7192))
+                ZoomSetter.Invoke(ViewerPartAccessor.Invoke(ReportViewer), IntConstantProvider.GetValue(7192))
                 SentinelHolder068.Invoke(ReportViewer, ProtectedInstanceHolder060.Invoke(_currentRow))
             Else
                 _currentRow = New DesignedReport()
                 PrintSettings.ReportMode = CByte(IntConstantProvider.GetInt(7196))
                 ItemList.Invoke(_currentRow)
                 Dim i As Integer = IntConstantProvider.GetInt(7200)
-                Dim j As Integer = SharedHolder065.Invoke(ResultsGridView) - IntConstantProvider.GetInt(7204)
+                Dim j As Integer = RowCountReader.Invoke(ResultsGridView) - IntConstantProvider.GetInt(7204)
                 Do While i <= j
                     Dim pageReport As New DesignedReport()
                     ItemList.Invoke(pageReport)
@@ -141,7 +141,7 @@ Partial Public NotInheritable Class MainForm
                 ' This second pass goes over the same row range again, building a new page report
                 ' for each row.
                 Dim i2 As Integer = IntConstantProvider.GetInt(7216)
-                Dim j2 As Integer = SharedHolder065.Invoke(ResultsGridView) - IntConstantProvider.GetInt(7220)
+                Dim j2 As Integer = RowCountReader.Invoke(ResultsGridView) - IntConstantProvider.GetInt(7220)
                 Do While i2 <= j2
                     Dim pageReport As New DesignedReport()
                     ' ReportMode is set again before each page in this pass. After the loop it
@@ -153,9 +153,9 @@ Partial Public NotInheritable Class MainForm
                 Loop
 
                 SentinelHolder068.Invoke(ReportViewer, ProtectedInstanceHolder060.Invoke(_currentRow))
-                SharedHolder124.Invoke(ViewerPartAccessor.Invoke(ReportViewer), IntConstantProvider.GetValue(7236))
+                ZoomSetter.Invoke(ViewerPartAccessor.Invoke(ReportViewer), IntConstantProvider.GetValue(7236))
             End If
-            ViewNavigator.Invoke(TabHost, PreviewTab)
+            SelectedTabSetter.Invoke(TabHost, PreviewTab)
         End If
     End Sub
 

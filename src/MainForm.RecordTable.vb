@@ -21,8 +21,8 @@ Partial Public NotInheritable Class MainForm
         SentinelHolder046.Execute(columns, ResourceStrings.GetString(2977), InstanceHolder030.Invoke(DecimalTypeAccess.GetTypeHandle()))
         SentinelHolder046.Execute(columns, ResourceStrings.GetString(10698), InstanceHolder030.Invoke(DecimalTypeAccess.GetTypeHandle()))
         SentinelHolder046.Execute(columns, ResourceStrings.GetString(2994), InstanceHolder030.Invoke(DecimalTypeAccess.GetTypeHandle()))
-        SentinelHolder046.Execute(columns, ResourceStrings.GetString(3013), InstanceHolder030.Invoke(DateTypeProvider.GetTypeHandle()))
-        SentinelHolder046.Execute(columns, ResourceStrings.GetString(3036), InstanceHolder030.Invoke(DateTypeProvider.GetTypeHandle()))
+        SentinelHolder046.Execute(columns, ResourceStrings.GetString(3013), InstanceHolder030.Invoke(BooleanTypeAccess.GetTypeHandle()))
+        SentinelHolder046.Execute(columns, ResourceStrings.GetString(3036), InstanceHolder030.Invoke(BooleanTypeAccess.GetTypeHandle()))
         SentinelHolder046.Execute(columns, ResourceStrings.GetString(3074), InstanceHolder030.Invoke(DateTimeTypeAccess.GetTypeHandle()))
         SentinelHolder046.Execute(columns, ResourceStrings.GetString(3057), InstanceHolder030.Invoke(DecimalTypeAccess.GetTypeHandle()))
 
@@ -31,7 +31,7 @@ Partial Public NotInheritable Class MainForm
 
         If isFiltered Then
             If filterId = IntConstantProvider.GetValue(5160) Then
-                Dim searchText As String = Queue.Run(ExportHelper07.Invoke(SearchTextBox))
+                Dim searchText As String = LeftTrimmer.Run(ExportHelper07.Invoke(SearchTextBox))
                 If searchText IsNot Nothing Then
                     searchText = searchText.Replace("'", "''")
                 End If
@@ -44,7 +44,7 @@ Partial Public NotInheritable Class MainForm
                 parts(IntConstantProvider.GetValue(5188)) = ResourceStrings.GetString(10874)
                 parts(IntConstantProvider.GetValue(5192)) = searchText
                 parts(IntConstantProvider.GetValue(5196)) = ResourceStrings.GetString(10921)
-                query = Global.Reports.Toolbar.Invoke(parts)
+                query = StringConcat.Invoke(parts)
             Else
                 query = InstanceHolder088.Invoke(query, ResourceStrings.GetString(10970), LongTextConverter.Invoke(filterId), ResourceStrings.GetString(11013))
             End If
@@ -55,14 +55,14 @@ Partial Public NotInheritable Class MainForm
         connection = ConnectionFactory.Run(SqliteDatabase.OpenConnection(SqliteDatabase.DatabasePath))
 
         Try
-            command = Wrapper.Run(query, connection)
+            command = CommandFactory.Run(query, connection)
 
             Try
                 reader = ProtectedInstanceHolder042.Invoke(command)
 
                 Try
                     While SentinelHolder102.Invoke(reader)
-                        Dim recordId As Integer = SentinelHolder041.Execute(HandlerOwnerResolver.Invoke(ProtectedInstanceHolder064.Execute(reader, ResourceStrings.GetString(10677))))
+                        Dim recordId As Integer = IntegerConverter.Invoke(HandlerOwnerResolver.Invoke(ProtectedInstanceHolder064.Execute(reader, ResourceStrings.GetString(10677))))
                         Dim secondText As String = Parser.Execute(ObjectTextConverter.Execute(ProtectedInstanceHolder064.Execute(reader, ResourceStrings.GetString(2899))))
                         Dim firstText As String = Parser.Execute(ObjectTextConverter.Execute(ProtectedInstanceHolder064.Execute(reader, ResourceStrings.GetString(2924))))
                         Dim thirdText As String = Parser.Execute(ObjectTextConverter.Execute(ProtectedInstanceHolder064.Execute(reader, ResourceStrings.GetString(2943))))
@@ -72,7 +72,7 @@ Partial Public NotInheritable Class MainForm
                         Dim fourthAmount As Decimal = InstanceHolder047.Invoke(HandlerOwnerResolver.Invoke(ProtectedInstanceHolder064.Execute(reader, ResourceStrings.GetString(2994))))
                         Dim firstFlag As Boolean = IniUtilities.IsEmptyText(ObjectTextConverter.Execute(ProtectedInstanceHolder064.Execute(reader, ResourceStrings.GetString(3013))))
                         Dim secondFlag As Boolean = IniUtilities.IsEmptyText(ObjectTextConverter.Execute(ProtectedInstanceHolder064.Execute(reader, ResourceStrings.GetString(3036))))
-                        Dim recordDate As Date = PrintHelper02.Invoke(HandlerOwnerResolver.Invoke(ProtectedInstanceHolder064.Execute(reader, ResourceStrings.GetString(3074))))
+                        Dim recordDate As Date = DateConverter.Invoke(HandlerOwnerResolver.Invoke(ProtectedInstanceHolder064.Execute(reader, ResourceStrings.GetString(3074))))
                         Dim fifthAmount As Decimal = InstanceHolder047.Invoke(HandlerOwnerResolver.Invoke(ProtectedInstanceHolder064.Execute(reader, ResourceStrings.GetString(3057))))
 
                         Dim rows As DataRowCollection = ProtectedInstanceHolder080.Invoke(table)
@@ -107,22 +107,22 @@ Partial Public NotInheritable Class MainForm
             End If
         End Try
 
-        Exporter.Invoke(RecordCountLabel,
-                         MessageFormatter.Invoke(ResourceStrings.GetString(11101),
+        ControlTextSetter.Invoke(RecordCountLabel,
+                         StringConcat.Invoke(ResourceStrings.GetString(11101),
                                                  SharedHolder106.Invoke(ExportHelper10.Invoke(ProtectedInstanceHolder080.Invoke(table))),
                                                  ResourceStrings.GetString(11120)))
         Return table
     End Function
 
     Private Sub ConfigureControls()
-        SharedHolder044.Execute(CategoryComboBox, IniUtilities.GetDayOfWeekIndex())
+        SelectedIndexWriter.Invoke(CategoryComboBox, IniUtilities.GetDayOfWeekIndex())
         ProtectedInstanceHolder079.Invoke(SearchTextBox2, IniUtilities.GetCurrentDateText())
-        SharedHolder044.Execute(PageComboBox, IntConstantProvider.GetValue(5264))
-        SharedHolder044.Execute(StatusComboBox, IntConstantProvider.GetValue(5268))
-        DateValueSetter.Invoke(StartDatePicker, SentinelHolder018.Execute())
-        Decoder.Execute(ActiveCheckBox, IntConstantProvider.GetValue(5272) <> 0)
-        Decoder.Execute(IncludeCheckBox, IntConstantProvider.GetValue(5276) <> 0)
-        Decoder.Execute(PrintReceiptCheckBox, IntConstantProvider.GetValue(5280) <> 0)
+        SelectedIndexWriter.Invoke(PageComboBox, IntConstantProvider.GetValue(5264))
+        SelectedIndexWriter.Invoke(StatusComboBox, IntConstantProvider.GetValue(5268))
+        DateValueSetter.Invoke(StartDatePicker, NowReader.Invoke())
+        CheckedWriter.Invoke(ActiveCheckBox, IntConstantProvider.GetValue(5272) <> 0)
+        CheckedWriter.Invoke(IncludeCheckBox, IntConstantProvider.GetValue(5276) <> 0)
+        CheckedWriter.Invoke(PrintReceiptCheckBox, IntConstantProvider.GetValue(5280) <> 0)
     End Sub
 
 #End Region

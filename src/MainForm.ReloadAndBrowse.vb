@@ -12,42 +12,42 @@ Partial Public NotInheritable Class MainForm
     Private Sub OnImportClick(sender As Object, e As EventArgs)
         Dim recordId As Long
         Dim previousHandle, foundHandle As Integer
-        Dim flag As Boolean = SharedHolder065.Invoke(ResultsGridView) = IntConstantProvider.GetValue(5576)
+        Dim flag As Boolean = RowCountReader.Invoke(ResultsGridView) = IntConstantProvider.GetValue(5576)
         If flag Then
         Else
             SqliteDatabase.IsBusy = IntConstantProvider.GetValue(5580) <> 0
             previousHandle = FocusedRowReader.Invoke(ResultsGridView)
             recordId = IntConstantProvider.GetValue(5584)
             Try
-                recordId = CLng(ExportHelper22.Invoke(ResultsGridView, previousHandle, ColumnLookup.Invoke(ProtectedInstanceHolder105.Invoke(ResultsGridView), IntConstantProvider.GetValue(5588))))
+                recordId = CLng(RowCellValueReader.Invoke(ResultsGridView, previousHandle, ColumnLookup.Invoke(ViewColumnsAccessor.Invoke(ResultsGridView), IntConstantProvider.GetValue(5588))))
             Catch ex As Exception
             End Try
             flag = If(recordId > IntConstantProvider.GetValue(5592), 1, 0) = IntConstantProvider.GetValue(5596)
             If flag Then
                 Return
             End If
-            SharedHolder125.Invoke(My.Forms.EntryForm)
+            DialogShower.Invoke(My.Forms.EntryForm)
             UpdateStarter.Invoke(ResultsGridView)
-            ExportHelper56.Invoke(ResultsGrid, BuildRecordTable(IntConstantProvider.GetValue(5600) <> 0, IntConstantProvider.GetValue(5604)))
+            DataSourceWriter.Invoke(ResultsGrid, BuildRecordTable(IntConstantProvider.GetValue(5600) <> 0, IntConstantProvider.GetValue(5604)))
             InitializeColumns()
             ConfigureGroupSummaries()
-            SharedHolder136.Invoke(ResultsGridView)
+            UpdateEnder.Invoke(ResultsGridView)
             ' Searches the reloaded view for the id captured earlier. The result decides
             ' whether focus goes to the found row or falls back to the old position.
-            foundHandle = SharedHolder033.Invoke(ResultsGridView, ExportHelper51.Invoke(ColumnLookup.Invoke(ProtectedInstanceHolder105.Invoke(ResultsGridView), IntConstantProvider.GetValue(5608))), recordId, OperationCompletedArrayFactory.Create(IntConstantProvider.GetValue(5612)))
+            foundHandle = RowLocator.Invoke(ResultsGridView, FieldNameReader.Invoke(ColumnLookup.Invoke(ViewColumnsAccessor.Invoke(ResultsGridView), IntConstantProvider.GetValue(5608))), recordId, OperationCompletedArrayFactory.Create(IntConstantProvider.GetValue(5612)))
             flag = If(foundHandle < IntConstantProvider.GetValue(5616), 1, 0) = IntConstantProvider.GetValue(5620)
             If flag Then
                 ExportHelper33.Invoke(ResultsGridView, foundHandle)
-                ExportHelper47.Invoke(ResultsGridView, foundHandle)
+                RowSelector.Invoke(ResultsGridView, foundHandle)
             Else
                 Dim restore As Integer
                 ' The old handle is reused only if it is still within the reloaded row count.
                 ' A reload that returns fewer rows would otherwise leave it past the end.
-                If previousHandle < IntConstantProvider.GetValue(5624) OrElse previousHandle >= SharedHolder065.Invoke(ResultsGridView) Then restore = IntConstantProvider.GetValue(5628) Else restore = IntConstantProvider.GetValue(5632)
+                If previousHandle < IntConstantProvider.GetValue(5624) OrElse previousHandle >= RowCountReader.Invoke(ResultsGridView) Then restore = IntConstantProvider.GetValue(5628) Else restore = IntConstantProvider.GetValue(5632)
                 flag = restore <> 0
                 If flag Then
                     ExportHelper33.Invoke(ResultsGridView, previousHandle)
-                    ExportHelper47.Invoke(ResultsGridView, previousHandle)
+                    RowSelector.Invoke(ResultsGridView, previousHandle)
                 End If
             End If
         End If
@@ -65,7 +65,7 @@ Partial Public NotInheritable Class MainForm
 
     Private Sub OnBrowseClick(sender As Object, e As EventArgs)
         Dim dialog As OpenFileDialog = Nothing
-        Dim flag As Boolean = (If(Channel.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetValue(5644), 1, 0) = IntConstantProvider.GetValue(5648)) Or (If(LikeMatcher.Run(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetValue(5652) <> 0) = IntConstantProvider.GetValue(5656), 1, 0) = IntConstantProvider.GetValue(5660))
+        Dim flag As Boolean = (If(TextLengthReader.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetValue(5644), 1, 0) = IntConstantProvider.GetValue(5648)) Or (If(TextComparer.Invoke(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetValue(5652) <> 0) = IntConstantProvider.GetValue(5656), 1, 0) = IntConstantProvider.GetValue(5660))
         If flag Then SaveSettings()
         ' Errors from the dialog or from any reload step below are shown in a message box. A
         ' failure partway through keeps the steps already done, for example a new path but an
@@ -83,11 +83,11 @@ Partial Public NotInheritable Class MainForm
                 ' in this order.
                 SqliteDatabase.DatabasePath = DialogFileNameReader.Invoke(dialog)
                 ProtectedInstanceHolder079.Invoke(FilterTextBox, SqliteDatabase.DatabasePath)
-                ExportHelper56.Invoke(ResultsGrid, BuildRecordTable(IntConstantProvider.GetValue(5672) <> 0, IntConstantProvider.GetValue(5676)))
+                DataSourceWriter.Invoke(ResultsGrid, BuildRecordTable(IntConstantProvider.GetValue(5672) <> 0, IntConstantProvider.GetValue(5676)))
                 InitializeColumns()
                 ConfigureGroupSummaries()
-                Exporter.Invoke(RecordCountLabel, MessageFormatter.Invoke(ResourceStrings.GetString(11101), SharedHolder106.Invoke(SharedHolder065.Invoke(ResultsGridView)), ResourceStrings.GetString(11120)))
-                ViewNavigator.Invoke(TabHost, ReportTab)
+                ControlTextSetter.Invoke(RecordCountLabel, StringConcat.Invoke(ResourceStrings.GetString(11101), SharedHolder106.Invoke(RowCountReader.Invoke(ResultsGridView)), ResourceStrings.GetString(11120)))
+                SelectedTabSetter.Invoke(TabHost, ReportTab)
                 SetupComboBoxes()
                 LoadReportData()
                 SqliteDatabase.LoadSettings()
@@ -101,10 +101,10 @@ Partial Public NotInheritable Class MainForm
     End Sub
 
     Private Sub ResetSessions()
-        Dim flag As Boolean = If(_currentRow Is ConnectionHolder.Connection, 1, 0) = IntConstantProvider.GetValue(5688)
+        Dim flag As Boolean = If(_currentRow Is DesignedReportHolder.Report, 1, 0) = IntConstantProvider.GetValue(5688)
         If flag Then
             SharedHolder053.Invoke(ProtectedInstanceHolder060.Invoke(_currentRow))
-            _currentRow = ConnectionHolder.Connection
+            _currentRow = DesignedReportHolder.Report
         End If
         flag = If(_detailForm Is SharedHolder037.Item, 1, 0) = IntConstantProvider.GetValue(5692)
         If flag Then
@@ -126,7 +126,7 @@ Partial Public NotInheritable Class MainForm
         Dim flag As Boolean = FocusedRowReader.Invoke(view) < IntConstantProvider.GetValue(5696)
         If flag Then
         Else
-            table = TableConverter.Cast(ProtectedInstanceHolder046.Invoke(view))
+            table = TableConverter.Cast(ViewDataSourceReader.Invoke(view))
             flag = table Is TableHolder.Table
             If flag Then
                 Return
@@ -163,11 +163,11 @@ Partial Public NotInheritable Class MainForm
                 Dim command As SQLiteCommand
                 Dim table As DataTable
                 Dim query As String = ResourceStrings.GetString(11454)
-                command = Wrapper.Execute(query, connection)
+                command = CommandFactory.Run(query, connection)
                 adapter = PrintHelper12.Run(command)
                 table = InstanceHolder095.Invoke()
                 Dim rowCount As Integer = AdapterFiller.Invoke(adapter, table)
-                ExportHelper56.Invoke(ResultsGrid, table)
+                DataSourceWriter.Invoke(ResultsGrid, table)
             Catch ex As Exception
                 Dim result As DialogResult = MessageBoxes.Execute(ExceptionMessageReader.Invoke(ex), ResourceStrings.GetString(11304), IntConstantProvider.GetValue(5712), IntConstantProvider.GetValue(5716))
             End Try

@@ -4,16 +4,16 @@ Partial Public NotInheritable Class MainForm
     Inherits DevExpress.XtraEditors.XtraForm
 
     Private Sub InitializeData()
-        ExportHelper56.Invoke(Me.ResultsGrid, StateHolder.Payload)
+        DataSourceWriter.Invoke(Me.ResultsGrid, StateHolder.Payload)
         Call Me.InitializeColumns()
         Call Me.ConfigureGroupSummaries()
-        Exporter.Invoke(Me.RecordCountLabel, MessageFormatter.Invoke(ResourceStrings.GetString(11101), SharedHolder106.Invoke(SharedHolder065.Invoke(Me.ResultsGridView)), ResourceStrings.GetString(11120)))
+        ControlTextSetter.Invoke(Me.RecordCountLabel, StringConcat.Invoke(ResourceStrings.GetString(11101), SharedHolder106.Invoke(RowCountReader.Invoke(Me.ResultsGridView)), ResourceStrings.GetString(11120)))
         Call Me.SetupComboBoxes()
         Call Me.ConfigureControls()
-        DateValueSetter.Invoke(Me.StartDatePicker, SentinelHolder018.Execute())
-        SharedHolder044.Invoke(Me.PageComboBox, IntConstantProvider.GetValue(6460))
-        SharedHolder044.Invoke(Me.StatusComboBox, IntConstantProvider.GetValue(6464))
-        ViewNavigator.Invoke(Me.TabHost, Me.ReportTab)
+        DateValueSetter.Invoke(Me.StartDatePicker, NowReader.Invoke())
+        SelectedIndexWriter.Invoke(Me.PageComboBox, IntConstantProvider.GetValue(6460))
+        SelectedIndexWriter.Invoke(Me.StatusComboBox, IntConstantProvider.GetValue(6464))
+        SelectedTabSetter.Invoke(Me.TabHost, Me.ReportTab)
 
     End Sub
     ''' <summary>
@@ -43,7 +43,7 @@ Partial Public NotInheritable Class MainForm
         x = SelectorHolder129.Selector
         ' The selection is set only after all year items are added, so it points into a filled
         ' list. Its value is the integer from the date helper minus a configured offset.
-        Call SharedHolder044.Invoke(Me.CategoryComboBox, DateToInt.Invoke(SentinelHolder018.Execute()) - IntConstantProvider.GetValue(6468))
+        Call SelectedIndexWriter.Invoke(Me.CategoryComboBox, MonthReader.Invoke(NowReader.Invoke()) - IntConstantProvider.GetValue(6468))
     End Sub
     ''' <summary>
     ''' Restores saved report options from the settings database into the form controls.
@@ -59,17 +59,17 @@ Partial Public NotInheritable Class MainForm
                 End If
 
                 Dim query As String = ResourceStrings.GetString(13372)
-                Using command As SQLiteCommand = Wrapper.Execute(query, connection)
+                Using command As SQLiteCommand = CommandFactory.Run(query, connection)
                     Using reader As SQLiteDataReader = ProtectedInstanceHolder042.Invoke(command)
                         ' Only this one check guards the assignments; when it fails, every control
                         ' keeps the value it already had.
                         If SentinelHolder102.Invoke(reader) Then
-                            SharedHolder044.Invoke(Me.PageComboBox, SentinelHolder041.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13429)))))
-                            SharedHolder044.Invoke(Me.StatusComboBox, SentinelHolder041.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13448)))))
-                            Decoder.Invoke(Me.ActiveCheckBox, SharedHolder095.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13471)))))
-                            Decoder.Invoke(Me.IncludeCheckBox, SharedHolder095.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13490)))))
-                            Decoder.Invoke(Me.PrintReceiptCheckBox, SharedHolder095.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13509)))))
-                            SharedHolder044.Invoke(Me.CategoryComboBox, SentinelHolder041.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13534)))))
+                            SelectedIndexWriter.Invoke(Me.PageComboBox, IntegerConverter.Invoke(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13429)))))
+                            SelectedIndexWriter.Invoke(Me.StatusComboBox, IntegerConverter.Invoke(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13448)))))
+                            CheckedWriter.Invoke(Me.ActiveCheckBox, BooleanConverter.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13471)))))
+                            CheckedWriter.Invoke(Me.IncludeCheckBox, BooleanConverter.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13490)))))
+                            CheckedWriter.Invoke(Me.PrintReceiptCheckBox, BooleanConverter.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13509)))))
+                            SelectedIndexWriter.Invoke(Me.CategoryComboBox, IntegerConverter.Invoke(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13534)))))
                             ProtectedInstanceHolder079.Invoke(Me.SearchTextBox2, SentinelHolder059.Invoke(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13549))))
                         End If
                     End Using
@@ -92,21 +92,21 @@ Partial Public NotInheritable Class MainForm
         Dim cQuery As String = String.Empty
         cQuery = ResourceStrings.GetString(13573)
         Using connection As SQLiteConnection = ConnectionFactory.Run(SqliteDatabase.OpenConnection(SqliteDatabase.DatabasePath))
-            Using cmd As SQLiteCommand = Wrapper.Execute(cQuery, connection)
+            Using cmd As SQLiteCommand = CommandFactory.Run(cQuery, connection)
                 Dim cParam As SQLiteParameterCollection = ProtectedInstanceHolder099.Invoke(cmd)
 
                 ' This first parameter is bound to a constant, not to a control, so it is the same
                 ' on every save.
                 Dim param As SQLiteParameter = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(13995), IntConstantProvider.GetValue(6496))
 
-                Call ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14012), SharedHolder008.Invoke(Me.PageComboBox))
-                Call ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14033), SharedHolder008.Invoke(Me.StatusComboBox))
+                Call ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14012), SelectedIndexReader.Invoke(Me.PageComboBox))
+                Call ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14033), SelectedIndexReader.Invoke(Me.StatusComboBox))
                 ' Each checkbox is stored as one of two integer constants. LoadReportData turns
                 ' the stored value back into a checkbox state.
-                param = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14058), If(BoolConverter.Invoke(Me.ActiveCheckBox), IntConstantProvider.GetValue(6504), IntConstantProvider.GetValue(6500)))
-                param = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14079), If(BoolConverter.Invoke(Me.IncludeCheckBox), IntConstantProvider.GetValue(6512), IntConstantProvider.GetValue(6508)))
-                param = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14100), If(BoolConverter.Invoke(Me.PrintReceiptCheckBox), IntConstantProvider.GetValue(6520), IntConstantProvider.GetValue(6516)))
-                param = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14127), SharedHolder008.Invoke(Me.CategoryComboBox))
+                param = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14058), If(CheckedReader.Invoke(Me.ActiveCheckBox), IntConstantProvider.GetValue(6504), IntConstantProvider.GetValue(6500)))
+                param = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14079), If(CheckedReader.Invoke(Me.IncludeCheckBox), IntConstantProvider.GetValue(6512), IntConstantProvider.GetValue(6508)))
+                param = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14100), If(CheckedReader.Invoke(Me.PrintReceiptCheckBox), IntConstantProvider.GetValue(6520), IntConstantProvider.GetValue(6516)))
+                param = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14127), SelectedIndexReader.Invoke(Me.CategoryComboBox))
                 Call ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14144), Parser.Invoke(ExportHelper07.Invoke(Me.SearchTextBox2)))
 
 
@@ -127,11 +127,11 @@ Partial Public NotInheritable Class MainForm
     Private Sub SetupToolbar()
 
         ' One default tool is removed before the three custom buttons are inserted.
-        ToolItemRemover.Invoke(ToolsAccessor.Invoke(ExportHelper68.Invoke(SharedHolder012.Invoke(Me.ReportViewer))), IntConstantProvider.GetValue(6532))
+        ToolItemRemover.Invoke(ToolsAccessor.Invoke(ToolStripAccessor.Invoke(ViewerToolbarAccessor.Invoke(Me.ReportViewer))), IntConstantProvider.GetValue(6532))
 
         Dim cPrint As Windows.Forms.ToolStripButton
         Dim cPdf As Windows.Forms.ToolStripButton = InstanceHolder130.Execute(ResourceStrings.GetString(14159))
-        Dim toolIndex As Integer = Slicer.Invoke(ToolsAccessor.Invoke(ExportHelper68.Invoke(SharedHolder012.Invoke(Me.ReportViewer))), cPdf)
+        Dim toolIndex As Integer = ToolItemAdder.Invoke(ToolsAccessor.Invoke(ToolStripAccessor.Invoke(ViewerToolbarAccessor.Invoke(Me.ReportViewer))), cPdf)
         Dim eXport As Windows.Forms.ToolStripButton
         Dim viwer As DataDynamics.ActiveReports.Viewer.Viewer
 
@@ -146,7 +146,7 @@ Partial Public NotInheritable Class MainForm
         SharedHolder086.Invoke(cPdf, New EventHandler(AddressOf Me.ExportToPdf))
 
         eXport = InstanceHolder130.Execute(ResourceStrings.GetString(14211))
-        Call Slicer.Invoke(ToolsAccessor.Invoke(ExportHelper68.Invoke(SharedHolder012.Invoke(Me.ReportViewer))), eXport)
+        Call ToolItemAdder.Invoke(ToolsAccessor.Invoke(ToolStripAccessor.Invoke(ViewerToolbarAccessor.Invoke(Me.ReportViewer))), eXport)
         If SharedHolder131.Execute(StringConcat.Execute(SqliteDatabase.ConnectionTag, ResourceStrings.GetString(14240))) = True Then
             Call SentinelHolder058.Invoke(eXport, PrintHelper31.Execute(StringConcat.Execute(SqliteDatabase.ConnectionTag, ResourceStrings.GetString(14240))))
         End If
@@ -155,7 +155,7 @@ Partial Public NotInheritable Class MainForm
         ' The enabled state comes from a constant compared with zero, not from the data.
         ButtonStateSetter.Invoke(eXport, IntConstantProvider.GetValue(6536) <> 0)
         cPrint = InstanceHolder130.Execute(ResourceStrings.GetString(14263))
-        toolIndex = Slicer.Invoke(ToolsAccessor.Invoke(ExportHelper68.Invoke(SharedHolder012.Invoke(Me.ReportViewer))), cPrint)
+        toolIndex = ToolItemAdder.Invoke(ToolsAccessor.Invoke(ToolStripAccessor.Invoke(ViewerToolbarAccessor.Invoke(Me.ReportViewer))), cPrint)
         If SharedHolder131.Execute(StringConcat.Execute(SqliteDatabase.ConnectionTag, ResourceStrings.GetString(14292))) = True Then
             Call SentinelHolder058.Invoke(cPrint, PrintHelper31.Execute(StringConcat.Execute(SqliteDatabase.ConnectionTag, ResourceStrings.GetString(14292))))
         End If

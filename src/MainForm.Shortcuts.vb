@@ -27,7 +27,7 @@ Partial Public NotInheritable Class MainForm
         Dim result As Byte
         ' Or does not short-circuit, so both tests always run, and either one alone is enough to
         ' skip the delete.
-        Dim isEmpty As Boolean = Channel.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetValue(8104) Or LikeMatcher.Run(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetValue(8108) <> 0) = IntConstantProvider.GetValue(8112)
+        Dim isEmpty As Boolean = TextLengthReader.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetValue(8104) Or TextComparer.Invoke(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetValue(8108) <> 0) = IntConstantProvider.GetValue(8112)
         If isEmpty Then
         Else
             ' Settings are saved before the prompt, so they are kept even when the user declines.

@@ -14,7 +14,7 @@ Partial Public NotInheritable Class MainForm
     ''' nothing.
     ''' </summary>
     Private Sub SaveRowsToDatabase(ByVal table As DataTable)
-        Dim connectionString As String = MessageFormatter.Run(ResourceStrings.GetString(12018), IniUtilities.NormalizeText(SharedHolder120.Run()), ResourceStrings.GetString(12043))
+        Dim connectionString As String = StringConcat.Invoke(ResourceStrings.GetString(12018), IniUtilities.NormalizeText(SharedHolder120.Run()), ResourceStrings.GetString(12043))
         Using connection As SQLiteConnection = SentinelHolder091.Execute(connectionString)
             SharedHolder100.Invoke(connection)
 
@@ -22,7 +22,7 @@ Partial Public NotInheritable Class MainForm
             For Each row As DataRow In ProtectedInstanceHolder080.Invoke(table)
                 ' The command is created inside the loop, so each row starts with a fresh
                 ' parameter set and the same SQL text.
-                Using command As SQLiteCommand = Wrapper.Run(sql, connection)
+                Using command As SQLiteCommand = CommandFactory.Run(sql, connection)
                     ' Twelve parameters, each paired with one row column. Adding, removing or
                     ' reordering a pair here must match the placeholders in the SQL text.
                     ParameterAdder.Invoke(ProtectedInstanceHolder099.Invoke(command), ResourceStrings.GetString(5249), ProtectedInstanceHolder003.Invoke(row, ResourceStrings.GetString(10677)))
@@ -47,25 +47,25 @@ Partial Public NotInheritable Class MainForm
     ''' Adds a Sum total and a Sum group summary to each of two columns found by field name.
     ''' </summary>
     Public Sub ConfigureGroupSummaries()
-        ViewInvoker.Invoke(ResultsGridView)
-        SentinelHolder022.Invoke(SharedHolder009.Invoke(ResultsGridView))
-        ViewOptionFlagSetter.Invoke(ViewOptionsAccessor.Invoke(ResultsGridView), True)
+        GroupsExpander.Invoke(ResultsGridView)
+        ColumnsClearer.Invoke(GroupSummaryAccessor.Invoke(ResultsGridView))
+        ShowFooterSetter.Invoke(ViewOptionsAccessor.Invoke(ResultsGridView), True)
         ' Group footers stay visible even for collapsed groups, so the group sums always show.
-        ExportHelper28.Invoke(ViewOptionsAccessor.Invoke(ResultsGridView), GroupFooterShowMode.VisibleAlways)
+        GroupFooterShowModeSetter.Invoke(ViewOptionsAccessor.Invoke(ResultsGridView), GroupFooterShowMode.VisibleAlways)
 
         Dim secondColumn As GridColumn
         Dim firstColumn As GridColumn = ColumnFactory.Run()
-        firstColumn = ColumnLookup.Invoke(ProtectedInstanceHolder105.Invoke(ResultsGridView), ResourceStrings.GetString(2924))
+        firstColumn = ColumnLookup.Invoke(ViewColumnsAccessor.Invoke(ResultsGridView), ResourceStrings.GetString(2924))
         SentinelHolder004.Invoke(SentinelHolder057.Invoke(firstColumn), DevExpress.Data.SummaryItemType.Sum)
-        Registry.Invoke(SentinelHolder057.Invoke(firstColumn), ResourceStrings.GetString(12728))
+        SummaryDisplayFormatSetter.Invoke(SentinelHolder057.Invoke(firstColumn), ResourceStrings.GetString(12728))
         ' The group summary is keyed to the same field as the column total above it, so both sum
         ' the same values.
-        Dim groupSummaryItem As GridGroupSummaryItem = GroupSummaryAdder.Invoke(SharedHolder009.Invoke(ResultsGridView), DevExpress.Data.SummaryItemType.Sum, ResourceStrings.GetString(2924))
+        Dim groupSummaryItem As GridGroupSummaryItem = GroupSummaryAdder.Invoke(GroupSummaryAccessor.Invoke(ResultsGridView), DevExpress.Data.SummaryItemType.Sum, ResourceStrings.GetString(2924))
         secondColumn = ColumnFactory.Run()
-        secondColumn = ColumnLookup.Invoke(ProtectedInstanceHolder105.Invoke(ResultsGridView), ResourceStrings.GetString(3057))
+        secondColumn = ColumnLookup.Invoke(ViewColumnsAccessor.Invoke(ResultsGridView), ResourceStrings.GetString(3057))
         SentinelHolder004.Invoke(SentinelHolder057.Invoke(secondColumn), DevExpress.Data.SummaryItemType.Sum)
-        Registry.Invoke(SentinelHolder057.Invoke(secondColumn), ResourceStrings.GetString(12765))
-        GroupSummaryAdder.Invoke(SharedHolder009.Invoke(ResultsGridView), DevExpress.Data.SummaryItemType.Sum, ResourceStrings.GetString(3057))
+        SummaryDisplayFormatSetter.Invoke(SentinelHolder057.Invoke(secondColumn), ResourceStrings.GetString(12765))
+        GroupSummaryAdder.Invoke(GroupSummaryAccessor.Invoke(ResultsGridView), DevExpress.Data.SummaryItemType.Sum, ResourceStrings.GetString(3057))
     End Sub
 
     Private Sub HandleKeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
@@ -85,7 +85,7 @@ Partial Public NotInheritable Class MainForm
         If answer = DialogResult.OK Then
             ' Or does not short-circuit in Visual Basic, so both checks on the input control
             ' always run.
-            If Channel.Invoke(ExportHelper07.Invoke(FilterTextBox)) Or Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)) = ResourceStrings.GetString(3310) Then
+            If TextLengthReader.Invoke(ExportHelper07.Invoke(FilterTextBox)) Or Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)) = ResourceStrings.GetString(3310) Then
                 SaveSettings()
             End If
             ProtectedInstanceHolder094.Invoke(Me)
@@ -119,22 +119,22 @@ Partial Public NotInheritable Class MainForm
     Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs)
         ' The arguments follow the Font constructor order: family, size, style, unit and character
         ' set.
-        PrintHelper22.Run(Merger.Run(ResourceStrings.GetString(821), IntConstantProvider.GetSingle(6424), FontStyle.Bold, GraphicsUnit.Point, CType(163, Byte)))
-        SentinelHolder013.Invoke(Me, MessageFormatter.Run(ResourceStrings.GetString(12906), TextSlicer.Invoke(InstanceHolder012.Run(), 10, 11), ResourceStrings.GetString(13027)))
-        SentinelHolder008.Invoke(HeaderLabel, Archive.Run())
+        PrintHelper22.Run(FontFactory.Create(ResourceStrings.GetString(821), IntConstantProvider.GetSingle(6424), FontStyle.Bold, GraphicsUnit.Point, CType(163, Byte)))
+        SentinelHolder013.Invoke(Me, StringConcat.Invoke(ResourceStrings.GetString(12906), TextSlicer.Invoke(InstanceHolder012.Run(), 10, 11), ResourceStrings.GetString(13027)))
+        ControlTextSetter.Invoke(HeaderLabel, ProductNameReader.Run())
         ExportHelper58.Invoke(Me, FormWindowState.Maximized)
 
         ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(PageComboBox), ResourceStrings.GetString(13064))
         ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(PageComboBox), ResourceStrings.GetString(13101))
         ' The selected index must fall within the two items added just above.
-        SharedHolder044.Invoke(PageComboBox, IntConstantProvider.GetInt32(6452))
+        SelectedIndexWriter.Invoke(PageComboBox, IntConstantProvider.GetInt32(6452))
 
         ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(StatusComboBox), ResourceStrings.GetString(13158))
         ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(StatusComboBox), ResourceStrings.GetString(13163))
         ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(StatusComboBox), ResourceStrings.GetString(13172))
         ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(StatusComboBox), ResourceStrings.GetString(13181))
         ' The selected index must fall within the four items added above.
-        SharedHolder044.Invoke(StatusComboBox, IntConstantProvider.GetInt32(6456))
+        SelectedIndexWriter.Invoke(StatusComboBox, IntConstantProvider.GetInt32(6456))
         InitializeData()
         SetupToolbar()
     End Sub

@@ -1,8 +1,3 @@
-Friend NotInheritable Class PrintHelper02
-    Friend Shared Function Invoke(value As Object) As Date
-        Return CDate(value)
-    End Function
-End Class
 Friend NotInheritable Class PrintHelper03
     Friend Shared Function Run() As Color
         Return Color.LightYellow
@@ -19,11 +14,6 @@ End Class
 Friend NotInheritable Class PrintHelper05
     Friend Shared Function Invoke() As Date
         Return Date.Today
-    End Function
-End Class
-Friend NotInheritable Class PrintHelper06
-    Friend Shared Function Run(value As String) As Long
-        Return CLng(value)
     End Function
 End Class
 Friend NotInheritable Class PrintHelper09

@@ -4,11 +4,6 @@ Friend NotInheritable Class ProtectedInstanceHolder003
     End Function
 End Class
 
-Friend NotInheritable Class ProtectedInstanceHolder009
-    Friend Shared Function Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView) As DevExpress.XtraGrid.Views.Grid.GridViewAppearances
-        Return view.Appearance
-    End Function
-End Class
 
 Friend NotInheritable Class ProtectedInstanceHolder011
     Friend Shared Function Invoke(settings As DataDynamics.ActiveReports.PageSettings) As DataDynamics.ActiveReports.Margins
@@ -43,17 +38,7 @@ Friend NotInheritable Class ProtectedInstanceHolder042
     End Function
 End Class
 
-Friend NotInheritable Class ProtectedInstanceHolder046
-    Friend Shared Function Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView) As Object
-        Return view.DataSource
-    End Function
-End Class
 
-Friend NotInheritable Class ProtectedInstanceHolder052
-    Friend Shared Sub Invoke(options As DevExpress.XtraGrid.Views.Grid.GridOptionsView, value As Boolean)
-        options.ShowGroupPanel = value
-    End Sub
-End Class
 
 Friend NotInheritable Class ProtectedInstanceHolder060
     Friend Shared Function Invoke(report As DataDynamics.ActiveReports.ActiveReport) As DataDynamics.ActiveReports.Document.Document
@@ -103,11 +88,6 @@ Friend NotInheritable Class ProtectedInstanceHolder080
     End Function
 End Class
 
-Friend NotInheritable Class ProtectedInstanceHolder082
-    Friend Shared Sub Invoke(appearance As DevExpress.Utils.AppearanceObject, value As Font)
-        appearance.Font = value
-    End Sub
-End Class
 
 Friend NotInheritable Class ProtectedInstanceHolder085
     Friend Shared Sub Invoke(dialog As FileDialog, value As String)
@@ -139,11 +119,6 @@ Friend NotInheritable Class ProtectedInstanceHolder099
     End Function
 End Class
 
-Friend NotInheritable Class ProtectedInstanceHolder105
-    Friend Shared Function Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView) As DevExpress.XtraGrid.Columns.GridColumnCollection
-        Return view.Columns
-    End Function
-End Class
 
 Friend NotInheritable Class ProtectedInstanceHolder106
     Friend Shared Sub Invoke(options As DevExpress.Utils.TextOptions, value As DevExpress.Utils.HorzAlignment)

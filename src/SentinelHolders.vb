@@ -8,16 +8,6 @@ Friend NotInheritable Class SentinelHolder004
         item.SummaryType = value
     End Sub
 End Class
-Friend NotInheritable Class SentinelHolder005
-    Friend Shared Sub Invoke(grid As DevExpress.XtraGrid.GridControl, filePath As String)
-        grid.ExportToXlsx(filePath)
-    End Sub
-End Class
-Friend NotInheritable Class SentinelHolder008
-    Friend Shared Sub Invoke(target As Control, value As String)
-        target.Text = value
-    End Sub
-End Class
 Friend NotInheritable Class SentinelHolder010
     Friend Shared Function Invoke(column As DevExpress.XtraGrid.Columns.GridColumn) As DevExpress.XtraGrid.Columns.OptionsColumn
         Return column.OptionsColumn
@@ -33,20 +23,10 @@ Friend NotInheritable Class SentinelHolder013
         form.Text = value
     End Sub
 End Class
-Friend NotInheritable Class SentinelHolder018
-    Friend Shared Function Execute() As Date
-        Return Date.Now
-    End Function
-End Class
 Friend NotInheritable Class SentinelHolder020
     Friend Shared Function Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView) As Boolean
         Return view.Focus()
     End Function
-End Class
-Friend NotInheritable Class SentinelHolder022
-    Friend Shared Sub Invoke(items As CollectionBase)
-        items.Clear()
-    End Sub
 End Class
 Friend NotInheritable Class SentinelHolder026
     Friend Shared Function Invoke(enumerator As IEnumerator) As Boolean
@@ -71,11 +51,6 @@ Friend NotInheritable Class SentinelHolder031
         Return column.AppearanceCell
     End Function
 End Class
-Friend NotInheritable Class SentinelHolder033
-    Friend Shared Function Invoke(appearance As DevExpress.Utils.AppearanceObject) As Font
-        Return appearance.Font
-    End Function
-End Class
 Friend NotInheritable Class SentinelHolder035
     ''' <summary>
     ''' A string of the given number of spaces.
@@ -84,29 +59,14 @@ Friend NotInheritable Class SentinelHolder035
         Return Space(count)
     End Function
 End Class
-Friend NotInheritable Class SentinelHolder036
-    Friend Shared Sub Invoke(options As DevExpress.XtraGrid.Views.Grid.GridOptionsBehavior, value As Boolean)
-        options.ReadOnly = value
-    End Sub
-End Class
 Friend NotInheritable Class SentinelHolder037
     Friend Shared Sub Invoke(options As DevExpress.XtraGrid.Views.Grid.GridOptionsSelection, value As Boolean)
         options.MultiSelect = value
     End Sub
 End Class
-Friend NotInheritable Class SentinelHolder041
-    Friend Shared Function Execute(value As Object) As Integer
-        Return CInt(value)
-    End Function
-End Class
 Friend NotInheritable Class SentinelHolder046
     Friend Shared Sub Execute(columns As DataColumnCollection, columnName As String, type As Type)
         columns.Add(columnName, type)
-    End Sub
-End Class
-Friend NotInheritable Class SentinelHolder048
-    Friend Shared Sub Invoke(options As DevExpress.XtraGrid.Views.Grid.GridOptionsBehavior, value As Integer)
-        options.EditorShowMode = CType(value, DevExpress.Utils.EditorShowMode)
     End Sub
 End Class
 Friend NotInheritable Class SentinelHolder049
@@ -166,20 +126,6 @@ Friend NotInheritable Class SentinelHolder069
     Friend Shared Function Run() As Color
         Return Color.Black
     End Function
-End Class
-Friend NotInheritable Class SentinelHolder071
-    ''' <summary>
-    ''' Moves the control to the given left edge, in inches.
-    ''' </summary>
-    Friend Shared Sub Invoke(control As DataDynamics.ActiveReports.ARControl, value As Single)
-        control.Left = value
-    End Sub
-    Friend Shared Sub Execute(control As DataDynamics.ActiveReports.ARControl, value As Single)
-        Invoke(control, value)
-    End Sub
-    Friend Shared Sub Apply(control As DataDynamics.ActiveReports.ARControl, value As Single)
-        Invoke(control, value)
-    End Sub
 End Class
 Friend NotInheritable Class SentinelHolder078
     Friend Shared Function Invoke(document As DataDynamics.ActiveReports.Document.Document) As DataDynamics.ActiveReports.Document.PagesCollection

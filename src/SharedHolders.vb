@@ -14,24 +14,9 @@ Friend NotInheritable Class SharedHolder006
         e.SuppressKeyPress = value
     End Sub
 End Class
-Friend NotInheritable Class SharedHolder008
-    Friend Shared Function Invoke(box As ComboBox) As Integer
-        Return box.SelectedIndex
-    End Function
-End Class
-Friend NotInheritable Class SharedHolder009
-    Friend Shared Function Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView) As DevExpress.XtraGrid.GridGroupSummaryItemCollection
-        Return view.GroupSummary
-    End Function
-End Class
 Friend NotInheritable Class SharedHolder011
     Friend Shared Function Invoke(table As Hashtable) As Integer
         Return table.Count
-    End Function
-End Class
-Friend NotInheritable Class SharedHolder012
-    Friend Shared Function Invoke(viewer As DataDynamics.ActiveReports.Viewer.Viewer) As DataDynamics.ActiveReports.Viewer.Viewer.ViewerToolbar
-        Return viewer.Toolbar
     End Function
 End Class
 Friend NotInheritable Class SharedHolder015
@@ -60,20 +45,6 @@ Friend NotInheritable Class SharedHolder028
         Microsoft.VisualBasic.CompilerServices.ProjectData.ClearProjectError()
     End Sub
 End Class
-Friend NotInheritable Class SharedHolder032
-    Friend Shared Function Invoke(appearance As DevExpress.XtraGrid.Views.Grid.GridViewAppearances) As DevExpress.Utils.AppearanceObject
-        Return appearance.OddRow
-    End Function
-End Class
-Friend NotInheritable Class SharedHolder033
-    ''' <summary>
-    ''' Row handle of the first row whose fieldName cell equals value, or a negative handle when
-    ''' none does.
-    ''' </summary>
-    Friend Shared Function Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView, fieldName As String, value As Object, completed As DevExpress.Data.OperationCompleted()) As Integer
-        Return view.LocateByValue(fieldName, value, completed)
-    End Function
-End Class
 Friend NotInheritable Class SharedHolder035
     Friend Shared Function Invoke() As Date
         Return Now
@@ -92,14 +63,6 @@ Friend NotInheritable Class SharedHolder039
         row.ItemArray = values
     End Sub
 End Class
-Friend NotInheritable Class SharedHolder044
-    Friend Shared Sub Invoke(box As ComboBox, index As Integer)
-        box.SelectedIndex = index
-    End Sub
-    Friend Shared Sub Execute(box As ComboBox, index As Integer)
-        box.SelectedIndex = index
-    End Sub
-End Class
 Friend NotInheritable Class SharedHolder047
     Friend Shared Function Invoke(grid As DevExpress.XtraGrid.GridControl) As DevExpress.XtraGrid.Views.Base.BaseView
         Return grid.MainView
@@ -109,14 +72,6 @@ Friend NotInheritable Class SharedHolder049
     Friend Shared Sub Invoke(options As DevExpress.XtraGrid.Views.Grid.GridOptionsView, value As Boolean)
         options.ShowIndicator = value
     End Sub
-End Class
-Friend NotInheritable Class SharedHolder051
-    Friend Shared Function Apply(view As DevExpress.XtraGrid.Views.Grid.GridView, rowHandle As Integer, fieldName As String) As Object
-        Return view.GetRowCellValue(rowHandle, fieldName)
-    End Function
-    Friend Shared Function ReadField(view As DevExpress.XtraGrid.Views.Grid.GridView, rowHandle As Integer, fieldName As String) As Object
-        Return view.GetRowCellValue(rowHandle, fieldName)
-    End Function
 End Class
 Friend NotInheritable Class SharedHolder053
     Friend Shared Sub Invoke(document As DataDynamics.ActiveReports.Document.Document)
@@ -133,11 +88,6 @@ Friend NotInheritable Class SharedHolder061
         Return rows.Add(values)
     End Function
 End Class
-Friend NotInheritable Class SharedHolder065
-    Friend Shared Function Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView) As Integer
-        Return view.RowCount
-    End Function
-End Class
 Friend NotInheritable Class SharedHolder067
     Friend Shared Function Invoke(value As Date, style As String) As String
         Return Format(value, style)
@@ -152,11 +102,6 @@ Friend NotInheritable Class SharedHolder076
     Friend Shared Function Create() As Cursor
         Return Cursors.Hand
     End Function
-End Class
-Friend NotInheritable Class SharedHolder077
-    Friend Shared Sub Invoke(margins As DataDynamics.ActiveReports.Margins, value As Single)
-        margins.Top = value
-    End Sub
 End Class
 Friend NotInheritable Class SharedHolder080
     Friend Shared Sub Invoke(options As DevExpress.XtraGrid.Views.Grid.GridOptionsView, value As Boolean)
@@ -205,11 +150,6 @@ End Class
 Friend NotInheritable Class SharedHolder090
     Friend Shared Function Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView) As DevExpress.XtraGrid.Views.Grid.GridOptionsBehavior
         Return view.OptionsBehavior
-    End Function
-End Class
-Friend NotInheritable Class SharedHolder095
-    Friend Shared Function Execute(value As Object) As Boolean
-        Return CBool(value)
     End Function
 End Class
 Friend NotInheritable Class SharedHolder100
@@ -264,16 +204,6 @@ Friend NotInheritable Class SharedHolder120
         Return Application.StartupPath
     End Function
 End Class
-Friend NotInheritable Class SharedHolder124
-    Friend Shared Sub Invoke(viewer As DataDynamics.ActiveReports.Viewer.ReportViewer, zoom As Single)
-        viewer.Zoom = zoom
-    End Sub
-End Class
-Friend NotInheritable Class SharedHolder125
-    Friend Shared Function Invoke(form As Form) As DialogResult
-        Return form.ShowDialog()
-    End Function
-End Class
 Friend NotInheritable Class SharedHolder126
     Friend Shared Sub Invoke(settings As DataDynamics.ActiveReports.PageSettings, value As Integer)
         settings.Orientation = CType(value, DataDynamics.ActiveReports.Document.PageOrientation)
@@ -286,11 +216,6 @@ Friend NotInheritable Class SharedHolder131
 End Class
 Friend NotInheritable Class SharedHolder132
     Friend Shared Columns As DataColumnCollection
-End Class
-Friend NotInheritable Class SharedHolder136
-    Friend Shared Sub Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView)
-        view.EndUpdate()
-    End Sub
 End Class
 Friend NotInheritable Class SharedHolder139
     Friend Shared Function Invoke(page As DataDynamics.ActiveReports.Document.Page) As Single
