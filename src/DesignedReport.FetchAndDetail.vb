@@ -6,7 +6,7 @@ Partial Public NotInheritable Class DesignedReport
         ' Portrait is set first so that only receipt type 1 switches to landscape; any other type
         ' keeps portrait with the default paper and margins.
         pageSetup.Orientation = DataDynamics.ActiveReports.Document.PageOrientation.Portrait
-        Select Case CInt(My.Forms.MainForm.PageComboBox.SelectedIndex)
+        Select Case CInt(My.Forms.MainForm.PaperSizeComboBox.SelectedIndex)
             Case 0
                 pageSetup.Margins.Left = 0.6
                 pageSetup.Margins.Right = 0.8

@@ -26,14 +26,14 @@ Partial Public NotInheritable Class DesignedReport
         ExportHelper81.Execute(Ngay, TextTrimmer.Invoke(My.Forms.MainForm.StartDatePicker.Text))
         ' The test reads Remark but the text shown comes from RemarkText, so a change to
         ' either field affects this branch.
-        If If(TextComparer.Invoke(ExportHelper07.Invoke(My.Forms.MainForm.CategoryComboBox), "", IntConstantProvider.GetInt32(16408) <> 0) = IntConstantProvider.GetInt32(16412), 1, 0) = IntConstantProvider.GetInt32(16416) Then
-            ExportHelper81.Execute(Thang, RightTrimmer.Invoke(My.Forms.MainForm.CategoryComboBox.Text))
+        If If(TextComparer.Invoke(ExportHelper07.Invoke(My.Forms.MainForm.MonthComboBox), "", IntConstantProvider.GetInt32(16408) <> 0) = IntConstantProvider.GetInt32(16412), 1, 0) = IntConstantProvider.GetInt32(16416) Then
+            ExportHelper81.Execute(Thang, RightTrimmer.Invoke(My.Forms.MainForm.MonthComboBox.Text))
         Else
             ExportHelper81.Execute(Thang, "")
         End If
     End Sub
 
-    Private Sub DetailFormat(ByVal sender As Object, ByVal e As EventArgs) Handles PageFooter.Format
+    Private Sub PageFooterFormat(ByVal sender As Object, ByVal e As EventArgs) Handles PageFooter.Format
         ' The figures and the words are built from _runningTotal as it stands when the page
         ' footer is formatted.
         ExportHelper81.Execute(NgayGiaoBaoTruoc3, FormatHelper.Invoke(_runningTotal, ResourceStrings.GetString(11139)))

@@ -98,7 +98,7 @@ Partial Public NotInheritable Class EntryForm
                 ' The typed name is bound as @name, joined into the query's quoted text, so a quote
                 ' in it stays part of the name.
                 SqliteDatabase.PendingText = StringConcat.Invoke(ResourceStrings.GetString(3356), "' || @name || '", ResourceStrings.GetString(3516))
-                condition = SqliteDatabase.ScalarBool(SqliteDatabase.PendingText, LeftTrimmer.Run(ExportHelper07.Invoke(txtConsumerName)))
+                condition = SqliteDatabase.RecordExists(SqliteDatabase.PendingText, LeftTrimmer.Run(ExportHelper07.Invoke(txtConsumerName)))
                 If condition Then
                     MessageBoxes.Run(ResourceStrings.GetString(3519), ResourceStrings.GetString(3322), CType(IntConstantProvider.GetValue(2492), MessageBoxButtons), CType(IntConstantProvider.GetValue(2496), MessageBoxIcon))
                     ExportHelper18.Invoke(txtConsumerName)

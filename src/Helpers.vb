@@ -593,7 +593,7 @@ Friend NotInheritable Class MessageBoxPresenter
     End Function
 End Class
 ''' <summary>
-''' The date's month: the position in the twelve-item list of MainForm and the day index that
+''' The date's month: the position in the twelve-item list of MainForm and the month index that
 ''' LoadSettings keeps, each less its offset.
 ''' </summary>
 Friend NotInheritable Class MonthReader

@@ -296,7 +296,7 @@ Module IniUtilities
 
 #End Region
 
-    Public Function GetDayOfWeekIndex() As Byte
+    Public Function GetMonthIndex() As Byte
         Dim DayValue As Integer
         Dim Today As Date = PrintHelper05.Invoke()
         DayValue = MonthReader.Invoke(Today)
@@ -304,7 +304,7 @@ Module IniUtilities
         Return CByte(DayValue - IntConstantProvider.GetInt(11620))
     End Function
 
-    Public Function GetCurrentDateText() As String
+    Public Function GetCurrentYearText() As String
         Dim Result As String
         Dim DayNumber, Offset As Integer
         Try

@@ -12,7 +12,7 @@ Partial Public NotInheritable Class InventoryReport
         SharedHolder126.Invoke(c, IntConstantProvider.GetInt32(14604))
         ' Only selector values 0 and 1 have their own margin, paper and orientation settings. Any
         ' other value keeps just the setting made above.
-        Select Case SelectedIndexReader.Invoke(My.Forms.MainForm.PageComboBox)
+        Select Case SelectedIndexReader.Invoke(My.Forms.MainForm.PaperSizeComboBox)
             Case 0
                 TopMarginSetter.Invoke(ProtectedInstanceHolder011.Invoke(c), CmToInchConverter.Invoke(IntConstantProvider.GetNumber(14608)))
                 BottomMarginSetter.Invoke(ProtectedInstanceHolder011.Invoke(c), IntConstantProvider.GetNumber(14612))

@@ -5,12 +5,12 @@ Partial Public NotInheritable Class MainForm
     Friend WithEvents ExportItem2 As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents RefreshItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents ClearItem As DevComponents.DotNetBar.ButtonItem
-    Friend WithEvents CategoryComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents MonthComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents CategoryLabel As System.Windows.Forms.Label
     Friend WithEvents SettingsItem As DevComponents.DotNetBar.ButtonItem
     Friend WithEvents StartDatePicker As System.Windows.Forms.DateTimePicker
     Friend WithEvents StartDateLabel As System.Windows.Forms.Label
-    Friend WithEvents StatusComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents TabAlignmentComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents StatusLabel As System.Windows.Forms.Label
     Friend WithEvents IncludeCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents SearchButton2 As System.Windows.Forms.Button

@@ -44,11 +44,11 @@ Partial Public NotInheritable Class MainForm
                 If dialog.ShowDialog() = IntConstantProvider.GetValue(6552) Then
                     ' This runs before the path fields are switched to the new file, so
                     ' SaveSettings still sees the current database path.
-                    flag = If(FilterTextBox.Text.Length = IntConstantProvider.GetValue(6556), 1, 0) = IntConstantProvider.GetValue(6560) Or If(String.Compare(FilterTextBox.Text.Trim(), "", IntConstantProvider.GetValue(6564) <> 0) = IntConstantProvider.GetValue(6568), 1, 0) = IntConstantProvider.GetValue(6572)
+                    flag = If(DatabasePathTextBox.Text.Length = IntConstantProvider.GetValue(6556), 1, 0) = IntConstantProvider.GetValue(6560) Or If(String.Compare(DatabasePathTextBox.Text.Trim(), "", IntConstantProvider.GetValue(6564) <> 0) = IntConstantProvider.GetValue(6568), 1, 0) = IntConstantProvider.GetValue(6572)
                     If flag Then SaveSettings()
                     ' A match here warns and returns before the path changes or any file is
                     ' deleted.
-                    flag = String.Compare(dialog.FileName, FilterTextBox.Text, IntConstantProvider.GetValue(6576) <> 0) = IntConstantProvider.GetValue(6580)
+                    flag = String.Compare(dialog.FileName, DatabasePathTextBox.Text, IntConstantProvider.GetValue(6576) <> 0) = IntConstantProvider.GetValue(6580)
                     If flag Then
                         Dim warningResult As DialogResult = MessageBox.Show(ResourceStrings.GetString(14594) & Path.GetFileName(dialog.FileName) & ResourceStrings.GetString(14647), ResourceStrings.GetString(3322), CType(IntConstantProvider.GetValue(6584), MessageBoxButtons), CType(IntConstantProvider.GetValue(6588), MessageBoxIcon))
                         Return
@@ -56,7 +56,7 @@ Partial Public NotInheritable Class MainForm
                     ' From here on a failure is only reported by the catch below, and the path
                     ' stays on the new file.
                     SqliteDatabase.DatabasePath = dialog.FileName
-                    FilterTextBox.Text = dialog.FileName
+                    DatabasePathTextBox.Text = dialog.FileName
                     flag = File.Exists(SqliteDatabase.DatabasePath)
                     ' The existing file is removed without a further prompt beyond the save
                     ' dialog's own overwrite check.
@@ -75,7 +75,7 @@ Partial Public NotInheritable Class MainForm
                     ConfigureControls()
                     SaveRecord(SqliteDatabase.DatabasePath)
                     LoadReportData()
-                    TabHost.SelectedTab = ReportTab
+                    TabHost.SelectedTab = RecordsTab
                     ResetSessions()
                     ' The setup form is modal, so the confirmation appears only after it
                     ' closes.
@@ -100,12 +100,12 @@ Partial Public NotInheritable Class MainForm
                 dialog.Title = ResourceStrings.GetString(14535)
                 dialog.FileName = ResourceStrings.GetString(14762)
                 If dialog.ShowDialog() = IntConstantProvider.GetValue(6620) Then
-                    flag = If(FilterTextBox.Text.Length = IntConstantProvider.GetValue(6624), 1, 0) = IntConstantProvider.GetValue(6628) Or If(String.Compare(FilterTextBox.Text.Trim(), "", IntConstantProvider.GetValue(6632) <> 0) = IntConstantProvider.GetValue(6636), 1, 0) = IntConstantProvider.GetValue(6640)
+                    flag = If(DatabasePathTextBox.Text.Length = IntConstantProvider.GetValue(6624), 1, 0) = IntConstantProvider.GetValue(6628) Or If(String.Compare(DatabasePathTextBox.Text.Trim(), "", IntConstantProvider.GetValue(6632) <> 0) = IntConstantProvider.GetValue(6636), 1, 0) = IntConstantProvider.GetValue(6640)
                     If flag Then
                         SaveSettings()
                     End If
                     SqliteDatabase.DatabasePath = dialog.FileName
-                    FilterTextBox.Text = dialog.FileName
+                    DatabasePathTextBox.Text = dialog.FileName
                     flag = File.Exists(SqliteDatabase.DatabasePath)
                     If flag Then File.Delete(SqliteDatabase.DatabasePath)
                     SQLiteConnection.CreateFile(SqliteDatabase.DatabasePath)
@@ -118,7 +118,7 @@ Partial Public NotInheritable Class MainForm
                     ConfigureControls()
                     SaveRecord(SqliteDatabase.DatabasePath)
                     LoadReportData()
-                    TabHost.SelectedTab = ReportTab
+                    TabHost.SelectedTab = RecordsTab
                     ResetSessions()
                     Dim setupResult As DialogResult = My.Forms.BillingSettingsForm.ShowDialog()
                     Dim doneResult As DialogResult = MessageBox.Show(ResourceStrings.GetString(14686), ResourceStrings.GetString(14749), CType(IntConstantProvider.GetValue(6652), MessageBoxButtons), CType(IntConstantProvider.GetValue(6656), MessageBoxIcon))

@@ -14,15 +14,15 @@ Partial Public NotInheritable Class MainForm
     Friend WithEvents DateLabelItem As DevComponents.DotNetBar.LabelItem
     Friend WithEvents TitleLabelItem As DevComponents.DotNetBar.LabelItem
     Friend WithEvents FileLabel As System.Windows.Forms.Label
-    Friend WithEvents PageComboBox As System.Windows.Forms.ComboBox
+    Friend WithEvents PaperSizeComboBox As System.Windows.Forms.ComboBox
     Friend WithEvents PathLabel As System.Windows.Forms.Label
-    Friend WithEvents FilterTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents DatabasePathTextBox As System.Windows.Forms.TextBox
     Friend WithEvents TabHost As DevComponents.DotNetBar.SuperTabControl
     Friend WithEvents PreviewPanel As DevComponents.DotNetBar.SuperTabControlPanel
     Friend WithEvents PreviewTab As DevComponents.DotNetBar.SuperTabItem
-    Friend WithEvents SearchPanel As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents RecordsPanel As DevComponents.DotNetBar.SuperTabControlPanel
     Friend WithEvents ReportViewer As DataDynamics.ActiveReports.Viewer.Viewer
-    Friend WithEvents ReportTab As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents RecordsTab As DevComponents.DotNetBar.SuperTabItem
     Friend WithEvents PrinterLabelItem As DevComponents.DotNetBar.LabelItem
     Friend WithEvents ModeLabelItem As DevComponents.DotNetBar.LabelItem
     Friend WithEvents NoteLabel As System.Windows.Forms.Label
@@ -72,8 +72,8 @@ Partial Public NotInheritable Class MainForm
         Me.ToolBar = New DevComponents.DotNetBar.Bar()
         Me.PageInfoLabelItem = New DevComponents.DotNetBar.LabelItem()
         Me.TabHost = New DevComponents.DotNetBar.SuperTabControl()
-        Me.SearchPanel = New DevComponents.DotNetBar.SuperTabControlPanel()
-        Me.ReportTab = New DevComponents.DotNetBar.SuperTabItem()
+        Me.RecordsPanel = New DevComponents.DotNetBar.SuperTabControlPanel()
+        Me.RecordsTab = New DevComponents.DotNetBar.SuperTabItem()
         Me.PreviewPanel = New DevComponents.DotNetBar.SuperTabControlPanel()
         Me.PreviewTab = New DevComponents.DotNetBar.SuperTabItem()
         Me.ReportViewer = New DataDynamics.ActiveReports.Viewer.Viewer()
@@ -82,16 +82,16 @@ Partial Public NotInheritable Class MainForm
         Me.SummaryNavigator = New DevExpress.XtraEditors.ControlNavigator()
         Me.HeaderLabel = New System.Windows.Forms.Label()
         Me.RecordCountLabel = New System.Windows.Forms.Label()
-        Me.FilterTextBox = New System.Windows.Forms.TextBox()
+        Me.DatabasePathTextBox = New System.Windows.Forms.TextBox()
         Me.SearchButton = New System.Windows.Forms.Button()
         Me.SearchTextBox = New System.Windows.Forms.TextBox()
         Me.ResetButton = New System.Windows.Forms.Button()
         Me.SearchButton2 = New System.Windows.Forms.Button()
         Me.RefreshButton = New System.Windows.Forms.Button()
-        Me.CategoryComboBox = New System.Windows.Forms.ComboBox()
-        Me.SearchTextBox2 = New System.Windows.Forms.TextBox()
-        Me.PageComboBox = New System.Windows.Forms.ComboBox()
-        Me.StatusComboBox = New System.Windows.Forms.ComboBox()
+        Me.MonthComboBox = New System.Windows.Forms.ComboBox()
+        Me.YearTextBox = New System.Windows.Forms.TextBox()
+        Me.PaperSizeComboBox = New System.Windows.Forms.ComboBox()
+        Me.TabAlignmentComboBox = New System.Windows.Forms.ComboBox()
         Me.StartDatePicker = New System.Windows.Forms.DateTimePicker()
         Me.ActiveCheckBox = New System.Windows.Forms.CheckBox()
         Me.IncludeCheckBox = New System.Windows.Forms.CheckBox()
@@ -104,7 +104,7 @@ Partial Public NotInheritable Class MainForm
         CType(Me.ResultsGrid, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.ResultsGridView, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.TabHost.SuspendLayout()
-        Me.SearchPanel.SuspendLayout()
+        Me.RecordsPanel.SuspendLayout()
         Me.PreviewPanel.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -146,8 +146,8 @@ Partial Public NotInheritable Class MainForm
         Me.HeaderLabel.Size = New System.Drawing.Size(400, 20)
         Me.RecordCountLabel.Location = New System.Drawing.Point(420, 8)
         Me.RecordCountLabel.Size = New System.Drawing.Size(300, 20)
-        Me.FilterTextBox.Location = New System.Drawing.Point(8, 34)
-        Me.FilterTextBox.Size = New System.Drawing.Size(420, 22)
+        Me.DatabasePathTextBox.Location = New System.Drawing.Point(8, 34)
+        Me.DatabasePathTextBox.Size = New System.Drawing.Size(420, 22)
         Me.SearchButton.Location = New System.Drawing.Point(432, 33)
         Me.SearchButton.Size = New System.Drawing.Size(32, 24)
         Me.SearchTextBox.Location = New System.Drawing.Point(476, 34)
@@ -158,17 +158,17 @@ Partial Public NotInheritable Class MainForm
         Me.SearchButton2.Size = New System.Drawing.Size(32, 24)
         Me.RefreshButton.Location = New System.Drawing.Point(780, 33)
         Me.RefreshButton.Size = New System.Drawing.Size(32, 24)
-        Me.CategoryComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.CategoryComboBox.Location = New System.Drawing.Point(8, 64)
-        Me.CategoryComboBox.Size = New System.Drawing.Size(90, 22)
-        Me.SearchTextBox2.Location = New System.Drawing.Point(104, 64)
-        Me.SearchTextBox2.Size = New System.Drawing.Size(60, 22)
-        Me.PageComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.PageComboBox.Location = New System.Drawing.Point(170, 64)
-        Me.PageComboBox.Size = New System.Drawing.Size(200, 22)
-        Me.StatusComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.StatusComboBox.Location = New System.Drawing.Point(376, 64)
-        Me.StatusComboBox.Size = New System.Drawing.Size(100, 22)
+        Me.MonthComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.MonthComboBox.Location = New System.Drawing.Point(8, 64)
+        Me.MonthComboBox.Size = New System.Drawing.Size(90, 22)
+        Me.YearTextBox.Location = New System.Drawing.Point(104, 64)
+        Me.YearTextBox.Size = New System.Drawing.Size(60, 22)
+        Me.PaperSizeComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.PaperSizeComboBox.Location = New System.Drawing.Point(170, 64)
+        Me.PaperSizeComboBox.Size = New System.Drawing.Size(200, 22)
+        Me.TabAlignmentComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.TabAlignmentComboBox.Location = New System.Drawing.Point(376, 64)
+        Me.TabAlignmentComboBox.Size = New System.Drawing.Size(100, 22)
         Me.StartDatePicker.Location = New System.Drawing.Point(482, 64)
         Me.StartDatePicker.Size = New System.Drawing.Size(130, 22)
         Me.ActiveCheckBox.Location = New System.Drawing.Point(620, 66)
@@ -191,33 +191,33 @@ Partial Public NotInheritable Class MainForm
         Me.ResultsGridView.GridControl = Me.ResultsGrid
         Me.SummaryNavigator.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.SummaryNavigator.NavigatableControl = Me.ResultsGrid
-        Me.SearchPanel.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.SearchPanel.Padding = New System.Windows.Forms.Padding(0, 92, 0, 0)
-        Me.SearchPanel.Controls.Add(Me.ResultsGrid)
-        Me.SearchPanel.Controls.Add(Me.SummaryNavigator)
-        Me.SearchPanel.Controls.Add(Me.HeaderLabel)
-        Me.SearchPanel.Controls.Add(Me.RecordCountLabel)
-        Me.SearchPanel.Controls.Add(Me.FilterTextBox)
-        Me.SearchPanel.Controls.Add(Me.SearchButton)
-        Me.SearchPanel.Controls.Add(Me.SearchTextBox)
-        Me.SearchPanel.Controls.Add(Me.ResetButton)
-        Me.SearchPanel.Controls.Add(Me.SearchButton2)
-        Me.SearchPanel.Controls.Add(Me.RefreshButton)
-        Me.SearchPanel.Controls.Add(Me.CategoryComboBox)
-        Me.SearchPanel.Controls.Add(Me.SearchTextBox2)
-        Me.SearchPanel.Controls.Add(Me.PageComboBox)
-        Me.SearchPanel.Controls.Add(Me.StatusComboBox)
-        Me.SearchPanel.Controls.Add(Me.StartDatePicker)
-        Me.SearchPanel.Controls.Add(Me.ActiveCheckBox)
-        Me.SearchPanel.Controls.Add(Me.IncludeCheckBox)
-        Me.SearchPanel.Controls.Add(Me.PrintReceiptCheckBox)
-        Me.SearchPanel.Controls.Add(Me.chkShowNote)
-        Me.SearchPanel.Controls.Add(Me.cboArea)
-        Me.SearchPanel.Controls.Add(Me.txtRoute)
-        Me.SearchPanel.Controls.Add(Me.txtRouteName)
-        Me.SearchPanel.Controls.Add(Me.ctlExportOption)
-        Me.SearchPanel.TabItem = Me.ReportTab
-        Me.ReportTab.AttachedControl = Me.SearchPanel
+        Me.RecordsPanel.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.RecordsPanel.Padding = New System.Windows.Forms.Padding(0, 92, 0, 0)
+        Me.RecordsPanel.Controls.Add(Me.ResultsGrid)
+        Me.RecordsPanel.Controls.Add(Me.SummaryNavigator)
+        Me.RecordsPanel.Controls.Add(Me.HeaderLabel)
+        Me.RecordsPanel.Controls.Add(Me.RecordCountLabel)
+        Me.RecordsPanel.Controls.Add(Me.DatabasePathTextBox)
+        Me.RecordsPanel.Controls.Add(Me.SearchButton)
+        Me.RecordsPanel.Controls.Add(Me.SearchTextBox)
+        Me.RecordsPanel.Controls.Add(Me.ResetButton)
+        Me.RecordsPanel.Controls.Add(Me.SearchButton2)
+        Me.RecordsPanel.Controls.Add(Me.RefreshButton)
+        Me.RecordsPanel.Controls.Add(Me.MonthComboBox)
+        Me.RecordsPanel.Controls.Add(Me.YearTextBox)
+        Me.RecordsPanel.Controls.Add(Me.PaperSizeComboBox)
+        Me.RecordsPanel.Controls.Add(Me.TabAlignmentComboBox)
+        Me.RecordsPanel.Controls.Add(Me.StartDatePicker)
+        Me.RecordsPanel.Controls.Add(Me.ActiveCheckBox)
+        Me.RecordsPanel.Controls.Add(Me.IncludeCheckBox)
+        Me.RecordsPanel.Controls.Add(Me.PrintReceiptCheckBox)
+        Me.RecordsPanel.Controls.Add(Me.chkShowNote)
+        Me.RecordsPanel.Controls.Add(Me.cboArea)
+        Me.RecordsPanel.Controls.Add(Me.txtRoute)
+        Me.RecordsPanel.Controls.Add(Me.txtRouteName)
+        Me.RecordsPanel.Controls.Add(Me.ctlExportOption)
+        Me.RecordsPanel.TabItem = Me.RecordsTab
+        Me.RecordsTab.AttachedControl = Me.RecordsPanel
         '
         'Report tab: the viewer
         '
@@ -230,9 +230,9 @@ Partial Public NotInheritable Class MainForm
         'TabHost
         '
         Me.TabHost.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.TabHost.Controls.Add(Me.SearchPanel)
+        Me.TabHost.Controls.Add(Me.RecordsPanel)
         Me.TabHost.Controls.Add(Me.PreviewPanel)
-        Me.TabHost.Tabs.Add(Me.ReportTab)
+        Me.TabHost.Tabs.Add(Me.RecordsTab)
         Me.TabHost.Tabs.Add(Me.PreviewTab)
         '
         'MainForm
@@ -246,8 +246,8 @@ Partial Public NotInheritable Class MainForm
         CType(Me.ResultsGrid, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.ResultsGridView, System.ComponentModel.ISupportInitialize).EndInit()
         Me.PreviewPanel.ResumeLayout(False)
-        Me.SearchPanel.ResumeLayout(False)
-        Me.SearchPanel.PerformLayout()
+        Me.RecordsPanel.ResumeLayout(False)
+        Me.RecordsPanel.PerformLayout()
         Me.TabHost.ResumeLayout(False)
         Me.ResumeLayout(False)
         Me.PerformLayout()
@@ -258,18 +258,18 @@ Partial Public NotInheritable Class MainForm
         AddHandler Me.SaveButton.Click, AddressOf SaveDatabaseAs
         AddHandler Me.ExportButton.Click, AddressOf SaveDatabaseWithBackup
         AddHandler Me.ExportItem2.Click, AddressOf OnImportButtonClick
-        AddHandler Me.FileCloseItem.Click, AddressOf ConfirmDeleteSelected
-        AddHandler Me.SettingsItem.Click, AddressOf ValidateInput
-        AddHandler Me.ClearItem.Click, AddressOf InitializeView
+        AddHandler Me.FileCloseItem.Click, AddressOf CloseDatabase
+        AddHandler Me.SettingsItem.Click, AddressOf EditBillingSettings
+        AddHandler Me.ClearItem.Click, AddressOf ShowBillingSettings
         AddHandler Me.HelpItem.Click, AddressOf ShowHelpTopic
         AddHandler Me.HelpButton.Click, AddressOf OpenManual
-        AddHandler Me.AboutItem.Click, AddressOf HandleDialogResult
+        AddHandler Me.AboutItem.Click, AddressOf ShowInfoForm
         AddHandler Me.PageInfoLabelItem.Click, AddressOf OpenWebsite
-        AddHandler Me.NewItem.Click, AddressOf ConfirmAndRefreshGrid
-        AddHandler Me.EditItem.Click, AddressOf OnImportClick
-        AddHandler Me.DeleteItem.Click, AddressOf ProcessSelectedRecords
-        AddHandler Me.ShowAllItem.Click, AddressOf SaveChanges
-        AddHandler Me.SaleReportItem.Click, AddressOf BuildRows
+        AddHandler Me.NewItem.Click, AddressOf AddRecord
+        AddHandler Me.EditItem.Click, AddressOf EditFocusedRecord
+        AddHandler Me.DeleteItem.Click, AddressOf DeleteFocusedRecord
+        AddHandler Me.ShowAllItem.Click, AddressOf ReloadRecords
+        AddHandler Me.SaleReportItem.Click, AddressOf ShowSalesReport
         AddHandler Me.PrintBillItem.Click, AddressOf RebuildItems
         AddHandler Me.PrintAllItem.Click, AddressOf LayoutPages
         AddHandler Me.ExportItem.Click, AddressOf ExportPages
@@ -277,19 +277,19 @@ Partial Public NotInheritable Class MainForm
         AddHandler Me.SearchButton.Click, AddressOf OnBrowseClick
         AddHandler Me.ResetButton.Click, AddressOf MoveRowUp
         AddHandler Me.SearchButton2.Click, AddressOf MoveRowDown
-        AddHandler Me.RefreshButton.Click, AddressOf RefreshGridView
+        AddHandler Me.RefreshButton.Click, AddressOf EditRecord
         AddHandler Me.ResultsGridView.KeyDown, AddressOf HandleEnterKey2
         AddHandler Me.ResultsGrid.KeyDown, AddressOf OnSaveKeyDown
-        AddHandler Me.FilterTextBox.KeyPress, AddressOf HandleKeyPress
-        AddHandler Me.FilterTextBox.KeyDown, AddressOf HandleEnterKey
+        AddHandler Me.DatabasePathTextBox.KeyPress, AddressOf HandleKeyPress
+        AddHandler Me.DatabasePathTextBox.KeyDown, AddressOf HandleEnterKey
         AddHandler Me.SearchTextBox.KeyPress, AddressOf HandleKeyPress2
-        AddHandler Me.SearchTextBox2.KeyPress, AddressOf FilterKeyPress
-        AddHandler Me.SearchTextBox2.KeyDown, AddressOf HandleTabKey
+        AddHandler Me.YearTextBox.KeyPress, AddressOf FilterKeyPress
+        AddHandler Me.YearTextBox.KeyDown, AddressOf HandleTabKey
         AddHandler Me.StartDatePicker.KeyDown, AddressOf HandleEditKey
-        AddHandler Me.PageComboBox.KeyDown, AddressOf ToggleFirstShortcut
-        AddHandler Me.StatusComboBox.KeyDown, AddressOf ToggleSecondShortcut
-        AddHandler Me.CategoryComboBox.KeyDown, AddressOf ToggleThirdShortcut
-        AddHandler Me.StatusComboBox.SelectedIndexChanged, AddressOf OnTabPositionChanged
+        AddHandler Me.PaperSizeComboBox.KeyDown, AddressOf ToggleFirstShortcut
+        AddHandler Me.TabAlignmentComboBox.KeyDown, AddressOf ToggleSecondShortcut
+        AddHandler Me.MonthComboBox.KeyDown, AddressOf ToggleThirdShortcut
+        AddHandler Me.TabAlignmentComboBox.SelectedIndexChanged, AddressOf OnTabPositionChanged
         AddHandler Me.ActiveCheckBox.KeyDown, AddressOf OnFirstToggleKeyDown
         AddHandler Me.ActiveCheckBox.CheckedChanged, AddressOf OnFirstNoOpEvent
         AddHandler Me.IncludeCheckBox.KeyDown, AddressOf OnSecondToggleKeyDown

@@ -129,7 +129,7 @@ Partial Public NotInheritable Class MainForm
                         ' Right(..., 2) keeps only the last two characters of the month part;
                         ' SelectedIndex 11 yields "12". Page numbers start at 1 while c starts at
                         ' 0.
-                        Dim MyP() As String = {R.page, Strings.Right(ResourceStrings.GetString(18071) & CStr(Me.CategoryComboBox.SelectedIndex + 1), 2), ResourceStrings.GetString(18884), U.LangInt(c + 1), R.DotPng}
+                        Dim MyP() As String = {R.page, Strings.Right(ResourceStrings.GetString(18071) & CStr(Me.MonthComboBox.SelectedIndex + 1), 2), ResourceStrings.GetString(18884), U.LangInt(c + 1), R.DotPng}
                         Dim s As String = String.Concat(MyP)
 
                         B.Save(p & s, System.Drawing.Imaging.ImageFormat.Png)

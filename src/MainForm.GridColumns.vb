@@ -64,7 +64,7 @@ Partial Public NotInheritable Class MainForm
             ColumnFieldName.Invoke(AddColumn, ResourceStrings.GetString(2409))
             ExportHelper89.Invoke(AddColumn, IntConstantProvider.GetInt32(5316))
             FormatTypeSetter.Invoke(SharedHolder142.Invoke(AddColumn), IntConstantProvider.GetInt32(5320))
-            ' Five columns share format string 11139: this one and those at 68, 79, 90 and 134.
+            ' Five columns share format string 11139: this one, the next three and the last one.
             ' Changing that resource changes all five.
             FormatStringSetter.Invoke(SharedHolder142.Invoke(AddColumn), ResourceStrings.GetString(11139))
             ' The same setter writes to two separate parts of the column, each with its own
@@ -157,7 +157,7 @@ Partial Public NotInheritable Class MainForm
         ' option setters in this block go to this view.
         Dim myview As GridView = GridViewCaster.ToGridView(SharedHolder047.Invoke(Me.ResultsGrid))
         With myview
-            ' SharedHolder090 is also used at 167 to 169, there on ResultsGridView rather than on
+            ' SharedHolder090 is also used in the next block, there on ResultsGridView rather than on
             ' myview.
             Ledger.Invoke(SharedHolder090.Invoke(myview), IntConstantProvider.GetInt32(5480) <> 0)
             SharedHolder049.Invoke(ViewOptionsAccessor.Invoke(myview), IntConstantProvider.GetInt32(5484) <> 0)
@@ -176,7 +176,7 @@ Partial Public NotInheritable Class MainForm
         End With
 
         With Me.ResultsGridView
-            ' Name string 821 is also passed at 160 and 161. Changing that resource affects all
+            ' Name string 821 is also passed for the group fonts below. Changing that resource affects all
             ' three created values.
             AppearanceFontSetter.Invoke(ExportHelper46.Invoke(ViewAppearanceAccessor.Invoke(Me.ResultsGridView)), FontFactory.Create(ResourceStrings.GetString(821), IntConstantProvider.GetSingle(5524)))
             AppearanceFontSetter.Invoke(OddRowAppearanceAccessor.Invoke(ViewAppearanceAccessor.Invoke(Me.ResultsGridView)), AppearanceFontReader.Invoke(ExportHelper46.Invoke(ViewAppearanceAccessor.Invoke(Me.ResultsGridView))))
@@ -187,7 +187,7 @@ Partial Public NotInheritable Class MainForm
             AppearanceBackColorSetter.Invoke(EvenRowAppearanceAccessor.Invoke(ViewAppearanceAccessor.Invoke(Me.ResultsGridView)), WhiteSmokeColorProvider.Create())
             RowHeightSetter.Invoke(Me.ResultsGridView, IntConstantProvider.GetInt32(5544))
             ColumnPanelRowHeightSetter.Invoke(Me.ResultsGridView, IntConstantProvider.GetInt32(5548))
-            ' This acts on the same ExportHelper46 part that 158 and 159 read from, and it runs
+            ' This acts on the same ExportHelper46 part that the odd and even row fonts read from, and it runs
             ' after those two reads.
             WordWrapSetter.Invoke(SharedHolder089.Invoke(ExportHelper46.Invoke(ViewAppearanceAccessor.Invoke(Me.ResultsGridView))), IntConstantProvider.GetInt32(5552))
             BehaviorReadOnlySetter.Invoke(SharedHolder090.Invoke(Me.ResultsGridView), IntConstantProvider.GetInt32(5556) <> 0)

@@ -27,7 +27,7 @@ Partial Public NotInheritable Class MainForm
     Private Sub OnSaveKeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs)
         If CInt(KeyEventReader.Invoke(e)) = IntConstantProvider.GetValue(6852) Then
             Reporter.Invoke(e, IntConstantProvider.GetValue(6856) <> 0)
-            OnImportClick(HandlerOwnerResolver.Run(sender), EventArgs.Empty)
+            EditFocusedRecord(HandlerOwnerResolver.Run(sender), EventArgs.Empty)
         End If
     End Sub
 #End Region
@@ -90,16 +90,16 @@ Partial Public NotInheritable Class MainForm
         Dim havefocus As Boolean = ExportHelper18.Invoke(SentinelHolder028.Invoke(gv))
         SentinelHolder020.Invoke(gv)
     End Sub
-    Private Sub RefreshGridView(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EditRecord(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Or evaluates both operands, so the pattern test on the period text runs even when the
         ' first check already matches.
-        If TextLengthReader.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetValue(6908) _
-            Or TextComparer.Invoke(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetValue(6912) <> 0) = IntConstantProvider.GetValue(6916) Then Exit Sub
-        OnImportClick(HandlerOwnerResolver.Run(sender), e)
-        SelectedTabSetter.Invoke(TabHost, ReportTab)
+        If TextLengthReader.Invoke(ExportHelper07.Invoke(DatabasePathTextBox)) = IntConstantProvider.GetValue(6908) _
+            Or TextComparer.Invoke(Parser.Invoke(ExportHelper07.Invoke(DatabasePathTextBox)), "", IntConstantProvider.GetValue(6912) <> 0) = IntConstantProvider.GetValue(6916) Then Exit Sub
+        EditFocusedRecord(HandlerOwnerResolver.Run(sender), e)
+        SelectedTabSetter.Invoke(TabHost, RecordsTab)
     End Sub
-    Private Sub ConfirmAndRefreshGrid(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If TextLengthReader.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetValue(6920) Or TextComparer.Invoke(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetValue(6924) <> 0) = IntConstantProvider.GetValue(6928) Then Exit Sub
+    Private Sub AddRecord(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If TextLengthReader.Invoke(ExportHelper07.Invoke(DatabasePathTextBox)) = IntConstantProvider.GetValue(6920) Or TextComparer.Invoke(Parser.Invoke(ExportHelper07.Invoke(DatabasePathTextBox)), "", IntConstantProvider.GetValue(6924) <> 0) = IntConstantProvider.GetValue(6928) Then Exit Sub
         ' The busy flag is set before the progress dialog is shown and the grid is rebound.
         SqliteDatabase.IsBusy = IntConstantProvider.GetValue(6932) <> 0
         Dim result As DialogResult = DialogShower.Invoke(My.Forms.EntryForm)
@@ -108,14 +108,14 @@ Partial Public NotInheritable Class MainForm
         ' table.
         InitializeColumns()
         ConfigureGroupSummaries()
-        SelectedTabSetter.Invoke(TabHost, ReportTab)
+        SelectedTabSetter.Invoke(TabHost, RecordsTab)
     End Sub
-    Private Sub ProcessSelectedRecords(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DeleteFocusedRecord(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim result As String
         Dim p As Long
         Dim b As Byte
         Dim lastError As System.Exception
-        If TextLengthReader.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetValue(6944) Or TextComparer.Invoke(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetValue(6948) <> 0) = IntConstantProvider.GetValue(6952) Then
+        If TextLengthReader.Invoke(ExportHelper07.Invoke(DatabasePathTextBox)) = IntConstantProvider.GetValue(6944) Or TextComparer.Invoke(Parser.Invoke(ExportHelper07.Invoke(DatabasePathTextBox)), "", IntConstantProvider.GetValue(6948) <> 0) = IntConstantProvider.GetValue(6952) Then
             Exit Sub
         Else
             ' Nothing is processed when the grid's count equals this constant.

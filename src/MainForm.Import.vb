@@ -32,10 +32,10 @@ Partial Public NotInheritable Class MainForm
                 Exit Sub
             End If
 
-            If Len(Trim(FilterTextBox.Text)) <> 0 Then
+            If Len(Trim(DatabasePathTextBox.Text)) <> 0 Then
                 ' Full paths are compared case-insensitively, so the file the screen has open
                 ' can't be picked as the target under a different spelling.
-                If String.Equals(Path.GetFullPath(fileName), Path.GetFullPath(Trim(FilterTextBox.Text)), StringComparison.OrdinalIgnoreCase) Then
+                If String.Equals(Path.GetFullPath(fileName), Path.GetFullPath(Trim(DatabasePathTextBox.Text)), StringComparison.OrdinalIgnoreCase) Then
                     XtraMessageBox.Show(ResourceStrings.GetString(18988), ResourceStrings.GetString(19067), MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Exit Sub
                 End If
@@ -169,7 +169,7 @@ Partial Public NotInheritable Class MainForm
                     tran.Commit()
                     My.Forms.SplashForm2.ShowDialog()
                     SqliteDatabase.DatabasePath = fileName
-                    FilterTextBox.Text = SqliteDatabase.DatabasePath
+                    DatabasePathTextBox.Text = SqliteDatabase.DatabasePath
                     ResultsGrid.DataSource = BuildRecordTable(False, 0)
                     InitializeColumns()
                     ConfigureGroupSummaries()

@@ -19,7 +19,7 @@ Partial Class MainForm
     Friend WithEvents RefreshButton As System.Windows.Forms.Button
     Friend WithEvents RecordCountLabel As System.Windows.Forms.Label
     Friend WithEvents HeaderLabel As System.Windows.Forms.Label
-    Friend WithEvents SearchTextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents YearTextBox As System.Windows.Forms.TextBox
     Friend WithEvents PrintReceiptCheckBox As System.Windows.Forms.CheckBox
 #End Region
 

@@ -75,7 +75,7 @@ Partial Public NotInheritable Class MainForm
                         values(IntConstantProvider.GetInt(7536)) =
                             RightSlicer.Invoke(
                                 StringConcat.Run(ResourceStrings.GetString(18071),
-                                                 SharedHolder106.Invoke(SelectedIndexReader.Invoke(CategoryComboBox) +
+                                                 SharedHolder106.Invoke(SelectedIndexReader.Invoke(MonthComboBox) +
                                                                      IntConstantProvider.GetInt(7540))),
                                 IntConstantProvider.GetInt(7544))
                         values(IntConstantProvider.GetInt(7548)) = ResourceStrings.GetString(18884)
@@ -107,7 +107,7 @@ Partial Public NotInheritable Class MainForm
     Private Sub LayoutPages(ByVal sender As Object, ByVal e As EventArgs)
         ' With this page count there is nothing to lay out, so the settings tab opens instead.
         If RowCountReader.Invoke(ResultsGridView) = IntConstantProvider.GetInt(7580) Then
-            SelectedTabSetter.Invoke(TabHost, ReportTab)
+            SelectedTabSetter.Invoke(TabHost, RecordsTab)
         Else
             ' Settings are reloaded on each layout so the pages reflect the stored values.
             SqliteDatabase.LoadSettings()

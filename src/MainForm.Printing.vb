@@ -13,7 +13,7 @@ Partial Public NotInheritable Class MainForm
             If isInvalid Then
                 ' Both filter-box tests always run. A match clears the search box and returns
                 ' before the grid is reloaded.
-                If TextLengthReader.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetInt(7036) Or TextComparer.Invoke(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetInt(7040) <> 0) = IntConstantProvider.GetInt(7044) Then
+                If TextLengthReader.Invoke(ExportHelper07.Invoke(DatabasePathTextBox)) = IntConstantProvider.GetInt(7036) Or TextComparer.Invoke(Parser.Invoke(ExportHelper07.Invoke(DatabasePathTextBox)), "", IntConstantProvider.GetInt(7040) <> 0) = IntConstantProvider.GetInt(7044) Then
                     ProtectedInstanceHolder079.Invoke(SearchTextBox, "")
                     SentinelHolder062.Invoke(e, IntConstantProvider.GetInt(7048) <> 0)
                     Return
@@ -28,13 +28,13 @@ Partial Public NotInheritable Class MainForm
                 InitializeColumns()
                 ConfigureGroupSummaries()
                 ProtectedInstanceHolder079.Invoke(SearchTextBox, "")
-                SelectedTabSetter.Invoke(TabHost, ReportTab)
+                SelectedTabSetter.Invoke(TabHost, RecordsTab)
             End If
         End If
     End Sub
 
-    Private Sub SaveChanges(ByVal sender As Object, ByVal e As System.EventArgs)
-        If TextLengthReader.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetInt(7076) Or TextComparer.Invoke(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetInt(7080) <> 0) = IntConstantProvider.GetInt(7084) Then
+    Private Sub ReloadRecords(ByVal sender As Object, ByVal e As System.EventArgs)
+        If TextLengthReader.Invoke(ExportHelper07.Invoke(DatabasePathTextBox)) = IntConstantProvider.GetInt(7076) Or TextComparer.Invoke(Parser.Invoke(ExportHelper07.Invoke(DatabasePathTextBox)), "", IntConstantProvider.GetInt(7080) <> 0) = IntConstantProvider.GetInt(7084) Then
             ProtectedInstanceHolder079.Invoke(SearchTextBox, "")
         Else
             Try
@@ -43,7 +43,7 @@ Partial Public NotInheritable Class MainForm
                 DataSourceWriter.Invoke(ResultsGrid, BuildRecordTable(IntConstantProvider.GetInt(7088) <> 0, IntConstantProvider.GetInt(7092)))
                 InitializeColumns()
                 ConfigureGroupSummaries()
-                SelectedTabSetter.Invoke(TabHost, ReportTab)
+                SelectedTabSetter.Invoke(TabHost, RecordsTab)
             Catch ex As Exception
                 ' The exception is passed on before the dialog is shown, so it is handled even if
                 ' the user dismisses the box.
@@ -54,12 +54,12 @@ Partial Public NotInheritable Class MainForm
         End If
     End Sub
 
-    Private Sub BuildRows(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowSalesReport(ByVal sender As Object, ByVal e As System.EventArgs)
         ' When the row count equals this value, no report is built and only the records tab is
         ' shown.
         Dim isEmpty As Boolean = RowCountReader.Invoke(ResultsGridView) = IntConstantProvider.GetInt(7104)
         If isEmpty Then
-            SelectedTabSetter.Invoke(TabHost, ReportTab)
+            SelectedTabSetter.Invoke(TabHost, RecordsTab)
         Else
             SqliteDatabase.LoadSettings()
             ' LoadSettings runs first, so the connection is read after settings are loaded.
@@ -99,7 +99,7 @@ Partial Public NotInheritable Class MainForm
         Dim isEmpty As Boolean = RowCountReader.Invoke(ResultsGridView) = IntConstantProvider.GetInt(7140)
         If isEmpty Then
             Dim result As DialogResult = MessageBoxes.Run(ResourceStrings.GetString(18507), ResourceStrings.GetString(3322), CType(IntConstantProvider.GetInt(7144), MessageBoxButtons), CType(IntConstantProvider.GetInt(7148), MessageBoxIcon))
-            SelectedTabSetter.Invoke(TabHost, ReportTab)
+            SelectedTabSetter.Invoke(TabHost, RecordsTab)
         Else
             SqliteDatabase.LoadSettings()
             ' These four fields are set after LoadSettings, so they take these values whatever

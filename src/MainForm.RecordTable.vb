@@ -115,10 +115,10 @@ Partial Public NotInheritable Class MainForm
     End Function
 
     Private Sub ConfigureControls()
-        SelectedIndexWriter.Invoke(CategoryComboBox, IniUtilities.GetDayOfWeekIndex())
-        ProtectedInstanceHolder079.Invoke(SearchTextBox2, IniUtilities.GetCurrentDateText())
-        SelectedIndexWriter.Invoke(PageComboBox, IntConstantProvider.GetValue(5264))
-        SelectedIndexWriter.Invoke(StatusComboBox, IntConstantProvider.GetValue(5268))
+        SelectedIndexWriter.Invoke(MonthComboBox, IniUtilities.GetMonthIndex())
+        ProtectedInstanceHolder079.Invoke(YearTextBox, IniUtilities.GetCurrentYearText())
+        SelectedIndexWriter.Invoke(PaperSizeComboBox, IntConstantProvider.GetValue(5264))
+        SelectedIndexWriter.Invoke(TabAlignmentComboBox, IntConstantProvider.GetValue(5268))
         DateValueSetter.Invoke(StartDatePicker, NowReader.Invoke())
         CheckedWriter.Invoke(ActiveCheckBox, IntConstantProvider.GetValue(5272) <> 0)
         CheckedWriter.Invoke(IncludeCheckBox, IntConstantProvider.GetValue(5276) <> 0)

@@ -39,8 +39,8 @@ Partial Public NotInheritable Class MainForm
                     ' This field is stored as an empty string, which is distinct from the NULLs
                     ' above.
                     command.Parameters.AddWithValue(ResourceStrings.GetString(17960), "")
-                    command.Parameters.AddWithValue(ResourceStrings.GetString(14127), IniUtilities.GetDayOfWeekIndex())
-                    command.Parameters.AddWithValue(ResourceStrings.GetString(14144), IniUtilities.GetCurrentDateText())
+                    command.Parameters.AddWithValue(ResourceStrings.GetString(14127), IniUtilities.GetMonthIndex())
+                    command.Parameters.AddWithValue(ResourceStrings.GetString(14144), IniUtilities.GetCurrentYearText())
 
                     Dim row As Integer
                     row = command.ExecuteNonQuery()
@@ -56,10 +56,10 @@ Partial Public NotInheritable Class MainForm
         OnBrowseClick(sender, e)
     End Sub
 
-    Private Sub ValidateInput(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub EditBillingSettings(ByVal sender As Object, ByVal e As EventArgs)
         ' The settings dialog opens only when a path has been entered. An empty or unset path does
         ' nothing.
-        If IsNothing(FilterTextBox.Text) = True Or CStr(FilterTextBox.Text) = "" Then
+        If IsNothing(DatabasePathTextBox.Text) = True Or CStr(DatabasePathTextBox.Text) = "" Then
         Else
             Dim result As DialogResult = My.Forms.BillingSettingsForm.ShowDialog()
             ' The settings are reloaded only when the dialog reports a change. The flag is then
@@ -136,11 +136,11 @@ Partial Public NotInheritable Class MainForm
         End Try
     End Sub
 
-    Private Sub HandleDialogResult(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowInfoForm(ByVal sender As Object, ByVal e As EventArgs)
         Dim result As DialogResult = My.Forms.frmInfo.ShowDialog()
     End Sub
 
-    Private Sub InitializeView(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowBillingSettings(ByVal sender As Object, ByVal e As EventArgs)
         My.Forms.BillingSettingsForm.ShowDialog(Me)
     End Sub
 
@@ -155,7 +155,7 @@ Partial Public NotInheritable Class MainForm
     Private Sub OnTabPositionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Indexes 0 to 3 map to top, left, bottom and right. Any other index leaves the current
         ' alignment unchanged.
-        Select Case StatusComboBox.SelectedIndex
+        Select Case TabAlignmentComboBox.SelectedIndex
             Case 0
                 Me.TabHost.TabStripAlignment = eTabStripAlignment.Top
             Case 1

@@ -9,7 +9,7 @@ Partial Public NotInheritable Class MainForm
     ''' than by row handle, because handles are positions that change when the table is
     ''' replaced.
     ''' </summary>
-    Private Sub OnImportClick(sender As Object, e As EventArgs)
+    Private Sub EditFocusedRecord(sender As Object, e As EventArgs)
         Dim recordId As Long
         Dim previousHandle, foundHandle As Integer
         Dim flag As Boolean = RowCountReader.Invoke(ResultsGridView) = IntConstantProvider.GetValue(5576)
@@ -59,13 +59,13 @@ Partial Public NotInheritable Class MainForm
     Private Sub HandleEnterKey2(sender As Object, e As KeyEventArgs)
         If KeyEventReader.Invoke(e) = IntConstantProvider.GetValue(5636) Then
             Reporter.Invoke(e, IntConstantProvider.GetValue(5640) <> 0)
-            Me.OnImportClick(sender, EventArgs.Empty)
+            Me.EditFocusedRecord(sender, EventArgs.Empty)
         End If
     End Sub
 
     Private Sub OnBrowseClick(sender As Object, e As EventArgs)
         Dim dialog As OpenFileDialog = Nothing
-        Dim flag As Boolean = (If(TextLengthReader.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetValue(5644), 1, 0) = IntConstantProvider.GetValue(5648)) Or (If(TextComparer.Invoke(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetValue(5652) <> 0) = IntConstantProvider.GetValue(5656), 1, 0) = IntConstantProvider.GetValue(5660))
+        Dim flag As Boolean = (If(TextLengthReader.Invoke(ExportHelper07.Invoke(DatabasePathTextBox)) = IntConstantProvider.GetValue(5644), 1, 0) = IntConstantProvider.GetValue(5648)) Or (If(TextComparer.Invoke(Parser.Invoke(ExportHelper07.Invoke(DatabasePathTextBox)), "", IntConstantProvider.GetValue(5652) <> 0) = IntConstantProvider.GetValue(5656), 1, 0) = IntConstantProvider.GetValue(5660))
         If flag Then SaveSettings()
         ' Errors from the dialog or from any reload step below are shown in a message box. A
         ' failure partway through keeps the steps already done, for example a new path but an
@@ -82,12 +82,12 @@ Partial Public NotInheritable Class MainForm
                 ' The chosen path is stored and shown before the reload steps, which then run
                 ' in this order.
                 SqliteDatabase.DatabasePath = DialogFileNameReader.Invoke(dialog)
-                ProtectedInstanceHolder079.Invoke(FilterTextBox, SqliteDatabase.DatabasePath)
+                ProtectedInstanceHolder079.Invoke(DatabasePathTextBox, SqliteDatabase.DatabasePath)
                 DataSourceWriter.Invoke(ResultsGrid, BuildRecordTable(IntConstantProvider.GetValue(5672) <> 0, IntConstantProvider.GetValue(5676)))
                 InitializeColumns()
                 ConfigureGroupSummaries()
                 ControlTextSetter.Invoke(RecordCountLabel, StringConcat.Invoke(ResourceStrings.GetString(11101), SharedHolder106.Invoke(RowCountReader.Invoke(ResultsGridView)), ResourceStrings.GetString(11120)))
-                SelectedTabSetter.Invoke(TabHost, ReportTab)
+                SelectedTabSetter.Invoke(TabHost, RecordsTab)
                 SetupComboBoxes()
                 LoadReportData()
                 SqliteDatabase.LoadSettings()

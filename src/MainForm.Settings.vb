@@ -11,9 +11,9 @@ Partial Public NotInheritable Class MainForm
         Call Me.SetupComboBoxes()
         Call Me.ConfigureControls()
         DateValueSetter.Invoke(Me.StartDatePicker, NowReader.Invoke())
-        SelectedIndexWriter.Invoke(Me.PageComboBox, IntConstantProvider.GetValue(6460))
-        SelectedIndexWriter.Invoke(Me.StatusComboBox, IntConstantProvider.GetValue(6464))
-        SelectedTabSetter.Invoke(Me.TabHost, Me.ReportTab)
+        SelectedIndexWriter.Invoke(Me.PaperSizeComboBox, IntConstantProvider.GetValue(6460))
+        SelectedIndexWriter.Invoke(Me.TabAlignmentComboBox, IntConstantProvider.GetValue(6464))
+        SelectedTabSetter.Invoke(Me.TabHost, Me.RecordsTab)
 
     End Sub
     ''' <summary>
@@ -22,11 +22,11 @@ Partial Public NotInheritable Class MainForm
     Private Sub SetupComboBoxes()
 
 
-        Call Index.Invoke(ExportHelper87.Invoke(Me.CategoryComboBox))
+        Call Index.Invoke(ExportHelper87.Invoke(Me.MonthComboBox))
 
         ' Year items are added one at a time in this fixed order, and selection values refer to
         ' positions in it. Reordering these calls changes which year a saved value selects.
-        Dim x As ComboBox = Me.CategoryComboBox
+        Dim x As ComboBox = Me.MonthComboBox
         Dim dcmbCurYear As Integer = ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(x), ResourceStrings.GetString(13188))
         Call ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(x), ResourceStrings.GetString(13201))
         Dim dcmbCurYear6 As Integer = ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(x), ResourceStrings.GetString(13222))
@@ -43,7 +43,7 @@ Partial Public NotInheritable Class MainForm
         x = SelectorHolder129.Selector
         ' The selection is set only after all year items are added, so it points into a filled
         ' list. Its value is the integer from the date helper minus a configured offset.
-        Call SelectedIndexWriter.Invoke(Me.CategoryComboBox, MonthReader.Invoke(NowReader.Invoke()) - IntConstantProvider.GetValue(6468))
+        Call SelectedIndexWriter.Invoke(Me.MonthComboBox, MonthReader.Invoke(NowReader.Invoke()) - IntConstantProvider.GetValue(6468))
     End Sub
     ''' <summary>
     ''' Restores saved report options from the settings database into the form controls.
@@ -64,13 +64,13 @@ Partial Public NotInheritable Class MainForm
                         ' Only this one check guards the assignments; when it fails, every control
                         ' keeps the value it already had.
                         If SentinelHolder102.Invoke(reader) Then
-                            SelectedIndexWriter.Invoke(Me.PageComboBox, IntegerConverter.Invoke(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13429)))))
-                            SelectedIndexWriter.Invoke(Me.StatusComboBox, IntegerConverter.Invoke(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13448)))))
+                            SelectedIndexWriter.Invoke(Me.PaperSizeComboBox, IntegerConverter.Invoke(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13429)))))
+                            SelectedIndexWriter.Invoke(Me.TabAlignmentComboBox, IntegerConverter.Invoke(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13448)))))
                             CheckedWriter.Invoke(Me.ActiveCheckBox, BooleanConverter.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13471)))))
                             CheckedWriter.Invoke(Me.IncludeCheckBox, BooleanConverter.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13490)))))
                             CheckedWriter.Invoke(Me.PrintReceiptCheckBox, BooleanConverter.Execute(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13509)))))
-                            SelectedIndexWriter.Invoke(Me.CategoryComboBox, IntegerConverter.Invoke(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13534)))))
-                            ProtectedInstanceHolder079.Invoke(Me.SearchTextBox2, SentinelHolder059.Invoke(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13549))))
+                            SelectedIndexWriter.Invoke(Me.MonthComboBox, IntegerConverter.Invoke(HandlerOwnerResolver.Execute(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13534)))))
+                            ProtectedInstanceHolder079.Invoke(Me.YearTextBox, SentinelHolder059.Invoke(ProtectedInstanceHolder064.Invoke(reader, ResourceStrings.GetString(13549))))
                         End If
                     End Using
                 End Using
@@ -99,15 +99,15 @@ Partial Public NotInheritable Class MainForm
                 ' on every save.
                 Dim param As SQLiteParameter = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(13995), IntConstantProvider.GetValue(6496))
 
-                Call ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14012), SelectedIndexReader.Invoke(Me.PageComboBox))
-                Call ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14033), SelectedIndexReader.Invoke(Me.StatusComboBox))
+                Call ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14012), SelectedIndexReader.Invoke(Me.PaperSizeComboBox))
+                Call ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14033), SelectedIndexReader.Invoke(Me.TabAlignmentComboBox))
                 ' Each checkbox is stored as one of two integer constants. LoadReportData turns
                 ' the stored value back into a checkbox state.
                 param = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14058), If(CheckedReader.Invoke(Me.ActiveCheckBox), IntConstantProvider.GetValue(6504), IntConstantProvider.GetValue(6500)))
                 param = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14079), If(CheckedReader.Invoke(Me.IncludeCheckBox), IntConstantProvider.GetValue(6512), IntConstantProvider.GetValue(6508)))
                 param = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14100), If(CheckedReader.Invoke(Me.PrintReceiptCheckBox), IntConstantProvider.GetValue(6520), IntConstantProvider.GetValue(6516)))
-                param = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14127), SelectedIndexReader.Invoke(Me.CategoryComboBox))
-                Call ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14144), Parser.Invoke(ExportHelper07.Invoke(Me.SearchTextBox2)))
+                param = ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14127), SelectedIndexReader.Invoke(Me.MonthComboBox))
+                Call ParameterAdder.Invoke(cParam, ResourceStrings.GetString(14144), Parser.Invoke(ExportHelper07.Invoke(Me.YearTextBox)))
 
 
                 cParam = SharedHolder003.Parameters

@@ -23,11 +23,11 @@ Partial Public NotInheritable Class MainForm
         End If
     End Sub
 
-    Private Sub ConfirmDeleteSelected(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CloseDatabase(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
         Dim result As Byte
         ' Or does not short-circuit, so both tests always run, and either one alone is enough to
         ' skip the delete.
-        Dim isEmpty As Boolean = TextLengthReader.Invoke(ExportHelper07.Invoke(FilterTextBox)) = IntConstantProvider.GetValue(8104) Or TextComparer.Invoke(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)), "", IntConstantProvider.GetValue(8108) <> 0) = IntConstantProvider.GetValue(8112)
+        Dim isEmpty As Boolean = TextLengthReader.Invoke(ExportHelper07.Invoke(DatabasePathTextBox)) = IntConstantProvider.GetValue(8104) Or TextComparer.Invoke(Parser.Invoke(ExportHelper07.Invoke(DatabasePathTextBox)), "", IntConstantProvider.GetValue(8108) <> 0) = IntConstantProvider.GetValue(8112)
         If isEmpty Then
         Else
             ' Settings are saved before the prompt, so they are kept even when the user declines.
@@ -39,8 +39,8 @@ Partial Public NotInheritable Class MainForm
             If isEmpty Then
                 ' The trimmed code is passed, so spaces around the field text do not change the
                 ' target.
-                SqliteDatabase.CloseConnection(Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)))
-                ProtectedInstanceHolder079.Invoke(FilterTextBox, "")
+                SqliteDatabase.CloseConnection(Parser.Invoke(ExportHelper07.Invoke(DatabasePathTextBox)))
+                ProtectedInstanceHolder079.Invoke(DatabasePathTextBox, "")
                 SqliteDatabase.DatabasePath = String.Empty
                 InitializeData()
                 ResetSessions()

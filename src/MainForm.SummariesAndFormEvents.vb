@@ -85,7 +85,7 @@ Partial Public NotInheritable Class MainForm
         If answer = DialogResult.OK Then
             ' Or does not short-circuit in Visual Basic, so both checks on the input control
             ' always run.
-            If TextLengthReader.Invoke(ExportHelper07.Invoke(FilterTextBox)) Or Parser.Invoke(ExportHelper07.Invoke(FilterTextBox)) = ResourceStrings.GetString(3310) Then
+            If TextLengthReader.Invoke(ExportHelper07.Invoke(DatabasePathTextBox)) Or Parser.Invoke(ExportHelper07.Invoke(DatabasePathTextBox)) = ResourceStrings.GetString(3310) Then
                 SaveSettings()
             End If
             ProtectedInstanceHolder094.Invoke(Me)
@@ -102,13 +102,13 @@ Partial Public NotInheritable Class MainForm
         ' value, do nothing.
         Select Case CInt(KeyEventReader.Invoke(e)) - IntConstantProvider.GetInt32(6420)
             Case 0
-                ConfirmAndRefreshGrid(sender, e)
+                AddRecord(sender, e)
             Case 1
-                OnImportClick(sender, e)
+                EditFocusedRecord(sender, e)
             Case 2
-                ProcessSelectedRecords(sender, e)
+                DeleteFocusedRecord(sender, e)
             Case 4
-                BuildRows(sender, e)
+                ShowSalesReport(sender, e)
             Case 6
                 LayoutPages(sender, e)
             Case 7
@@ -124,17 +124,17 @@ Partial Public NotInheritable Class MainForm
         ControlTextSetter.Invoke(HeaderLabel, ProductNameReader.Run())
         ExportHelper58.Invoke(Me, FormWindowState.Maximized)
 
-        ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(PageComboBox), ResourceStrings.GetString(13064))
-        ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(PageComboBox), ResourceStrings.GetString(13101))
+        ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(PaperSizeComboBox), ResourceStrings.GetString(13064))
+        ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(PaperSizeComboBox), ResourceStrings.GetString(13101))
         ' The selected index must fall within the two items added just above.
-        SelectedIndexWriter.Invoke(PageComboBox, IntConstantProvider.GetInt32(6452))
+        SelectedIndexWriter.Invoke(PaperSizeComboBox, IntConstantProvider.GetInt32(6452))
 
-        ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(StatusComboBox), ResourceStrings.GetString(13158))
-        ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(StatusComboBox), ResourceStrings.GetString(13163))
-        ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(StatusComboBox), ResourceStrings.GetString(13172))
-        ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(StatusComboBox), ResourceStrings.GetString(13181))
+        ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(TabAlignmentComboBox), ResourceStrings.GetString(13158))
+        ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(TabAlignmentComboBox), ResourceStrings.GetString(13163))
+        ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(TabAlignmentComboBox), ResourceStrings.GetString(13172))
+        ProtectedInstanceHolder118.Invoke(ExportHelper87.Invoke(TabAlignmentComboBox), ResourceStrings.GetString(13181))
         ' The selected index must fall within the four items added above.
-        SelectedIndexWriter.Invoke(StatusComboBox, IntConstantProvider.GetInt32(6456))
+        SelectedIndexWriter.Invoke(TabAlignmentComboBox, IntConstantProvider.GetInt32(6456))
         InitializeData()
         SetupToolbar()
     End Sub

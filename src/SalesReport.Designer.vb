@@ -46,6 +46,6 @@ Partial Public NotInheritable Class SalesReport
     Friend WithEvents _quantityText As DataDynamics.ActiveReports.TextBox
     Friend WithEvents _netTotalText As DataDynamics.ActiveReports.TextBox
     Private _currentRow As Integer
-    Private _pageScale As Double
+    Private _runningTotal As Double
     Private Shared _instanceCount As Integer
 End Class

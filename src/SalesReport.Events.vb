@@ -8,7 +8,7 @@ Partial Public NotInheritable Class SalesReport
         ps.Orientation = DataDynamics.ActiveReports.Document.PageOrientation.Landscape
         ' Only settings 0 and 1 change the margins and paper size; any other value keeps the
         ' defaults, still in landscape.
-        Select Case CInt(My.Forms.MainForm.PageComboBox.SelectedIndex)
+        Select Case CInt(My.Forms.MainForm.PaperSizeComboBox.SelectedIndex)
             Case 0
                 ps.Margins.Top = CmToInch(IntConstantProvider.GetSingle(12996))
                 ps.Margins.Bottom = CmToInch(IntConstantProvider.GetSingle(13000))
@@ -51,7 +51,7 @@ Partial Public NotInheritable Class SalesReport
     
     Private Sub OnPageStart(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.PageStart
         ' _cacheSlot is Shared, so it keeps counting page starts across the SalesReports of one
-        ' print job, which MainForm.BuildRows starts at 0. A value below 1 restarts the count at
+        ' print job, which MainForm.ShowSalesReport starts at 0. A value below 1 restarts the count at
         ' 1, and each later page adds one (1, 2, 3...).
         If _cacheSlot < 1 Then
             _cacheSlot = 1

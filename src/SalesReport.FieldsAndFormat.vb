@@ -16,11 +16,11 @@ Partial Public NotInheritable Class SalesReport
     Friend WithEvents txtPrice As DataDynamics.ActiveReports.TextBox
     Friend WithEvents txtAmount As DataDynamics.ActiveReports.TextBox
 
-    Private Sub OnReportStart2(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageFooter.Format
-        ' TextBox16 is filled from _pageScale, which only OnDetailFormat adds to. It uses the
+    Private Sub OnPageFooterFormat(ByVal sender As Object, ByVal e As System.EventArgs) Handles PageFooter.Format
+        ' TextBox16 is filled from _runningTotal, which only OnDetailFormat adds to. It uses the
         ' same format string as the row amounts, so the total looks like the rows.
-        ExportHelper81.Apply(TextBox16, FormatHelper.Invoke(_pageScale, ResourceStrings.GetString(11139)))
-        ReportTextSetter.Invoke(Label17, StringConcat.Invoke(ResourceStrings.GetString(31174), IniUtilities.ParseDelimitedText(SentinelHolder080.Invoke(_pageScale)), ResourceStrings.GetString(31177)))
+        ExportHelper81.Apply(TextBox16, FormatHelper.Invoke(_runningTotal, ResourceStrings.GetString(11139)))
+        ReportTextSetter.Invoke(Label17, StringConcat.Invoke(ResourceStrings.GetString(31174), IniUtilities.ParseDelimitedText(SentinelHolder080.Invoke(_runningTotal)), ResourceStrings.GetString(31177)))
         ReportTextSetter.Invoke(Label18, SettingsModule.Current.CompanyName)
         ReportTextSetter.Invoke(Label19, SettingsModule.Current.CompanyAddress)
         ReportTextSetter.Invoke(Label20, SettingsModule.Current.TaxCode)
@@ -99,7 +99,7 @@ Partial Public NotInheritable Class SalesReport
         ExportHelper81.Apply(TextBox15, FormatHelper.Invoke(amount, ResourceStrings.GetString(11139)))
         ' The total adds the text already written to TextBox15, not the raw amount, so it sums the
         ' values as formatted and printed. A row's amount must be written before this line runs.
-        _pageScale += DbNullConverter.Invoke(ReportTextReader.Apply(TextBox15))
+        _runningTotal += DbNullConverter.Invoke(ReportTextReader.Apply(TextBox15))
     End Sub
 
 End Class

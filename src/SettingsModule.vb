@@ -21,7 +21,7 @@ Friend Module SettingsModule
         ''' <summary>
         ''' Byte takes 0 to 255; larger values throw OverflowException.
         ''' </summary>
-        Dim DayIndex As Byte
+        Dim MonthIndex As Byte
         Dim Code As String
         Dim IsActive As Boolean
         Dim Priority As Byte

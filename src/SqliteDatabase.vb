@@ -117,7 +117,7 @@ Module SqliteDatabase
                             SettingsModule.Current.Flag2 = ((CBool(myDataRow(ResourceStrings.GetString(13490))) = True))
                             SettingsModule.Current.Flag3 = ((CBool(myDataRow(ResourceStrings.GetString(13509))) = True))
                             SettingsModule.Current.ItemName = CStr(myDataRow(ResourceStrings.GetString(23685)))
-                            SettingsModule.Current.DayIndex = CInt(myDataRow(ResourceStrings.GetString(13534)))
+                            SettingsModule.Current.MonthIndex = CInt(myDataRow(ResourceStrings.GetString(13534)))
                             SettingsModule.Current.DateNumber = CInt(myDataRow(ResourceStrings.GetString(13549)))
                             myDataRow = Nothing
                         Else
@@ -136,10 +136,10 @@ Module SqliteDatabase
                             SettingsModule.Current.Flag2 = True
                             SettingsModule.Current.Flag3 = True
                             SettingsModule.Current.ItemName = ""
-                            SettingsModule.Current.DayIndex = IniUtilities.GetDayOfWeekIndex()
+                            SettingsModule.Current.MonthIndex = IniUtilities.GetMonthIndex()
                             ' CInt throws if the date text is not numeric, which reaches the same
                             ' Catch.
-                            SettingsModule.Current.DateNumber = CInt(IniUtilities.GetCurrentDateText())
+                            SettingsModule.Current.DateNumber = CInt(IniUtilities.GetCurrentYearText())
                         End If
                     End Using
                 End Using
@@ -226,7 +226,7 @@ Module SqliteDatabase
     End Function
 
     'الإستعلام عن وجود سجل داخل قاعده البيانات
-    Public Function ScalarBool(ByVal _SQLString As String, Optional ByVal nameValue As Object = Nothing) As Boolean
+    Public Function RecordExists(ByVal _SQLString As String, Optional ByVal nameValue As Object = Nothing) As Boolean
         Try
             Using conn As SQLite.SQLiteConnection = OpenConnection(DatabasePath)
                 Using cmd As New SQLite.SQLiteCommand(_SQLString, conn)

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The information window that MainForm opens from its menu (HandleDialogResult).
+''' The information window that MainForm opens from its menu (ShowInfoForm).
 ''' </summary>
 Public NotInheritable Class frmInfo
     Inherits System.Windows.Forms.Form
