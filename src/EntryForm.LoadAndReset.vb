@@ -29,7 +29,7 @@ Partial Public Class EntryForm
         ' Settings must be loaded before the title is built and before ResetFields reads the
         ' default rate.
         SqliteDatabase.LoadSettings()
-        SentinelHolder013.Invoke(Me, StringConcat.Run(ResourceStrings.GetString(2751), SettingsModule.Current.CompanyName))
+        ControlTextSetter.Invoke(Me, StringConcat.Run(ResourceStrings.GetString(2751), SettingsModule.Current.CompanyName))
         _isConfigured = SqliteDatabase.IsBusy
         ' In this state the form opens empty. Otherwise it loads the meter chosen on the main
         ' form.

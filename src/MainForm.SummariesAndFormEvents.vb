@@ -120,7 +120,7 @@ Partial Public NotInheritable Class MainForm
         ' The arguments follow the Font constructor order: family, size, style, unit and character
         ' set.
         PrintHelper22.Run(FontFactory.Create(ResourceStrings.GetString(821), IntConstantProvider.GetSingle(6424), FontStyle.Bold, GraphicsUnit.Point, CType(163, Byte)))
-        SentinelHolder013.Invoke(Me, StringConcat.Invoke(ResourceStrings.GetString(12906), TextSlicer.Invoke(InstanceHolder012.Run(), 10, 11), ResourceStrings.GetString(13027)))
+        ControlTextSetter.Invoke(Me, StringConcat.Invoke(ResourceStrings.GetString(12906), TextSlicer.Invoke(InstanceHolder012.Run(), 10, 11), ResourceStrings.GetString(13027)))
         ControlTextSetter.Invoke(HeaderLabel, ProductNameReader.Run())
         ExportHelper58.Invoke(Me, FormWindowState.Maximized)
 

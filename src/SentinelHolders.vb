@@ -18,11 +18,6 @@ Friend NotInheritable Class SentinelHolder011
         Return dialog.SelectedPath
     End Function
 End Class
-Friend NotInheritable Class SentinelHolder013
-    Friend Shared Sub Invoke(form As Form, value As String)
-        form.Text = value
-    End Sub
-End Class
 Friend NotInheritable Class SentinelHolder020
     Friend Shared Function Invoke(view As DevExpress.XtraGrid.Views.Grid.GridView) As Boolean
         Return view.Focus()
